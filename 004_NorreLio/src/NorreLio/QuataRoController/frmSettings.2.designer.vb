@@ -1,0 +1,73 @@
+Namespace NorreLio.QuataRoController
+Partial Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents nudHours As System.Windows.Forms.NumericUpDown
+    Friend WithEvents gbxBackupLocation As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLocalBackupLocation As System.Windows.Forms.TextBox
+    Friend WithEvents cmdBrowse As System.Windows.Forms.Button
+    Friend WithEvents fdbLocation As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents gbxBackupFrequency As System.Windows.Forms.GroupBox
+    Friend WithEvents optEvery As System.Windows.Forms.RadioButton
+    Friend WithEvents optOnce As System.Windows.Forms.RadioButton
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents dtpOnceTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents chkRemoveBackups As System.Windows.Forms.CheckBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents nudRemoveDays As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cboERInstanceName As System.Windows.Forms.TabControl
+    Friend WithEvents tpgLocal As System.Windows.Forms.TabPage
+    Friend WithEvents tpgRemote As System.Windows.Forms.TabPage
+    Friend WithEvents tpgEmail As System.Windows.Forms.TabPage
+    Friend WithEvents chkEnableRemoteBak As System.Windows.Forms.CheckBox
+    Friend WithEvents chkEnableErrorEmail As System.Windows.Forms.CheckBox
+    Friend WithEvents gbxRemoteFolder As System.Windows.Forms.GroupBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmdBrowseFolders As System.Windows.Forms.Button
+    Friend WithEvents txtBackupFolder As System.Windows.Forms.TextBox
+    Friend WithEvents gbxRemoteFreq As System.Windows.Forms.GroupBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents dtpRemoteTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents nudRemoteDays As System.Windows.Forms.NumericUpDown
+    Friend WithEvents gbxRemoteSet As System.Windows.Forms.GroupBox
+    Friend WithEvents txtRemotePassword As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtRemoteUser As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents gbxEmailSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents txtSMTPPassword As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtSMTPUser As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents chkAuthenticate As System.Windows.Forms.CheckBox
+    Friend WithEvents txtFrom As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtSMTPServer As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtTo As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents tpgAgree As System.Windows.Forms.TabPage
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents chkAgree As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents fbdFolders As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents chkSuccessfulSending As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdTest As System.Windows.Forms.Button
+    Friend WithEvents tpgServer As System.Windows.Forms.TabPage
+    Friend WithEvents gbxBackupFileHandling As System.Windows.Forms.GroupBox
+    Friend WithEvents chkZipFiles As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents optEncAES As System.Windows.Forms.RadioButton
+    Friend WithEvents optEncZip As System.Windows.Forms.RadioButton
+    Friend WithEvents optLclAESEncryption As System.Windows.Forms.RadioButton
+    Friend WithEvents optLclZipPwd As System.Windows.Forms.RadioButton
+    Friend WithEvents optLclNoSecurity As System.Windows.Forms.RadioButton
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+End Class
+End Namespace

@@ -1,0 +1,69 @@
+Namespace NorreLio.QuataRoController
+Partial Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnNew As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnEdit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lvwServers As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents OK_Button As System.Windows.Forms.Button
+    Friend WithEvents Cancel_Button As System.Windows.Forms.Button
+    Friend WithEvents tpgECommerce As System.Windows.Forms.TabPage
+    Friend WithEvents chkEnableECommerce As System.Windows.Forms.CheckBox
+    Friend WithEvents gbxEComServerSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cboDatabaseName As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cboInstanceName As System.Windows.Forms.ComboBox
+    Friend WithEvents gbxEComKey As System.Windows.Forms.GroupBox
+    Friend WithEvents txtEComKey As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents nudSyncInterval As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label240 As System.Windows.Forms.Label
+    Friend WithEvents nudSyncTimeout As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label241 As System.Windows.Forms.Label
+    Friend WithEvents tpgPOD As System.Windows.Forms.TabPage
+    Friend WithEvents gbImportPOD As System.Windows.Forms.GroupBox
+    Friend WithEvents txtImportPODFolderPath As System.Windows.Forms.TextBox
+    Friend WithEvents cmdBrowsePOD As System.Windows.Forms.Button
+    Friend WithEvents fbdImportPODFolder As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents chkEnbImpPOD As System.Windows.Forms.CheckBox
+    Friend WithEvents gbPODServerSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents cboPODInstanceName As System.Windows.Forms.ComboBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents lblPODSyncInterval As System.Windows.Forms.Label
+    Friend WithEvents lblPODDatabaseName As System.Windows.Forms.Label
+    Friend WithEvents txtPODInstanceName As System.Windows.Forms.Label
+    Friend WithEvents cboPODDatabaseName As System.Windows.Forms.ComboBox
+    Friend WithEvents nudPODSyncInterval As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudPODSyncTimeOut As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblPODMinute As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents tpgEasyRoster As System.Windows.Forms.TabPage
+    Friend WithEvents gbxEasyRosterServerSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents nudEasyRosterSyncTimeOut As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudEasyRosterSyncInterval As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cboEasyRosterDBName As System.Windows.Forms.ComboBox
+    Friend WithEvents cboEasyRosterInstanceName As System.Windows.Forms.ComboBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents tpgPromtek As System.Windows.Forms.TabPage
+    Friend WithEvents gbPromtekServerSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents cboPromtekInstanceName As System.Windows.Forms.ComboBox
+    Friend WithEvents lblPromtekInstanceName As System.Windows.Forms.Label
+    Friend WithEvents lblPromtekSyncTimeOutSec As System.Windows.Forms.Label
+    Friend WithEvents lblPromtekSyncIntervalMin As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,5 @@
+Namespace NorreLio.Obberen.Common.Settings
+Partial Public Class dsGlobalSet
+
+End Class
+End Namespace
