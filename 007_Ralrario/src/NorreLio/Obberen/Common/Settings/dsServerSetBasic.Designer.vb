@@ -1,4 +1,4 @@
-Namespace Ralrario.Obberen.Common.Settings
+Namespace NorreLio.Obberen.Common.Settings
 '''<summary>
 '''Represents a strongly typed in-memory cache of data.
 '''</summary>

@@ -1,0 +1,8 @@
+Namespace NorreLio.Obberen.Common.Settings
+Public Class AccountsUnbalancedException
+    Inherits ApplicationException
+    Public Sub New(ByVal message As String)
+        MyBase.New(message)
+    End Sub
+End Class
+End Namespace
