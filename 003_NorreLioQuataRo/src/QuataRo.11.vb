@@ -269,7 +269,7 @@ Partial Public Class QuataRo : Inherits System.ServiceProcess.ServiceBase
             Dim clSecurity As clAcctSecurity = New clAcctSecurity(trans, cn)
 
 
-            Dim clLnkAccts As New NorreLio.QuataRo.clLinkedAccounts(mSysVariables.dteSessionDate, trans, cn, PL_ManStandardCost, PL_DAFromSO)
+            Dim clLnkAccts As New clLinkedAccounts(mSysVariables.dteSessionDate, trans, cn, PL_ManStandardCost, PL_DAFromSO)
             ' When access is denied, the literal "0000-0000" is used instead. Because it is
             ' non-empty, the empty-account check below does not stop the import.
             If clSecurity.GLAccountAccess(clLnkAccts.AdjustmentWriteoff, "Promtek") = True Then
@@ -308,7 +308,7 @@ Partial Public Class QuataRo : Inherits System.ServiceProcess.ServiceBase
             Next
 
 
-            Dim clInvEntryAdj As New NorreLio.QuataRo.clInvEntry(trans, clInvEntry.InvEntryType.Adjustments, dtJournalDate, cn, PL_NonIntegratedStock)
+            Dim clInvEntryAdj As New clInvEntry(trans, clInvEntry.InvEntryType.Adjustments, dtJournalDate, cn, PL_NonIntegratedStock)
 
             ' add to store
             For lngIndex As Integer = 0 To dt.Rows.Count - 1
@@ -352,12 +352,12 @@ Partial Public Class QuataRo : Inherits System.ServiceProcess.ServiceBase
             Next lngNumberSV
 
             For lngCounter As Integer = 0 To clInvEntryAdj.EntriesCount - 1
-                clStockJournalEntry.AddEntry(clInvEntryAdj.Item(lngCounter).RevenueAccount, clInvEntryAdj.Item(lngCounter).AmountRevenue, clInvEntryAdj.Item(lngCounter).AmountRevenueIsCredit, strReference, lngLCost, 0, "", False, "", 0, False)
-                clStockJournalEntry.AddEntry(clInvEntryAdj.Item(lngCounter).ExpenseAccount, clInvEntryAdj.Item(lngCounter).AmountExp, clInvEntryAdj.Item(lngCounter).AmountExpIsCredit, strReference, lngLCost, 0, "", False, "", 0, False)
+                clStockJournalEntry.AddEntry(clInvEntryAdj.Entries(lngCounter).RevenueAccount, clInvEntryAdj.Entries(lngCounter).AmountRevenue, clInvEntryAdj.Entries(lngCounter).AmountRevenueIsCredit, strReference, lngLCost, 0, "", False, "", 0, False)
+                clStockJournalEntry.AddEntry(clInvEntryAdj.Entries(lngCounter).ExpenseAccount, clInvEntryAdj.Entries(lngCounter).AmountExp, clInvEntryAdj.Entries(lngCounter).AmountExpIsCredit, strReference, lngLCost, 0, "", False, "", 0, False)
                 ' Asset and variance lines are posted only when stock is integrated.
                 If Not PL_NonIntegratedStock Then
-                    clStockJournalEntry.AddEntry(clInvEntryAdj.Item(lngCounter).AssetAccount, clInvEntryAdj.Item(lngCounter).AmountAsset, clInvEntryAdj.Item(lngCounter).AmountAssetIsCredit, strReference, lngLCost, 0, "", False, "", 0, False)
-                    clStockJournalEntry.AddEntry(clInvEntryAdj.Item(lngCounter).VarianceAccount, clInvEntryAdj.Item(lngCounter).AmountVariance, clInvEntryAdj.Item(lngCounter).AmountVarianceIsCredit, strReference, lngLCost, 0, "", False, "", 0, False)
+                    clStockJournalEntry.AddEntry(clInvEntryAdj.Entries(lngCounter).AssetAccount, clInvEntryAdj.Entries(lngCounter).AmountAsset, clInvEntryAdj.Entries(lngCounter).AmountAssetIsCredit, strReference, lngLCost, 0, "", False, "", 0, False)
+                    clStockJournalEntry.AddEntry(clInvEntryAdj.Entries(lngCounter).VarianceAccount, clInvEntryAdj.Entries(lngCounter).AmountVariance, clInvEntryAdj.Entries(lngCounter).AmountVarianceIsCredit, strReference, lngLCost, 0, "", False, "", 0, False)
                 End If
             Next lngCounter
 

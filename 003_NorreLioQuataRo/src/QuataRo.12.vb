@@ -432,11 +432,11 @@ Partial Public Class QuataRo
             ' Every inventory entry gives a revenue and an expense line. Asset and variance lines
             ' are added only when stock is integrated with the ledger.
             For i As Integer = 0 To ObjInv.EntriesCount - 1
-                JournPoster.AddEntry(ObjInv.Item(i).RevenueAccount, ObjInv.Item(i).AmountRevenue, ObjInv.Item(i).AmountRevenueIsCredit, docNumber, cn_IdJournalMaster, 0, "", False, "", 0, False)
-                JournPoster.AddEntry(ObjInv.Item(i).ExpenseAccount, ObjInv.Item(i).AmountExp, ObjInv.Item(i).AmountExpIsCredit, docNumber, cn_IdJournalMaster, 0, "", False, "", 0, False)
+                JournPoster.AddEntry(ObjInv.Entries(i).RevenueAccount, ObjInv.Entries(i).AmountRevenue, ObjInv.Entries(i).AmountRevenueIsCredit, docNumber, cn_IdJournalMaster, 0, "", False, "", 0, False)
+                JournPoster.AddEntry(ObjInv.Entries(i).ExpenseAccount, ObjInv.Entries(i).AmountExp, ObjInv.Entries(i).AmountExpIsCredit, docNumber, cn_IdJournalMaster, 0, "", False, "", 0, False)
                 If PL_NonIntegratedStock = False Then
-                    JournPoster.AddEntry(ObjInv.Item(i).AssetAccount, ObjInv.Item(i).AmountAsset, ObjInv.Item(i).AmountAssetIsCredit, docNumber, cn_IdJournalMaster, 0, "", False, "", 0, False)
-                    JournPoster.AddEntry(ObjInv.Item(i).VarianceAccount, ObjInv.Item(i).AmountVariance, ObjInv.Item(i).AmountVarianceIsCredit, docNumber, cn_IdJournalMaster, 0, "", False, "", 0, False)
+                    JournPoster.AddEntry(ObjInv.Entries(i).AssetAccount, ObjInv.Entries(i).AmountAsset, ObjInv.Entries(i).AmountAssetIsCredit, docNumber, cn_IdJournalMaster, 0, "", False, "", 0, False)
+                    JournPoster.AddEntry(ObjInv.Entries(i).VarianceAccount, ObjInv.Entries(i).AmountVariance, ObjInv.Entries(i).AmountVarianceIsCredit, docNumber, cn_IdJournalMaster, 0, "", False, "", 0, False)
                 End If
             Next
 

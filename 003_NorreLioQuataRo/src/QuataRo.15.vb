@@ -7,11 +7,6 @@ Imports Microsoft.Win32
 Partial Public Class QuataRo
     Inherits System.ServiceProcess.ServiceBase
 
-    ''' <summary>
-    ''' Passed as the key to oEnc.uDecryptString when stored shop passwords are read in encrypted
-    ''' form.
-    ''' </summary>
-    Private Const Ownership2017 As String = "<encryption-passphrase>"
 
 #Region " E-Commerce "
 

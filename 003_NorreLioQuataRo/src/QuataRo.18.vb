@@ -8,11 +8,6 @@ Partial Public Class QuataRo
     Inherits System.ServiceProcess.ServiceBase
 
 #Region "Encryption"
-    ''' <summary>
-    ''' Used only as the second argument to oEnc.uEncryptString when storing web-shop passwords.
-    ''' Changing it changes what is written for those passwords.
-    ''' </summary>
-    Private Const Ownership2017 As String = "Obberen Accounting (c) 2017 NorreLio - All Rights Reserved"
 
 #End Region
 

@@ -17,7 +17,6 @@ Partial Public Class QuataRo
 
     Inherits System.ServiceProcess.ServiceBase
 
-    Private Const PL_FTPServerAddress As String = "ftp://files.example"
 
 
 

@@ -19,7 +19,6 @@ Imports System.Configuration.Install
 Partial Public Class QuataRo
     Inherits System.ServiceProcess.ServiceBase
 
-    Private Const Ownership2017 As String = "<ENCRYPTION-PASSPHRASE>"
 
 #Region "e-commerce AR"
     Private Sub ECommerceSync(ByVal strInstanceName As String, ByVal strDatabaseName As String)

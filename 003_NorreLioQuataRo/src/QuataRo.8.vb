@@ -17,7 +17,6 @@ Imports HistoricRatesServices = NorreLio.Obberen.Common
 Partial Public Class QuataRo
 
     Inherits System.ServiceProcess.ServiceBase
-    Private Const Ownership2017 As String = "Obberen Accounting (c) 2017 NorreLio - All Rights Reserved"
 
 #Region "Acumatica Data Sync"
     ''' <summary>

@@ -23,11 +23,6 @@ Imports Microsoft.Win32
 Partial Public Class QuataRo
     Inherits ServiceProcess.ServiceBase
 
-    ''' <summary>
-    ''' This text is passed as the key to every uDecryptString call, so changing it stops stored
-    ''' encrypted FTP settings from decrypting.
-    ''' </summary>
-    Private Const Ownership2017 As String = "Obberen Accounting (c) 2017 NorreLio - All Rights Reserved"
 
     ''' <summary>
     ''' Each run reads the settings and company options, then imports the Promtek XML files in turn.

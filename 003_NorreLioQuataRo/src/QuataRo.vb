@@ -9,7 +9,6 @@ Partial Public Class QuataRo
 
     Inherits ServiceProcess.ServiceBase
 #Region " To Note: "
-    Const Ownership2017 = "Obberen Accounting (c) 2017 Contoso Ltd - All Rights Reserved"
 
     'All automated tasks here are performed for the clients Obberen Database.
 

@@ -1,4 +1,4 @@
-Namespace NorreLio.QuataRoController
+Namespace Global.NorreLio.QuataRoController
 Public Class InteropHelper
     Public Structure GLEntry
         Public Property AccType As Integer

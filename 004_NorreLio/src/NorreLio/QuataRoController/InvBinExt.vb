@@ -1,4 +1,4 @@
-Namespace NorreLio.QuataRoController
+Namespace Global.NorreLio.QuataRoController
 ''' <summary>
 ''' This is a plain holder with no checks. Nothing ties decIssueQty to decAvail, decOnHand or
 ''' decMaximumQty.

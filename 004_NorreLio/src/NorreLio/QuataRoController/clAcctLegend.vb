@@ -1,6 +1,6 @@
 Imports NorreLio.Obberen.Common.Settings
 
-Namespace NorreLio.QuataRoController
+Namespace Global.NorreLio.QuataRoController
 
    ''' <summary>
    ''' One legend row: account numbers GLNumberFrom to GLNumberTo, both ends inclusive, belong to

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Namespace NorreLio.QuataRoController
+Namespace Global.NorreLio.QuataRoController
 ''' <summary>
 ''' Decides per user and GL number from tblAccountsSec, which lists restricted accounts and the
 ''' users allowed on them.

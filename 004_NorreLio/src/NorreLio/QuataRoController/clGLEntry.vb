@@ -5,7 +5,7 @@ Imports System.Text.RegularExpressions
 Imports NorreLio.Obberen.Common.Settings
 Imports NorreLio.QuataRoController.clGLEntry
 
-Namespace NorreLio.QuataRoController
+Namespace Global.NorreLio.QuataRoController
 
 Class clGLEntry
 

@@ -1,6 +1,6 @@
 Imports System.Management
 
-Namespace NorreLio.QuataRoController
+Namespace Global.NorreLio.QuataRoController
 Public Class clHDDInfo
 
     ''' <summary>

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Imports System.Reflection
 Imports NorreLio.Obberen.Common.Settings
 Imports NorreLio.Obberen.Common.Settings.mEnums
-Namespace NorreLio.QuataRoController
+Namespace Global.NorreLio.QuataRoController
 ''' <summary>
 ''' Posts one inventory document. Lines are collected with Add and AddBinEntries, then
 ''' uCommitJournal and uCommitInvTrans run in that order on the caller's connection and transaction.

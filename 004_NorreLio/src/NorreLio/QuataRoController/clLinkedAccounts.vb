@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports NorreLio.Obberen.Common
 
-Namespace NorreLio.QuataRoController
+Namespace Global.NorreLio.QuataRoController
 ''' <summary>
 ''' Holds the GL number and description of each linked control account for one financial year,
 ''' chosen once in the constructor from the transaction date. Every read and write afterwards goes

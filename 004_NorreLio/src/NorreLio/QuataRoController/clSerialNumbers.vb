@@ -1,5 +1,5 @@
 Option Explicit On
-Namespace NorreLio.QuataRoController
+Namespace Global.NorreLio.QuataRoController
 ''' <summary>
 ''' Zero-based list of clSerialNumber items. Add accepts duplicates, so call SerialNumberExists
 ''' first wherever serial numbers must be unique.
@@ -15,9 +15,9 @@ Public Class clSerialNumbers
     ''' <summary>
     ''' Index runs from 0 to Count - 1. Any other value throws ArgumentOutOfRangeException.
     ''' </summary>
-    Default Public ReadOnly Property SerialNumbers(ByVal Index As Integer) As clSerialNumber
+    Default Public ReadOnly Property Item(ByVal Index As Integer) As clSerialNumber
         Get
-            SerialNumbers = InnerList.Item(Index)
+            Item = InnerList.Item(Index)
         End Get
     End Property
     ''' <summary>

@@ -1,7 +1,7 @@
 Imports NorreLio.Obberen.Common.Settings
 Imports NorreLio.Obberen.Common.Settings.mEnums
 
-Namespace NorreLio.QuataRoController
+Namespace Global.NorreLio.QuataRoController
 
 ' is only stores core attributes. ot contains buisiness logic etc and routines. 
 Class clInvEntryLine
