@@ -8,7 +8,8 @@ RUNNER="$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/
 # The settings classes write under the application-data folder: give the tests one of their own.
 APPDATA_DIR="$(mktemp -d)"
 set +e
-XDG_CONFIG_HOME="$APPDATA_DIR" MONO_IOMAP=all mono "$RUNNER" tests/bin/Debug/NorreLio.Tests.dll | tee "$APPDATA_DIR/xunit.log"
+mkdir -p "$APPDATA_DIR/eventlog"
+XDG_CONFIG_HOME="$APPDATA_DIR" MONO_EVENTLOG_TYPE="local:$APPDATA_DIR/eventlog" MONO_IOMAP=all mono "$RUNNER" tests/bin/Debug/NorreLio.Tests.dll | tee "$APPDATA_DIR/xunit.log"
 STATUS=${PIPESTATUS[0]}
 set -e
 SUMMARY=$(grep -E "Total: [0-9]+" "$APPDATA_DIR/xunit.log" | tail -1)

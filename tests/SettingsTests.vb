@@ -3,6 +3,9 @@ Imports NorreLio.Obberen.Common.Settings
 Imports NorreLio.QuataRo.Common
 Imports Xunit
 
+' The settings tests and the service test share the settings file: run them one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The settings stores of 001 and 007. They write under the application-data folder, which the
 ''' test run points at a folder of its own.

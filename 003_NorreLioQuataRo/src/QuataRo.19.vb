@@ -572,7 +572,7 @@ Partial Public Class QuataRo
         '
         'QuataRo
         '
-        Me.ServiceName = "EvlaRix"
+        Me.ServiceName = "PalladSERV"
 
     End Sub
 

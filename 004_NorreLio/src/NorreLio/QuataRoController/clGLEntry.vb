@@ -535,6 +535,105 @@ Class clGLEntry
 
     End Function
 
+    ''' <summary>
+    ''' Posts the lines held to the ledger of the transaction date's year: every line with an amount
+    ''' goes to tblJournalEnt (tblJournalEntLY for last year) under a new journal number, each
+    ''' account's balance moves by the line's effective amount, and the current-earnings account
+    ''' takes the revenue and expense total. With blnIgnoreUnbalanced False the debits must equal the
+    ''' credits; with blnIgnoreLedgerCheck False the ledger must still balance afterwards.
+    ''' </summary>
+    Friend Sub uCommit(ByVal blnIgnoreUnbalanced As Boolean, ByVal blnIgnoreLedgerCheck As Boolean)
+
+        If blnCommitted Then
+            Throw New InvalidOperationException("Journal Entry has already been committed.")
+        End If
+
+        Dim decDebits As Decimal = 0
+        Dim decCredits As Decimal = 0
+        For Each aEntry As cJournalEntry In Me.oJournalEntries
+            If aEntry.AmountIsCredit Then decCredits += aEntry.AmountHome Else decDebits += aEntry.AmountHome
+        Next
+        If Not blnIgnoreUnbalanced And decDebits <> decCredits Then
+            Throw New AccountsUnbalancedException("Journal Entry is unbalanced. Debits: " & decDebits & " Credits: " & decCredits)
+        End If
+
+        ' The date picks the year, as in LoadReversalEntryIntoObject.
+        Dim blnCurrentYear As Boolean
+        If TransDate < mSysVariables.dteEarliestAllowed Then
+            Throw New DateOutOfRangeException("Transaction date is in a closed or historical period.")
+        ElseIf TransDate >= mSysVariables.dteCurrentYearBegan Then
+            blnCurrentYear = True
+        ElseIf TransDate >= mSysVariables.dteLYStarted And CheckLastYearExists() Then
+            blnCurrentYear = False
+        Else
+            Throw New DateOutOfRangeException("Transaction date is out of range (Current Year / Previous Year).")
+        End If
+        Dim strJournalTable As String = If(blnCurrentYear, "tblJournalEnt", "tblJournalEntLY")
+        Dim strAccountTable As String = If(blnCurrentYear, "tblAccounts", "tblAccountsLY")
+
+        Dim cmdNext As New SqlCommand("SELECT ISNULL(MAX(lngJourID),0) + 1 FROM (SELECT lngJourID FROM tblJournalEnt UNION ALL SELECT lngJourID FROM tblJournalEntLY) AS J", cn, Trans)
+        m_JournalNumber = CLng(cmdNext.ExecuteScalar)
+
+        Dim cmdAccType As New SqlCommand("SELECT intAccType FROM " & strAccountTable & " WHERE intGLNumber = @SQGLNumber", cn, Trans)
+        cmdAccType.Parameters.Add("@SQGLNumber", SqlDbType.Int)
+        Dim cmdInsert As New SqlCommand("INSERT INTO " & strJournalTable & " (lngJourID, intLineNum, dteJournalDate, intGLNumber, decDebits, decCredits, intDept, decDebitsF, decCreditsF, strCurrency, decExchange, strComment, strSource, intModule, intEntryType, intPayType) " &
+                                        "VALUES (@SQJourID, @SQLineNum, @SQDate, @SQGLNumber, @SQDebits, @SQCredits, @SQDept, @SQDebitsF, @SQCreditsF, @SQCurrency, @SQExchange, @SQComment, @SQSource, @SQModule, @SQEntryType, @SQPayType)", cn, Trans)
+        Dim cmdBalance As New SqlCommand("UPDATE " & strAccountTable & " SET decBalance = decBalance + @SQAmount WHERE intGLNumber = @SQGLNumber", cn, Trans)
+
+        Dim intLineNum As Integer = 0
+        For Each aEntry As cJournalEntry In Me.oJournalEntries
+            If aEntry.AmountHome = 0 And aEntry.AmountForeign = 0 Then Continue For
+
+            cmdAccType.Parameters("@SQGLNumber").Value = CInt(aEntry.GLNumber)
+            Dim objAccType As Object = cmdAccType.ExecuteScalar
+            If objAccType Is Nothing OrElse objAccType Is DBNull.Value Then
+                Throw New AccountNotFoundException("General Ledger Account Not Found: " & aEntry.GLNumber)
+            End If
+            aEntry.m_AccType = CType(CInt(objAccType), mEnums.PL_AccountType)
+
+            intLineNum += 1
+            cmdInsert.Parameters.Clear()
+            cmdInsert.Parameters.AddWithValue("@SQJourID", m_JournalNumber)
+            cmdInsert.Parameters.AddWithValue("@SQLineNum", intLineNum)
+            cmdInsert.Parameters.AddWithValue("@SQDate", TransDate)
+            cmdInsert.Parameters.AddWithValue("@SQGLNumber", CInt(aEntry.GLNumber))
+            cmdInsert.Parameters.AddWithValue("@SQDebits", If(aEntry.AmountIsCredit, 0D, aEntry.AmountHome))
+            cmdInsert.Parameters.AddWithValue("@SQCredits", If(aEntry.AmountIsCredit, aEntry.AmountHome, 0D))
+            cmdInsert.Parameters.AddWithValue("@SQDept", aEntry.Department)
+            cmdInsert.Parameters.AddWithValue("@SQDebitsF", If(aEntry.AmountIsCredit, 0D, aEntry.AmountForeign))
+            cmdInsert.Parameters.AddWithValue("@SQCreditsF", If(aEntry.AmountIsCredit, aEntry.AmountForeign, 0D))
+            cmdInsert.Parameters.AddWithValue("@SQCurrency", If(String.IsNullOrEmpty(aEntry.CurrencyCode), m_CurrencyCode, aEntry.CurrencyCode))
+            cmdInsert.Parameters.AddWithValue("@SQExchange", If(aEntry.ExchangeRate = 0, m_ExchangeRate, aEntry.ExchangeRate))
+            cmdInsert.Parameters.AddWithValue("@SQComment", If(aEntry.Comment, If(Comment, "")))
+            cmdInsert.Parameters.AddWithValue("@SQSource", If(aEntry.Source, If(Source, "")))
+            cmdInsert.Parameters.AddWithValue("@SQModule", CInt(CallingModule))
+            cmdInsert.Parameters.AddWithValue("@SQEntryType", CInt(EntryType))
+            cmdInsert.Parameters.AddWithValue("@SQPayType", CInt(PayType))
+            cmdInsert.ExecuteNonQuery()
+
+            cmdBalance.Parameters.Clear()
+            cmdBalance.Parameters.AddWithValue("@SQAmount", aEntry.m_EffectiveAmount())
+            cmdBalance.Parameters.AddWithValue("@SQGLNumber", CInt(aEntry.GLNumber))
+            cmdBalance.ExecuteNonQuery()
+        Next
+
+        ' Revenue and expense lines also move the current-earnings account.
+        Dim decEarnings As Decimal = ReturnEffectiveCurrEarnAmount()
+        If decEarnings <> 0 Then
+            cmdBalance.Parameters.Clear()
+            cmdBalance.Parameters.AddWithValue("@SQAmount", decEarnings)
+            cmdBalance.Parameters.AddWithValue("@SQGLNumber", CInt(LinkedAccounts.CurrentEarnings))
+            cmdBalance.ExecuteNonQuery()
+        End If
+
+        If Not blnIgnoreLedgerCheck Then
+            If blnCurrentYear Then uCheckGLBalanced() Else uCheckGLBalancedLastYear()
+        End If
+
+        blnCommitted = True
+
+    End Sub
+
     Friend ReadOnly Property RETURNTransJournalNumber() As Long
 
         Get

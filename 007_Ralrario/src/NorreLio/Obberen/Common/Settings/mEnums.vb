@@ -24,11 +24,14 @@ Public Module mEnums
         PL_GroupCode_AccTOTAL = 2
     End Enum
 
+    ''' <summary>
+    ''' The intType of tblInv: stock items are 1.
+    ''' </summary>
     Public Enum PL_InvItemType
-        Item = 0
-        Service = 1
-        Labor = 2
-        Buyout = 3
+        Item = 1
+        Service = 2
+        Labor = 3
+        Buyout = 4
     End Enum
 
     Public Enum PL_InvTrackingModuleTypes
