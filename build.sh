@@ -5,11 +5,11 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build NorreLio.slnx -nologo -v q
 RUNNER="$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe"
-# The settings classes write under the application-data folder: give the tests one of their own.
+# The tests run inside the loopback namespace with the stand-ins they use, and with an
+# application-data folder and event log of their own.
 APPDATA_DIR="$(mktemp -d)"
 set +e
-mkdir -p "$APPDATA_DIR/eventlog"
-XDG_CONFIG_HOME="$APPDATA_DIR" MONO_EVENTLOG_TYPE="local:$APPDATA_DIR/eventlog" MONO_IOMAP=all mono "$RUNNER" tests/bin/Debug/NorreLio.Tests.dll | tee "$APPDATA_DIR/xunit.log"
+scripts/loopback bash tests/run-in-loopback.sh "$APPDATA_DIR" "$RUNNER" | tee "$APPDATA_DIR/xunit.log"
 STATUS=${PIPESTATUS[0]}
 set -e
 SUMMARY=$(grep -E "Total: [0-9]+" "$APPDATA_DIR/xunit.log" | tail -1)

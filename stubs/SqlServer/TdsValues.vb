@@ -1,0 +1,217 @@
+' Stand-in for SQL Server (a host we lack here): the TDS data types as they cross the wire, read
+' from RPC parameters and written in result sets, and the result model SqlEngine hands back.
+Imports System.IO
+Imports System.Text
+
+Public Enum ColumnKind
+    Int
+    BigInt
+    Bit
+    Float
+    DateTime
+    [Decimal]
+    Guid
+    Text
+    Binary
+End Enum
+
+Public Class SqlColumn
+    Public Name As String
+    Public Kind As ColumnKind
+    Public Scale As Integer = 4
+End Class
+
+''' <summary>
+''' One statement's outcome: a result set (Columns and Rows), a row count, an error, or a change of
+''' database.
+''' </summary>
+Public Class SqlResult
+    Public Columns As List(Of SqlColumn)
+    Public Rows As New List(Of Object())
+    Public RowsAffected As Integer = -1
+    Public ErrorNumber As Integer
+    Public ErrorClass As Integer = 16
+    Public ErrorMessage As String
+    Public Infos As New List(Of String)
+    Public NewDatabase As String
+    Public OldDatabase As String
+
+    Public Shared Function Failure(ByVal intNumber As Integer, ByVal strMessage As String, Optional ByVal intClass As Integer = 16) As SqlResult
+        Return New SqlResult With {.ErrorNumber = intNumber, .ErrorMessage = strMessage, .ErrorClass = intClass}
+    End Function
+End Class
+
+Public Class SessionState
+    Public User As String
+    Public Database As String = "master"
+    Public Connection As Object
+    Public TransactionNumber As Long = 0
+    Public InTransaction As Boolean = False
+End Class
+
+Public Module TdsValues
+    Private ReadOnly Epoch1900 As New Date(1900, 1, 1)
+
+    ''' <summary>
+    ''' Reads TYPE_INFO and the value of one RPC parameter; NULL comes back as DBNull.
+    ''' </summary>
+    Public Function ReadParameter(ByVal oReader As BinaryReader) As Object
+        Dim intType As Integer = oReader.ReadByte()
+        Select Case intType
+            Case &H26, &H68, &H6D, &H6E, &H6F, &H24
+                oReader.ReadByte()
+                Dim intLength As Integer = oReader.ReadByte()
+                If intLength = 0 Then Return DBNull.Value
+                Dim bytValue() As Byte = oReader.ReadBytes(intLength)
+                Select Case intType
+                    Case &H26
+                        Select Case intLength
+                            Case 1 : Return CInt(bytValue(0))
+                            Case 2 : Return CInt(BitConverter.ToInt16(bytValue, 0))
+                            Case 4 : Return BitConverter.ToInt32(bytValue, 0)
+                            Case Else : Return BitConverter.ToInt64(bytValue, 0)
+                        End Select
+                    Case &H68 : Return bytValue(0) <> 0
+                    Case &H6D : Return If(intLength = 4, CDbl(BitConverter.ToSingle(bytValue, 0)), BitConverter.ToDouble(bytValue, 0))
+                    Case &H6E
+                        If intLength = 4 Then Return CDec(BitConverter.ToInt32(bytValue, 0)) / 10000D
+                        Return CDec((CLng(BitConverter.ToInt32(bytValue, 0)) << 32) Or BitConverter.ToUInt32(bytValue, 4)) / 10000D
+                    Case &H6F
+                        If intLength = 4 Then Return Epoch1900.AddDays(BitConverter.ToUInt16(bytValue, 0)).AddMinutes(BitConverter.ToUInt16(bytValue, 2))
+                        Return Epoch1900.AddDays(BitConverter.ToInt32(bytValue, 0)).AddMilliseconds(Math.Round(BitConverter.ToUInt32(bytValue, 4) * 10 / 3.0))
+                    Case Else : Return New Guid(bytValue)
+                End Select
+            Case &H6A, &H6C
+                oReader.ReadByte()
+                oReader.ReadByte()
+                Dim intScale As Integer = oReader.ReadByte()
+                Dim intLength As Integer = oReader.ReadByte()
+                If intLength = 0 Then Return DBNull.Value
+                Dim intSign As Integer = oReader.ReadByte()
+                Dim bytValue() As Byte = oReader.ReadBytes(intLength - 1)
+                Dim bytFull(16) As Byte
+                Array.Copy(bytValue, bytFull, bytValue.Length)
+                Dim decValue As Decimal = CDec(New System.Numerics.BigInteger(bytFull).ToString) / CDec(Math.Pow(10, intScale))
+                Return If(intSign = 0, -decValue, decValue)
+            Case &H28
+                Dim intLength As Integer = oReader.ReadByte()
+                If intLength = 0 Then Return DBNull.Value
+                Dim bytValue() As Byte = oReader.ReadBytes(3)
+                Return New Date(1, 1, 1).AddDays(bytValue(0) Or (CInt(bytValue(1)) << 8) Or (CInt(bytValue(2)) << 16))
+            Case &HE7, &HA7, &HEF, &HAF
+                Dim intMax As Integer = oReader.ReadUInt16()
+                oReader.ReadBytes(5)
+                Dim bytValue() As Byte = ReadVariable(oReader, intMax)
+                If bytValue Is Nothing Then Return DBNull.Value
+                Return If(intType = &HE7 OrElse intType = &HEF, Encoding.Unicode.GetString(bytValue), Encoding.GetEncoding(1252).GetString(bytValue))
+            Case &HA5, &HAD
+                Dim intMax As Integer = oReader.ReadUInt16()
+                Dim bytValue() As Byte = ReadVariable(oReader, intMax)
+                If bytValue Is Nothing Then Return DBNull.Value
+                Return bytValue
+            Case &HF1
+                If oReader.ReadByte() <> 0 Then Throw New NotSupportedException("typed xml parameter")
+                Dim bytValue() As Byte = ReadVariable(oReader, &HFFFF)
+                If bytValue Is Nothing Then Return DBNull.Value
+                Return Encoding.Unicode.GetString(bytValue).TrimStart(ChrW(&HFEFF))
+            Case &H30, &H32
+                Return CInt(oReader.ReadByte())
+            Case &H34 : Return CInt(oReader.ReadInt16())
+            Case &H38 : Return oReader.ReadInt32()
+            Case &H7F : Return oReader.ReadInt64()
+            Case Else
+                Throw New NotSupportedException("parameter type 0x" & intType.ToString("X2"))
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' A USHORT-length value, or a PLP value (chunks) when the maximum length is 0xFFFF.
+    ''' </summary>
+    Private Function ReadVariable(ByVal oReader As BinaryReader, ByVal intMax As Integer) As Byte()
+        If intMax <> &HFFFF Then
+            Dim intLength As Integer = oReader.ReadUInt16()
+            If intLength = &HFFFF Then Return Nothing
+            Return oReader.ReadBytes(intLength)
+        End If
+        Dim lngTotal As ULong = oReader.ReadUInt64()
+        If lngTotal = ULong.MaxValue Then Return Nothing
+        Dim msValue As New MemoryStream
+        Do
+            Dim intChunk As Integer = CInt(oReader.ReadUInt32())
+            If intChunk = 0 Then Exit Do
+            Dim bytChunk() As Byte = oReader.ReadBytes(intChunk)
+            msValue.Write(bytChunk, 0, bytChunk.Length)
+        Loop
+        Return msValue.ToArray
+    End Function
+
+    Public Function ColumnMetadata(ByVal lstColumns As List(Of SqlColumn), ByVal bytCollation() As Byte) As Byte()
+        Dim msMeta As New MemoryStream
+        msMeta.Write(BitConverter.GetBytes(CUShort(lstColumns.Count)), 0, 2)
+        For Each oColumn As SqlColumn In lstColumns
+            msMeta.Write(BitConverter.GetBytes(0UI), 0, 4)
+            msMeta.Write(BitConverter.GetBytes(CUShort(1)), 0, 2)
+            Select Case oColumn.Kind
+                Case ColumnKind.Int : msMeta.WriteByte(&H26) : msMeta.WriteByte(4)
+                Case ColumnKind.BigInt : msMeta.WriteByte(&H26) : msMeta.WriteByte(8)
+                Case ColumnKind.Bit : msMeta.WriteByte(&H68) : msMeta.WriteByte(1)
+                Case ColumnKind.Float : msMeta.WriteByte(&H6D) : msMeta.WriteByte(8)
+                Case ColumnKind.DateTime : msMeta.WriteByte(&H6F) : msMeta.WriteByte(8)
+                Case ColumnKind.Decimal : msMeta.WriteByte(&H6A) : msMeta.WriteByte(17) : msMeta.WriteByte(38) : msMeta.WriteByte(CByte(oColumn.Scale))
+                Case ColumnKind.Guid : msMeta.WriteByte(&H24) : msMeta.WriteByte(16)
+                Case ColumnKind.Binary : msMeta.WriteByte(&HA5) : msMeta.WriteByte(&HFF) : msMeta.WriteByte(&HFF)
+                Case Else
+                    msMeta.WriteByte(&HE7) : msMeta.WriteByte(&HFF) : msMeta.WriteByte(&HFF)
+                    msMeta.Write(bytCollation, 0, bytCollation.Length)
+            End Select
+            TdsSession.WriteBVarChar(msMeta, If(oColumn.Name, ""))
+        Next
+        Return msMeta.ToArray
+    End Function
+
+    Public Sub WriteValue(ByVal stOut As Stream, ByVal oColumn As SqlColumn, ByVal objValue As Object)
+        Dim blnNull As Boolean = objValue Is Nothing OrElse TypeOf objValue Is DBNull
+        Select Case oColumn.Kind
+            Case ColumnKind.Int, ColumnKind.BigInt, ColumnKind.Bit, ColumnKind.Float, ColumnKind.DateTime, ColumnKind.Decimal, ColumnKind.Guid
+                If blnNull Then stOut.WriteByte(0) : Exit Sub
+                Dim bytValue() As Byte
+                Select Case oColumn.Kind
+                    Case ColumnKind.Int : bytValue = BitConverter.GetBytes(CInt(objValue))
+                    Case ColumnKind.BigInt : bytValue = BitConverter.GetBytes(CLng(objValue))
+                    Case ColumnKind.Bit : bytValue = New Byte() {If(CBool(objValue), CByte(1), CByte(0))}
+                    Case ColumnKind.Float : bytValue = BitConverter.GetBytes(CDbl(objValue))
+                    Case ColumnKind.DateTime
+                        Dim dteValue As Date = CDate(objValue)
+                        Dim tsSince As TimeSpan = dteValue - Epoch1900
+                        bytValue = BitConverter.GetBytes(CInt(Math.Floor(tsSince.TotalDays))).Concat(BitConverter.GetBytes(CUInt(Math.Round(dteValue.TimeOfDay.TotalMilliseconds * 0.3)))).ToArray
+                    Case ColumnKind.Decimal
+                        Dim decValue As Decimal = Math.Round(CDec(objValue), oColumn.Scale)
+                        Dim biValue As System.Numerics.BigInteger = System.Numerics.BigInteger.Parse(Math.Abs(decValue * CDec(Math.Pow(10, oColumn.Scale))).ToString("0"))
+                        Dim bytInt(15) As Byte
+                        Dim bytRaw() As Byte = biValue.ToByteArray
+                        Array.Copy(bytRaw, bytInt, Math.Min(16, bytRaw.Length))
+                        bytValue = New Byte() {If(decValue < 0, CByte(0), CByte(1))}.Concat(bytInt).ToArray
+                    Case Else
+                        bytValue = If(TypeOf objValue Is Guid, CType(objValue, Guid), New Guid(CStr(objValue))).ToByteArray
+                End Select
+                stOut.WriteByte(CByte(bytValue.Length))
+                stOut.Write(bytValue, 0, bytValue.Length)
+            Case Else
+                If blnNull Then stOut.Write(BitConverter.GetBytes(ULong.MaxValue), 0, 8) : Exit Sub
+                Dim bytValue() As Byte = If(oColumn.Kind = ColumnKind.Binary, CType(objValue, Byte()), Encoding.Unicode.GetBytes(TextOf(objValue)))
+                stOut.Write(BitConverter.GetBytes(CULng(bytValue.Length)), 0, 8)
+                If bytValue.Length > 0 Then
+                    stOut.Write(BitConverter.GetBytes(CUInt(bytValue.Length)), 0, 4)
+                    stOut.Write(bytValue, 0, bytValue.Length)
+                End If
+                stOut.Write(BitConverter.GetBytes(0UI), 0, 4)
+        End Select
+    End Sub
+
+    Private Function TextOf(ByVal objValue As Object) As String
+        If TypeOf objValue Is Date Then Return CDate(objValue).ToString("yyyy-MM-dd HH:mm:ss.fff")
+        If TypeOf objValue Is Double Then Return CDbl(objValue).ToString(Globalization.CultureInfo.InvariantCulture)
+        If TypeOf objValue Is Byte() Then Return Encoding.UTF8.GetString(CType(objValue, Byte()))
+        Return Convert.ToString(objValue, Globalization.CultureInfo.InvariantCulture)
+    End Function
+End Module

@@ -1,0 +1,14 @@
+#!/usr/bin/env bash
+# Runs the xunit tests inside the loopback namespace with the stand-ins they use
+# (scripts/start-standins: SQL Server stand-in with the login sa / Secret1, mail into TEST_MAILDIR).
+# Usage: scripts/loopback bash tests/run-in-loopback.sh WORKFOLDER RUNNER
+set -u
+WORK="$1"; RUNNER="$2"
+cd "$(dirname "$0")/.."
+mkdir -p "$WORK/eventlog" "$WORK/config"
+PIDS=$(SQLSERVER_DATA="$WORK/sql" MAILDIR="$WORK/mail" SQLSERVER_SA_PASSWORD=Secret1 scripts/start-standins | awk '{print $2}')
+XDG_CONFIG_HOME="$WORK/config" MONO_EVENTLOG_TYPE="local:$WORK/eventlog" MONO_IOMAP=all TEST_MAILDIR="$WORK/mail" \
+  mono "$RUNNER" tests/bin/Debug/NorreLio.Tests.dll
+STATUS=$?
+kill $PIDS 2>/dev/null
+exit $STATUS
