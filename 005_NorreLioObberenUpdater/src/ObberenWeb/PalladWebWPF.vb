@@ -85,7 +85,7 @@ Namespace ObberenWeb
             ' This assignment goes through the shadowing Url setter. At this point MyBase.Url has
             ' not been set yet, so the local check in the setter sees no address, returns False,
             ' and the credential reset cannot fire during construction.
-            Me.Url = My.MySettings.Default.ObberenUpdater_ObberenWeb_PalladWebWPF
+            Me.Url = My.MySettings.Default.ObberenUpdater_ObberenWeb_PalladWebV10
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 ' Marking the choice as automatic lets a later move to a non-local address drop

@@ -8,7 +8,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Ralrario.ObberenUpdater.ObberenWeb
+Namespace ObberenWeb
     
     ''' <summary>
     ''' Response body for the registration, activation, deactivation and password calls.

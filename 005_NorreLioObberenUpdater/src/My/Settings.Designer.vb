@@ -64,9 +64,9 @@ Namespace My
     Friend Module MySettingsProperty
         
         <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")> _
-        Friend ReadOnly Property Settings() As Global.My.MySettings
+        Friend ReadOnly Property Settings() As Global.NorreLio.ObberenUpdater.My.MySettings
             Get
-                Return Global.My.MySettings.Default
+                Return Global.NorreLio.ObberenUpdater.My.MySettings.Default
             End Get
         End Property
     End Module
