@@ -9,7 +9,11 @@ RUNNER="$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/
 APPDATA_DIR="$(mktemp -d)"
 set +e
 mkdir -p "$APPDATA_DIR/eventlog"
-XDG_CONFIG_HOME="$APPDATA_DIR" MONO_EVENTLOG_TYPE="local:$APPDATA_DIR/eventlog" MONO_IOMAP=all mono "$RUNNER" tests/bin/Debug/NorreLio.Tests.dll | tee "$APPDATA_DIR/xunit.log"
+# The updater's tests reach the fixed hosts of its code (updates.example) as the program does: inside
+# the loopback namespace (scripts/loopback, as root), and under Xvfb for its forms when there is no display.
+XVFB=()
+[ -n "${DISPLAY:-}" ] || XVFB=(xvfb-run -a)
+XDG_CONFIG_HOME="$APPDATA_DIR" MONO_EVENTLOG_TYPE="local:$APPDATA_DIR/eventlog" MONO_IOMAP=all "${XVFB[@]}" scripts/loopback mono "$RUNNER" tests/bin/Debug/NorreLio.Tests.dll | tee "$APPDATA_DIR/xunit.log"
 STATUS=${PIPESTATUS[0]}
 set -e
 SUMMARY=$(grep -E "Total: [0-9]+" "$APPDATA_DIR/xunit.log" | tail -1)
