@@ -9,7 +9,10 @@ RUNNER="$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/
 # application-data folder and event log of their own.
 APPDATA_DIR="$(mktemp -d)"
 set +e
-scripts/loopback bash tests/run-in-loopback.sh "$APPDATA_DIR" "$RUNNER" | tee "$APPDATA_DIR/xunit.log"
+# The updater's forms need a display: Xvfb when there is none.
+XVFB=()
+[ -n "${DISPLAY:-}" ] || XVFB=(xvfb-run -a)
+"${XVFB[@]}" scripts/loopback bash tests/run-in-loopback.sh "$APPDATA_DIR" "$RUNNER" | tee "$APPDATA_DIR/xunit.log"
 STATUS=${PIPESTATUS[0]}
 set -e
 SUMMARY=$(grep -E "Total: [0-9]+" "$APPDATA_DIR/xunit.log" | tail -1)

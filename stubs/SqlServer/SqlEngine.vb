@@ -167,7 +167,10 @@ Public Class SqlEngine
                     End If
                 Next
                 Using rdrSql As SqliteDataReader = cmdSql.ExecuteReader()
-                    If rdrSql.FieldCount = 0 Then Return New SqlResult With {.RowsAffected = Math.Max(rdrSql.RecordsAffected, 0)}
+                    If rdrSql.FieldCount = 0 Then
+                        ' Only data changes report a count; SQLite repeats the last one after DDL.
+                        Return New SqlResult With {.RowsAffected = If(Regex.IsMatch(strSql, "^\s*(INSERT|UPDATE|DELETE|REPLACE)\b", RegexOptions.IgnoreCase), Math.Max(rdrSql.RecordsAffected, 0), -1)}
+                    End If
                     Dim oResult As New SqlResult With {.Columns = New List(Of SqlColumn)}
                     Dim strDeclared(rdrSql.FieldCount - 1) As String
                     For i As Integer = 0 To rdrSql.FieldCount - 1
