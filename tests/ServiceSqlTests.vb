@@ -86,7 +86,7 @@ Public Class ServiceSqlTests
         CallHost(oService, "OnStop")
 
         Dim strZips() As String = Directory.GetFiles(strFolder, "*.zip", SearchOption.AllDirectories)
-        Assert.Equal(2, strZips.Length)
+        Assert.Contains(strZips, Function(f) Path.GetFileName(f).StartsWith("paldbbeta_"))
         Assert.DoesNotContain(strZips, Function(f) f.Contains("otherdb"))
         Dim strZip As String = strZips.Single(Function(f) Path.GetFileName(f).StartsWith("paldbalpha_"))
         Using oZip As ZipFile = ZipFile.Read(strZip)

@@ -181,7 +181,8 @@ Public Class SqlEngine
                         Dim objRow(rdrSql.FieldCount - 1) As Object
                         For i As Integer = 0 To rdrSql.FieldCount - 1
                             Try
-                                objRow(i) = rdrSql.GetValue(i)
+                                ' A time of day stays text ("08:00"), as the readers expect it.
+                                objRow(i) = If(strDeclared(i).StartsWith("time") AndAlso Not rdrSql.IsDBNull(i), rdrSql.GetString(i), rdrSql.GetValue(i))
                             Catch ex As FormatException
                                 objRow(i) = rdrSql.GetString(i)
                             End Try
@@ -207,7 +208,7 @@ Public Class SqlEngine
             oColumn.Kind = ColumnKind.Int
         ElseIf strDeclared.Contains("bit") Then
             oColumn.Kind = ColumnKind.Bit
-        ElseIf strDeclared.Contains("date") OrElse strDeclared.Contains("time") Then
+        ElseIf strDeclared.Contains("date") Then
             oColumn.Kind = ColumnKind.DateTime
         ElseIf strDeclared.Contains("money") OrElse strDeclared.Contains("decimal") OrElse strDeclared.Contains("numeric") Then
             oColumn.Kind = ColumnKind.Decimal
