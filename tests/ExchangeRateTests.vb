@@ -5,7 +5,8 @@ Imports Xunit
 
 ''' <summary>
 ''' TimerROE's exchange-rate update on the SQL Server stand-in, against the currency-exchange
-''' stand-in started here with its table of rates.
+''' stand-in that tests/run-in-loopback.sh starts with stubs/CurrencyExchange/rates.txt
+''' (USD 1, ZAR 18.5, EUR 0.925, GBP 0.8).
 ''' </summary>
 Public Class ExchangeRateTests
     Private Shared ReadOnly Master As String = "Database=master;Server=" & Environment.MachineName & ";User ID=sa;Password=Secret1;Pooling=FALSE"
@@ -19,37 +20,31 @@ Public Class ExchangeRateTests
 
     <Fact>
     Public Sub Tick_RatesTheCurrenciesDueToday_LeavesTheRest_AndLogsAnUnknownCurrency()
-        Dim oRates As New Dictionary(Of String, Decimal) From {{"USD", 1D}, {"ZAR", 18.5D}, {"EUR", 0.925D}, {"GBP", 0.8D}}
-        Dim oListener As Net.HttpListener = CurrencyExchangeStandIn.CurrencyExchange.Start("http://localhost:8733/ObberenCurrencyExchangeService/", oRates)
-        Try
-            Dim strDay As String = Date.Today.DayOfWeek.ToString.Substring(0, 3)
-            Sql("master", "CREATE DATABASE paldbrates")
-            Sql("paldbrates", "CREATE TABLE tblVersion (intVersion int, bitServerRunning bit); INSERT INTO tblVersion VALUES (23, 0);" &
-                "CREATE TABLE tblCurrency (strCurrency nvarchar(3), bitHome bit, dteUpdateTime time, bitUpdate" & strDay & " bit);" &
-                "CREATE TABLE tblCurrencyExc (strCurrency nvarchar(3), dteDate datetime, decRate decimal(18,6), decMinRate decimal(18,6), decMaxRate decimal(18,6));" &
-                "INSERT INTO tblCurrency VALUES ('ZAR', 1, '00:00', 0), ('USD', 0, '00:00', 1), ('EUR', 0, '00:00', 1), ('GBP', 0, '00:00', 1), ('XXX', 0, '00:00', 1);" &
-                "INSERT INTO tblCurrencyExc VALUES ('GBP', '" & Date.Today.ToString("yyyy-MM-dd") & " 00:00:00.000', 22, 21.5, 22.5)")
-            Dim oSettings As New clSettings
-            For Each oOld As clSettingsServers In New ArrayList(oSettings)
-                oSettings.Remove(oOld.InstanceName)
-            Next
-            oSettings.Add(New clSettingsServers With {.InstanceName = "", .UserName = "sa", .Password = "Secret1"})
-            oSettings.SaveSettings()
-            Dim dteFrom As Date = Date.Now.AddSeconds(-1)
+        Dim strDay As String = Date.Today.DayOfWeek.ToString.Substring(0, 3)
+        Sql("master", "CREATE DATABASE paldbrates")
+        Sql("paldbrates", "CREATE TABLE tblVersion (intVersion int, bitServerRunning bit); INSERT INTO tblVersion VALUES (23, 0);" &
+            "CREATE TABLE tblCurrency (strCurrency nvarchar(3), bitHome bit, dteUpdateTime time, bitUpdate" & strDay & " bit);" &
+            "CREATE TABLE tblCurrencyExc (strCurrency nvarchar(3), dteDate datetime, decRate decimal(18,6), decMinRate decimal(18,6), decMaxRate decimal(18,6));" &
+            "INSERT INTO tblCurrency VALUES ('ZAR', 1, '00:00', 0), ('USD', 0, '00:00', 1), ('EUR', 0, '00:00', 1), ('GBP', 0, '00:00', 1), ('XXX', 0, '00:00', 1);" &
+            "INSERT INTO tblCurrencyExc VALUES ('GBP', '" & Date.Today.ToString("yyyy-MM-dd") & " 00:00:00.000', 22, 21.5, 22.5)")
+        Dim oSettings As New clSettings
+        For Each oOld As clSettingsServers In New ArrayList(oSettings)
+            oSettings.Remove(oOld.InstanceName)
+        Next
+        oSettings.Add(New clSettingsServers With {.InstanceName = "", .UserName = "sa", .Password = "Secret1"})
+        oSettings.SaveSettings()
+        Dim dteFrom As Date = Date.Now.AddSeconds(-1)
 
-            Dim oService As New NorreLio.QuataRo.QuataRo
-            GetType(NorreLio.QuataRo.QuataRo).GetMethod("TimerROE_Elapsed", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oService, New Object() {Nothing, Nothing})
+        Dim oService As New NorreLio.QuataRo.QuataRo
+        GetType(NorreLio.QuataRo.QuataRo).GetMethod("TimerROE_Elapsed", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oService, New Object() {Nothing, Nothing})
 
-            Assert.Equal(18.5D, CDec(Sql("paldbrates", "SELECT decRate FROM tblCurrencyExc WHERE strCurrency = 'USD'")))
-            Assert.Equal(18D, CDec(Sql("paldbrates", "SELECT decMinRate FROM tblCurrencyExc WHERE strCurrency = 'USD'")))
-            Assert.Equal(20D, CDec(Sql("paldbrates", "SELECT decRate FROM tblCurrencyExc WHERE strCurrency = 'EUR'")))
-            Assert.Equal(22D, CDec(Sql("paldbrates", "SELECT decRate FROM tblCurrencyExc WHERE strCurrency = 'GBP'")))
-            Assert.Equal(0, CInt(Sql("paldbrates", "SELECT COUNT(*) FROM tblCurrencyExc WHERE strCurrency IN ('ZAR', 'XXX')")))
-            Using oLog As New EventLog("Application")
-                Assert.Contains(oLog.Entries.Cast(Of EventLogEntry), Function(e) e.TimeWritten >= dteFrom AndAlso e.Message.StartsWith("Error Updating Currencies:") AndAlso e.Message.Contains("XXX"))
-            End Using
-        Finally
-            oListener.Close()
-        End Try
+        Assert.Equal(18.5D, CDec(Sql("paldbrates", "SELECT decRate FROM tblCurrencyExc WHERE strCurrency = 'USD'")))
+        Assert.Equal(18D, CDec(Sql("paldbrates", "SELECT decMinRate FROM tblCurrencyExc WHERE strCurrency = 'USD'")))
+        Assert.Equal(20D, CDec(Sql("paldbrates", "SELECT decRate FROM tblCurrencyExc WHERE strCurrency = 'EUR'")))
+        Assert.Equal(22D, CDec(Sql("paldbrates", "SELECT decRate FROM tblCurrencyExc WHERE strCurrency = 'GBP'")))
+        Assert.Equal(0, CInt(Sql("paldbrates", "SELECT COUNT(*) FROM tblCurrencyExc WHERE strCurrency IN ('ZAR', 'XXX')")))
+        Using oLog As New EventLog("Application")
+            Assert.Contains(oLog.Entries.Cast(Of EventLogEntry), Function(e) e.TimeWritten >= dteFrom AndAlso e.Message.StartsWith("Error Updating Currencies:") AndAlso e.Message.Contains("XXX"))
+        End Using
     End Sub
 End Class
