@@ -404,7 +404,8 @@ Public Class SqlEngine
         strText = Regex.Replace(strText, "\bWITH\s*\(\s*NOLOCK\s*\)", "", RegexOptions.IgnoreCase)
         strText = Regex.Replace(strText, "(\[[^\]]+\]|\b\w+)\s*\+=\s*", "$1 = $1 + ")
         If Regex.IsMatch(strText, "^\s*CREATE\s+TABLE\b", RegexOptions.IgnoreCase) Then
-            strText = Regex.Replace(strText, "\b(n?varchar|n?char|n?text)\b(\s*\(\s*(\d+|max)\s*\))?", "$0 COLLATE NOCASE", RegexOptions.IgnoreCase)
+            strText = Regex.Replace(strText, "\(\s*max\s*\)", "", RegexOptions.IgnoreCase)
+            strText = Regex.Replace(strText, "\b(n?varchar|n?char|n?text)\b(\s*\(\s*\d+\s*\))?", "$0 COLLATE NOCASE", RegexOptions.IgnoreCase)
             strText = Regex.Replace(strText, "\b(big)?int\s+IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)(\s+NOT\s+NULL)?(\s+PRIMARY\s+KEY)?", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
         End If
         Return RewriteTop(strText)
