@@ -120,4 +120,35 @@ Public Class ServiceSqlTests
         End Using
         Assert.True(MailsAbout("General Backup System Error") > 0)
     End Sub
+
+    <Fact>
+    Public Sub RemoteBackup_UploadsAPasswordZipPerCompanyDatabase_AndRemovesOnlyOldArchives()
+        MakeDatabases()
+        Dim strFtp As String = Environment.GetEnvironmentVariable("TEST_FTPROOT")
+        File.WriteAllText(Path.Combine(strFtp, "Old_paldbalpha_20200101000000.zip"), "old")
+        Dim strRecent As String = Path.Combine(strFtp, "Recent_paldbalpha_" & Date.Now.AddDays(-2).ToString("yyyyMMddHHmmss") & ".zip")
+        File.WriteAllText(strRecent, "recent")
+        Dim oSettings As clSettings = NewSettings(1433)
+        oSettings.RemoteBakOn = True
+        oSettings.RemoteUserName = "myspace"
+        oSettings.RemotePassword = "Remote1"
+        oSettings.SaveSettings()
+        ' The service runs in "/" as scripts/start-service starts it: its C:\BakTemp is /C:/BakTemp.
+        Environment.CurrentDirectory = "/"
+
+        Dim oService As New NorreLio.QuataRo.QuataRo
+        CallHost(oService, "OnStart", New Object() {New String() {}})
+        CallHost(oService, "OnCustomCommand", 223)
+        CallHost(oService, "OnStop")
+
+        Assert.False(File.Exists(Path.Combine(strFtp, "Old_paldbalpha_20200101000000.zip")))
+        Assert.True(File.Exists(strRecent))
+        Dim strUploaded As String = Directory.GetFiles(strFtp, "DefaultInstance_paldbbeta_*.zip").Single
+        Using oZip As ZipFile = ZipFile.Read(strUploaded)
+            oZip(0).ExtractWithPassword(Path.GetTempPath(), ExtractExistingFileAction.OverwriteSilently, "Remote1")
+        End Using
+        Assert.Single(Directory.GetFiles(strFtp, "DefaultInstance_paldbalpha_*.zip"))
+        Assert.DoesNotContain(Directory.GetFiles(strFtp), Function(f) f.Contains("otherdb"))
+        Assert.True(MailsAbout("My Space Remote Backup Completed.") > 0)
+    End Sub
 End Class

@@ -1,14 +1,15 @@
 #!/usr/bin/env bash
 # Runs the xunit tests inside the loopback namespace with the stand-ins they use
 # (scripts/start-standins: SQL Server stand-in with the login sa / Secret1 and a second instance
-# EASYROSTER, data in TEST_SQLDATA; mail into TEST_MAILDIR).
+# EASYROSTER, data in TEST_SQLDATA; the FTP account myspace / Remote1 on TEST_FTPROOT; mail into
+# TEST_MAILDIR).
 # Usage: scripts/loopback bash tests/run-in-loopback.sh WORKFOLDER RUNNER
 set -u
 WORK="$1"; RUNNER="$2"
 cd "$(dirname "$0")/.."
 mkdir -p "$WORK/eventlog" "$WORK/config"
-PIDS=$(SQLSERVER_DATA="$WORK/sql" SQLSERVER_INSTANCES="EASYROSTER=14330" MAILDIR="$WORK/mail" SQLSERVER_SA_PASSWORD=Secret1 scripts/start-standins | awk '{print $2}')
-XDG_CONFIG_HOME="$WORK/config" MONO_EVENTLOG_TYPE="local:$WORK/eventlog" MONO_IOMAP=all TEST_MAILDIR="$WORK/mail" TEST_SQLDATA="$WORK/sql" \
+PIDS=$(SQLSERVER_DATA="$WORK/sql" SQLSERVER_INSTANCES="EASYROSTER=14330" MAILDIR="$WORK/mail" FTP_ROOT="$WORK/ftp" SQLSERVER_SA_PASSWORD=Secret1 scripts/start-standins | awk '{print $2}')
+XDG_CONFIG_HOME="$WORK/config" MONO_EVENTLOG_TYPE="local:$WORK/eventlog" MONO_IOMAP=all TEST_MAILDIR="$WORK/mail" TEST_SQLDATA="$WORK/sql" TEST_FTPROOT="$WORK/ftp" \
   mono "$RUNNER" tests/bin/Debug/NorreLio.Tests.dll ${XUNIT_ARGS:-}
 STATUS=$?
 kill $PIDS 2>/dev/null

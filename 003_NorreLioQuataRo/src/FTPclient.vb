@@ -83,22 +83,24 @@ Namespace Utilities.FTP
         End Function
 
         ''' <summary>
-        ''' True when the server reports a size for the file; a missing file answers 550.
+        ''' Looks the file up in its folder's listing, which every server gives in any transfer
+        ''' mode (SIZE may be refused in ASCII mode).
         ''' </summary>
         Public Function FtpFileExists(ByVal filename As String) As Boolean
-            Try
-                GetFileSize(filename)
-                Return True
-            Catch ex As WebException
-                If TypeOf ex.Response Is FtpWebResponse AndAlso CType(ex.Response, FtpWebResponse).StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then Return False
-                Throw
-            End Try
+            Return FindFile(filename) IsNot Nothing
         End Function
 
         Public Function GetFileSize(ByVal filename As String) As Long
-            Using wrResponse As WebResponse = GetResponse(filename, WebRequestMethods.Ftp.GetFileSize)
-                Return wrResponse.ContentLength
-            End Using
+            Dim oFile As FTPfileInfo = FindFile(filename)
+            If oFile Is Nothing Then Throw New FileNotFoundException("No such file on the FTP server: " & filename)
+            Return oFile.Size
+        End Function
+
+        Private Function FindFile(ByVal filename As String) As FTPfileInfo
+            Dim strPath As String = If(filename, "")
+            Dim intSlash As Integer = strPath.LastIndexOf("/"c)
+            Dim strFolder As String = If(intSlash > 0, strPath.Substring(0, intSlash), "/")
+            Return ListDirectoryDetail(strFolder).GetFiles("").FirstOrDefault(Function(f) f.Filename = strPath.Substring(intSlash + 1))
         End Function
 
         Private Function GetRequest(ByVal path As String, ByVal method As String) As FtpWebRequest

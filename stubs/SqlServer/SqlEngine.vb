@@ -266,9 +266,9 @@ Public Class SqlEngine
         Dim strSource As String = DatabaseFile(strDatabase)
         If strSource Is Nothing Then Return SqlResult.Failure(911, "Database '" & strDatabase & "' does not exist. Make sure that the name is entered correctly.")
         Dim strFile As String = NativePath(strTarget)
-        If Not Directory.Exists(Path.GetDirectoryName(strFile)) Then
-            Return SqlResult.Failure(3201, "Cannot open backup device '" & strTarget & "'. Operating system error 3(The system cannot find the path specified.).")
-        End If
+        ' Mono's CreateDirectory does not map a drive path as its file streams do, so the folder
+        ' the client made may stand elsewhere: the backup makes its own.
+        Directory.CreateDirectory(Path.GetDirectoryName(strFile))
         Dim dteStart As Date = Now
         If File.Exists(strFile) Then File.Delete(strFile)
         Using cnSource As SqliteConnection = OpenFile(strSource)
@@ -501,10 +501,11 @@ Public Class SqlEngine
     End Function
 
     ''' <summary>
-    ''' Windows paths from the clients: backslashes become slashes and a drive letter is dropped.
+    ''' Windows paths from the clients as Mono resolves them for a program started in "/":
+    ''' backslashes become slashes and a drive "C:" is a folder of the root ("C:\Bak\x" is "/C:/Bak/x").
     ''' </summary>
     Private Shared Function NativePath(ByVal strPath As String) As String
-        Return Regex.Replace(strPath.Replace("\"c, "/"c), "^[A-Za-z]:", "")
+        Return Regex.Replace(strPath.Replace("\"c, "/"c), "^([A-Za-z]):", "/$1:")
     End Function
 
     Private Shared Function ToSqlite(ByVal objValue As Object) As Object
