@@ -9,8 +9,9 @@ WORK="$1"; RUNNER="$2"
 cd "$(dirname "$0")/.."
 mkdir -p "$WORK/eventlog" "$WORK/config"
 PIDS=$(SQLSERVER_DATA="$WORK/sql" SQLSERVER_INSTANCES="EASYROSTER=14330" MAILDIR="$WORK/mail" FTP_ROOT="$WORK/ftp" SQLSERVER_SA_PASSWORD=Secret1 scripts/start-standins | awk '{print $2}')
+# No shadow copies: with them Mono sometimes reads the WCF client section of no config file.
 XDG_CONFIG_HOME="$WORK/config" MONO_EVENTLOG_TYPE="local:$WORK/eventlog" MONO_IOMAP=all TEST_MAILDIR="$WORK/mail" TEST_SQLDATA="$WORK/sql" TEST_FTPROOT="$WORK/ftp" \
-  mono "$RUNNER" tests/bin/Debug/NorreLio.Tests.dll ${XUNIT_ARGS:-}
+  mono "$RUNNER" tests/bin/Debug/NorreLio.Tests.dll -noshadow ${XUNIT_ARGS:-}
 STATUS=$?
 kill $PIDS 2>/dev/null
 exit $STATUS
