@@ -90,6 +90,10 @@ Public Class SqlEngine
 
     Public Function Execute(ByVal oState As SessionState, ByVal strSql As String, ByVal dicParams As Dictionary(Of String, Object)) As List(Of SqlResult)
         Dim lstResults As New List(Of SqlResult)
+        If Regex.IsMatch(strSql, "^\s*CREATE\s+(PROC|PROCEDURE|FUNCTION|TYPE)\b", Opts) Then
+            lstResults.Add(DefineObject(oState, strSql.Trim))
+            Return lstResults
+        End If
         For Each strStatement As String In SplitStatements(strSql)
             Dim oResult As SqlResult = ExecuteStatement(oState, strStatement, dicParams)
             If oResult Is Nothing Then Continue For
@@ -109,7 +113,7 @@ Public Class SqlEngine
                 oResult = New SqlResult With {.Columns = Columns("name", "fileid", "filename", "filegroup", "size", "maxsize", "growth", "usage")}
                 oResult.Rows.Add(New Object() {oState.Database, 1, DatabaseFile(oState.Database), "PRIMARY", "0 KB", "Unlimited", "0 KB", "data only"})
             Case Else
-                oResult = SqlResult.Failure(2812, "Could not find stored procedure '" & strProcedure & "'.")
+                Return RunProcedure(oState, strProcedure, lstValues)
         End Select
         Return New List(Of SqlResult) From {oResult}
     End Function
@@ -131,6 +135,9 @@ Public Class SqlEngine
         mMatch = Regex.Match(strText, "^BACKUP\s+DATABASE\s+" & NameOrParam & "\s+TO\s+DISK\s*=\s*" & NameOrParam & "(\s+WITH\s+(.*))?$", Opts)
         If mMatch.Success Then Return BackupDatabase(oState, Value(mMatch.Groups(1).Value, dicParams), Value(mMatch.Groups(2).Value, dicParams), Value(Regex.Match(mMatch.Groups(4).Value, "DESCRIPTION\s*=\s*" & NameOrParam, Opts).Groups(1).Value, dicParams))
 
+        mMatch = Regex.Match(strText, "^RESTORE\s+(HEADERONLY|FILELISTONLY)\s+FROM\s+DISK\s*=\s*" & NameOrParam & "$", Opts)
+        If mMatch.Success Then Return RestoreList(mMatch.Groups(1).Value.ToUpperInvariant, Value(mMatch.Groups(2).Value, dicParams))
+
         mMatch = Regex.Match(strText, "^RESTORE\s+DATABASE\s+" & NameOrParam & "\s+FROM\s+DISK\s*=\s*" & NameOrParam & "(\s+WITH\s+(.*))?$", Opts)
         If mMatch.Success Then
             Dim strWith As String = mMatch.Groups(4).Value
@@ -150,7 +157,7 @@ Public Class SqlEngine
         If Regex.IsMatch(strText, "^(BACKUP|RESTORE|CREATE\s+DATABASE|ALTER\s+DATABASE|DROP\s+DATABASE|ALTER\s+LOGIN)\b", Opts) Then
             Return SqlResult.Failure(102, "Incorrect syntax near '" & strText.Split(" "c)(0) & "'.", 15)
         End If
-        Return RunSqlite(oState, Rewrite(strText), dicParams)
+        Return RunSqlite(oState, Rewrite(ExpandFunctions(oState, strText)), dicParams)
     End Function
 
     ''' <summary>
@@ -260,6 +267,155 @@ Public Class SqlEngine
 
 #End Region
 
+#Region " Procedures, functions and table types "
+
+    ''' <summary>
+    ''' CREATE PROCEDURE / FUNCTION / TYPE: the definition is kept in the database's __objects table.
+    ''' Forms: a procedure "name @a type, @t tabletype READONLY AS statements"; a table function
+    ''' "name (@a type) RETURNS TABLE AS RETURN (select)"; a scalar function "name (@a type)
+    ''' RETURNS type AS BEGIN RETURN (expression) END"; a table type "name AS TABLE (columns)".
+    ''' </summary>
+    Private Function DefineObject(ByVal oState As SessionState, ByVal strText As String) As SqlResult
+        Const ObjectName As String = "(?:\[?dbo\]?\.)?\[?(\w+)\]?"
+        Dim mMatch As Match = Regex.Match(strText, "^CREATE\s+PROC(?:EDURE)?\s+" & ObjectName & "\s*(.*?)\bAS\b(.*)$", Opts)
+        Dim strKind As String, strParams As String, strBody As String
+        If mMatch.Success Then
+            strKind = "PROC" : strParams = mMatch.Groups(2).Value.Trim : strBody = mMatch.Groups(3).Value
+            If strParams.StartsWith("(") AndAlso strParams.EndsWith(")") Then strParams = strParams.Substring(1, strParams.Length - 2)
+        Else
+            mMatch = Regex.Match(strText, "^CREATE\s+FUNCTION\s+" & ObjectName & "\s*\((.*?)\)\s*RETURNS\s+(\w+).*?\bAS\s+(?:BEGIN\s+)?RETURN\s*\((.*)\)\s*(?:END)?\s*;?\s*$", Opts)
+            If mMatch.Success Then
+                strKind = If(mMatch.Groups(3).Value.ToUpperInvariant = "TABLE", "TVF", "SCALAR")
+                strParams = mMatch.Groups(2).Value : strBody = mMatch.Groups(4).Value
+            Else
+                mMatch = Regex.Match(strText, "^CREATE\s+TYPE\s+" & ObjectName & "\s+AS\s+TABLE\s*\((.*)\)\s*;?\s*$", Opts)
+                If Not mMatch.Success Then Return SqlResult.Failure(156, "Incorrect syntax near the keyword 'CREATE'.", 15)
+                strKind = "TYPE" : strParams = mMatch.Groups(2).Value : strBody = ""
+            End If
+        End If
+        Dim cnDatabase As SqliteConnection = CType(oState.Connection, SqliteConnection)
+        Execute(cnDatabase, "CREATE TABLE IF NOT EXISTS __objects (name nvarchar(128) COLLATE NOCASE PRIMARY KEY, kind nvarchar(10), params nvarchar(4000), body nvarchar(4000))")
+        Using cmdDefine As New SqliteCommand("INSERT OR REPLACE INTO __objects VALUES (@n, @k, @p, @b)", cnDatabase)
+            cmdDefine.Parameters.Add(New SqliteParameter("@n", mMatch.Groups(1).Value))
+            cmdDefine.Parameters.Add(New SqliteParameter("@k", strKind))
+            cmdDefine.Parameters.Add(New SqliteParameter("@p", strParams))
+            cmdDefine.Parameters.Add(New SqliteParameter("@b", strBody))
+            cmdDefine.ExecuteNonQuery()
+        End Using
+        Return New SqlResult
+    End Function
+
+    Private Shared Function LookUpObject(ByVal cnDatabase As SqliteConnection, ByVal strName As String, ByVal strKinds As String) As String()
+        Using cmdLook As New SqliteCommand("SELECT kind, params, body FROM __objects WHERE name = @n AND @k LIKE '%' || kind || '%'", cnDatabase)
+            cmdLook.Parameters.Add(New SqliteParameter("@n", strName))
+            cmdLook.Parameters.Add(New SqliteParameter("@k", strKinds))
+            Try
+                Using rdrLook As SqliteDataReader = cmdLook.ExecuteReader()
+                    If rdrLook.Read() Then Return New String() {rdrLook.GetString(0), rdrLook.GetString(1), rdrLook.GetString(2)}
+                End Using
+            Catch ex As SqliteException
+            End Try
+        End Using
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Runs a kept procedure: scalar arguments bind as parameters; a table-valued one is loaded into a
+    ''' temporary table with its table type's columns, which the body reads in its place.
+    ''' </summary>
+    Private Function RunProcedure(ByVal oState As SessionState, ByVal strName As String, ByVal lstValues As List(Of KeyValuePair(Of String, Object))) As List(Of SqlResult)
+        Dim cnDatabase As SqliteConnection = CType(oState.Connection, SqliteConnection)
+        Dim strDefinition() As String = LookUpObject(cnDatabase, strName, "PROC")
+        If strDefinition Is Nothing Then Return New List(Of SqlResult) From {SqlResult.Failure(2812, "Could not find stored procedure '" & strName & "'.")}
+        Dim strBody As String = strDefinition(2)
+        Dim dicParams As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For Each strParam As String In SplitTopLevel(strDefinition(1))
+            Dim strParts() As String = strParam.Trim.Split(New Char() {" "c, vbTab(0), vbCr(0), vbLf(0)}, StringSplitOptions.RemoveEmptyEntries)
+            If strParts.Length < 2 Then Continue For
+            Dim objValue As Object = lstValues.Where(Function(v) String.Equals(v.Key, strParts(0), StringComparison.OrdinalIgnoreCase)).Select(Function(v) v.Value).FirstOrDefault
+            If TypeOf objValue Is TdsValues.TableValue Then
+                Dim strType() As String = LookUpObject(cnDatabase, Regex.Replace(strParts(1), "^(\[?dbo\]?\.)|\[|\]", ""), "TYPE")
+                If strType Is Nothing Then Return New List(Of SqlResult) From {SqlResult.Failure(2715, "Column, parameter, or variable " & strParts(0) & ": Cannot find data type " & strParts(1) & ".")}
+                Dim strTable As String = "tvp_" & strParts(0).TrimStart("@"c)
+                Execute(cnDatabase, "DROP TABLE IF EXISTS temp." & strTable & "; CREATE TEMP TABLE " & strTable & " (" & strType(1) & ")")
+                Dim intColumns As Integer = SplitTopLevel(strType(1)).Count
+                For Each objRow() As Object In CType(objValue, TdsValues.TableValue).Rows
+                    Using cmdRow As New SqliteCommand("INSERT INTO temp." & strTable & " VALUES (" & String.Join(", ", Enumerable.Range(0, intColumns).Select(Function(i) "@c" & i)) & ")", cnDatabase)
+                        For i As Integer = 0 To intColumns - 1
+                            cmdRow.Parameters.Add(New SqliteParameter("@c" & i, ToSqlite(If(i < objRow.Length, objRow(i), DBNull.Value))))
+                        Next
+                        cmdRow.ExecuteNonQuery()
+                    End Using
+                Next
+                strBody = Regex.Replace(strBody, Regex.Escape(strParts(0)) & "\b", "temp." & strTable, RegexOptions.IgnoreCase)
+            Else
+                dicParams(strParts(0)) = If(objValue, DBNull.Value)
+            End If
+        Next
+        Return Execute(oState, strBody, dicParams)
+    End Function
+
+    ''' <summary>
+    ''' Puts each call of a kept function in place: a table function becomes its SELECT as a derived
+    ''' table, a scalar function its expression, with the arguments standing for the parameters.
+    ''' </summary>
+    Private Function ExpandFunctions(ByVal oState As SessionState, ByVal strSql As String) As String
+        Dim cnDatabase As SqliteConnection = CType(oState.Connection, SqliteConnection)
+        Dim strText As String = strSql
+        Dim lstNames As New List(Of String)
+        Try
+            Using cmdNames As New SqliteCommand("SELECT name FROM __objects WHERE kind IN ('TVF', 'SCALAR')", cnDatabase), rdrNames As SqliteDataReader = cmdNames.ExecuteReader()
+                Do While rdrNames.Read() : lstNames.Add(rdrNames.GetString(0)) : Loop
+            End Using
+        Catch ex As SqliteException
+        End Try
+        If Not lstNames.Any(Function(n) strText.IndexOf(n, StringComparison.OrdinalIgnoreCase) >= 0) Then Return strText
+        For intRound As Integer = 1 To 10
+            Dim blnChanged As Boolean = False
+            For Each mCall As Match In Regex.Matches(strText, "(?:\[?dbo\]?\.)?\[?(\w+)\]?\s*\(", RegexOptions.IgnoreCase)
+                Dim strDefinition() As String = LookUpObject(cnDatabase, mCall.Groups(1).Value, "TVF SCALAR")
+                If strDefinition Is Nothing Then Continue For
+                Dim intDepth As Integer = 1
+                Dim intEnd As Integer = mCall.Index + mCall.Length
+                Do While intEnd < strText.Length AndAlso intDepth > 0
+                    If strText(intEnd) = "("c Then intDepth += 1 Else If strText(intEnd) = ")"c Then intDepth -= 1
+                    intEnd += 1
+                Loop
+                Dim lstArgs As List(Of String) = SplitTopLevel(strText.Substring(mCall.Index + mCall.Length, intEnd - 1 - mCall.Index - mCall.Length))
+                Dim strBody As String = strDefinition(2)
+                Dim lstParams As List(Of String) = SplitTopLevel(strDefinition(1))
+                For i As Integer = 0 To lstParams.Count - 1
+                    Dim strParam As String = lstParams(i).Trim.Split(" "c)(0)
+                    If strParam.Length > 0 Then strBody = Regex.Replace(strBody, Regex.Escape(strParam) & "\b", "(" & If(i < lstArgs.Count, lstArgs(i), "NULL").Replace("$", "$$") & ")", RegexOptions.IgnoreCase)
+                Next
+                strText = strText.Substring(0, mCall.Index) & "(" & strBody & ")" & strText.Substring(intEnd)
+                blnChanged = True
+                Exit For
+            Next
+            If Not blnChanged Then Exit For
+        Next
+        Return strText
+    End Function
+
+    Private Shared Function SplitTopLevel(ByVal strList As String) As List(Of String)
+        Dim lstParts As New List(Of String)
+        Dim intDepth As Integer = 0
+        Dim sbPart As New StringBuilder
+        For Each chText As Char In strList
+            If chText = "("c Then intDepth += 1
+            If chText = ")"c Then intDepth -= 1
+            If chText = ","c AndAlso intDepth = 0 Then
+                lstParts.Add(sbPart.ToString.Trim) : sbPart.Clear()
+            Else
+                sbPart.Append(chText)
+            End If
+        Next
+        If sbPart.ToString.Trim.Length > 0 Then lstParts.Add(sbPart.ToString.Trim)
+        Return lstParts
+    End Function
+
+#End Region
+
 #Region " Server statements "
 
     Private Function BackupDatabase(ByVal oState As SessionState, ByVal strDatabase As String, ByVal strTarget As String, ByVal strDescription As String) As SqlResult
@@ -284,12 +440,42 @@ Public Class SqlEngine
                 cmdHeader.Parameters.Add(New SqliteParameter("@machine", Environment.MachineName))
                 cmdHeader.Parameters.Add(New SqliteParameter("@start", dteStart.ToString("yyyy-MM-dd HH:mm:ss.fff")))
                 cmdHeader.Parameters.Add(New SqliteParameter("@finish", Now.ToString("yyyy-MM-dd HH:mm:ss.fff")))
-                cmdHeader.Parameters.Add(New SqliteParameter("@created", CStr(Scalar(OpenMaster, "SELECT crdate FROM sysdatabases WHERE name = @n", strDatabase, True))))
+                cmdHeader.Parameters.Add(New SqliteParameter("@created", ToSqlite(Scalar(OpenMaster, "SELECT crdate FROM sysdatabases WHERE name = @n", strDatabase, True))))
                 cmdHeader.ExecuteNonQuery()
             End Using
         End Using
         Dim oResult As New SqlResult
         oResult.Infos.Add("BACKUP DATABASE successfully processed " & (New FileInfo(strFile).Length \ 8192) & " pages.")
+        Return oResult
+    End Function
+
+    ''' <summary>
+    ''' RESTORE HEADERONLY (SQL Server's columns in its order, from the header BACKUP wrote) and
+    ''' RESTORE FILELISTONLY (the data and log files of the backed-up database).
+    ''' </summary>
+    Private Function RestoreList(ByVal strList As String, ByVal strSource As String) As SqlResult
+        Dim strBackup As String = NativePath(strSource)
+        If Not File.Exists(strBackup) Then Return SqlResult.Failure(3201, "Cannot open backup device '" & strSource & "'. Operating system error 2(The system cannot find the file specified.).")
+        Dim objHeader(8) As Object
+        Try
+            Using cnBackup As SqliteConnection = OpenFile(strBackup), cmdHeader As New SqliteCommand("SELECT DatabaseName, Description, UserName, ServerName, MachineName, BackupStartDate, BackupFinishDate, DatabaseCreationDate, CompatibilityLevel FROM __backup_header", cnBackup)
+                Using rdrHeader As SqliteDataReader = cmdHeader.ExecuteReader()
+                    If Not rdrHeader.Read() Then Throw New InvalidDataException()
+                    rdrHeader.GetValues(objHeader)
+                End Using
+            End Using
+        Catch ex As Exception
+            Return SqlResult.Failure(3241, "The media family on device '" & strSource & "' is incorrectly formed. SQL Server cannot process this media family.")
+        End Try
+        Dim oResult As New SqlResult
+        If strList = "FILELISTONLY" Then
+            oResult.Columns = Columns("LogicalName", "PhysicalName", "Type", "FileGroupName")
+            oResult.Rows.Add(New Object() {objHeader(0), Path.Combine(m_Folder, objHeader(0) & ".mdf"), "D", "PRIMARY"})
+            oResult.Rows.Add(New Object() {objHeader(0) & "_log", Path.Combine(m_Folder, objHeader(0) & "_log.ldf"), "L", Nothing})
+        Else
+            oResult.Columns = Columns("BackupName", "BackupDescription", "BackupType", "ExpirationDate", "Compressed", "Position", "DeviceType", "UserName", "ServerName", "DatabaseName", "DatabaseVersion", "DatabaseCreationDate", "BackupSize", "FirstLSN", "LastLSN", "CheckpointLSN", "DatabaseBackupLSN", "BackupStartDate", "BackupFinishDate", "SortOrder", "CodePage", "UnicodeLocaleId", "UnicodeComparisonStyle", "CompatibilityLevel", "SoftwareVendorId", "SoftwareVersionMajor", "SoftwareVersionMinor", "SoftwareVersionBuild", "MachineName")
+            oResult.Rows.Add(New Object() {"", objHeader(1), "1", Nothing, "0", "1", "2", objHeader(2), objHeader(3), objHeader(0), "904", objHeader(7), CStr(New FileInfo(strBackup).Length), "", "", "", "", objHeader(5), objHeader(6), "52", "0", "1033", "196609", CStr(objHeader(8)), "4608", "15", "0", "2000", objHeader(4)})
+        End If
         Return oResult
     End Function
 

@@ -53,17 +53,66 @@ Public Module TdsValues
     Private ReadOnly Epoch1900 As New Date(1900, 1, 1)
 
     ''' <summary>
+    ''' TYPE_INFO of a parameter or a table-valued parameter's column.
+    ''' </summary>
+    Public Class TypeInfo
+        Public Type As Integer
+        Public MaxLength As Integer
+        Public Scale As Integer
+    End Class
+
+    ''' <summary>
+    ''' A table-valued parameter: its type's name and its rows.
+    ''' </summary>
+    Public Class TableValue
+        Public TypeName As String
+        Public Rows As New List(Of Object())
+    End Class
+
+    ''' <summary>
     ''' Reads TYPE_INFO and the value of one RPC parameter; NULL comes back as DBNull.
     ''' </summary>
     Public Function ReadParameter(ByVal oReader As BinaryReader) As Object
-        Dim intType As Integer = oReader.ReadByte()
-        Select Case intType
+        Dim oType As TypeInfo = ReadTypeInfo(oReader)
+        If oType.Type = &HF3 Then Return ReadTable(oReader)
+        Return ReadValue(oReader, oType)
+    End Function
+
+    Public Function ReadTypeInfo(ByVal oReader As BinaryReader) As TypeInfo
+        Dim oType As New TypeInfo With {.Type = oReader.ReadByte()}
+        Select Case oType.Type
             Case &H26, &H68, &H6D, &H6E, &H6F, &H24
+                oType.MaxLength = oReader.ReadByte()
+            Case &H6A, &H6C
+                oType.MaxLength = oReader.ReadByte()
                 oReader.ReadByte()
+                oType.Scale = oReader.ReadByte()
+            Case &HE7, &HA7, &HEF, &HAF
+                oType.MaxLength = oReader.ReadUInt16()
+                oReader.ReadBytes(5)
+            Case &HA5, &HAD
+                oType.MaxLength = oReader.ReadUInt16()
+            Case &HF1
+                If oReader.ReadByte() <> 0 Then Throw New NotSupportedException("typed xml parameter")
+                oType.MaxLength = &HFFFF
+            Case &HF3
+                oReader.ReadBytes(oReader.ReadByte() * 2)
+                oReader.ReadBytes(oReader.ReadByte() * 2)
+                oReader.ReadBytes(oReader.ReadByte() * 2)
+            Case &H28, &H30, &H32, &H34, &H38, &H7F
+            Case Else
+                Throw New NotSupportedException("parameter type 0x" & oType.Type.ToString("X2"))
+        End Select
+        Return oType
+    End Function
+
+    Public Function ReadValue(ByVal oReader As BinaryReader, ByVal oType As TypeInfo) As Object
+        Select Case oType.Type
+            Case &H26, &H68, &H6D, &H6E, &H6F, &H24
                 Dim intLength As Integer = oReader.ReadByte()
                 If intLength = 0 Then Return DBNull.Value
                 Dim bytValue() As Byte = oReader.ReadBytes(intLength)
-                Select Case intType
+                Select Case oType.Type
                     Case &H26
                         Select Case intLength
                             Case 1 : Return CInt(bytValue(0))
@@ -82,16 +131,13 @@ Public Module TdsValues
                     Case Else : Return New Guid(bytValue)
                 End Select
             Case &H6A, &H6C
-                oReader.ReadByte()
-                oReader.ReadByte()
-                Dim intScale As Integer = oReader.ReadByte()
                 Dim intLength As Integer = oReader.ReadByte()
                 If intLength = 0 Then Return DBNull.Value
                 Dim intSign As Integer = oReader.ReadByte()
                 Dim bytValue() As Byte = oReader.ReadBytes(intLength - 1)
                 Dim bytFull(16) As Byte
                 Array.Copy(bytValue, bytFull, bytValue.Length)
-                Dim decValue As Decimal = CDec(New System.Numerics.BigInteger(bytFull).ToString) / CDec(Math.Pow(10, intScale))
+                Dim decValue As Decimal = CDec(New System.Numerics.BigInteger(bytFull).ToString) / CDec(Math.Pow(10, oType.Scale))
                 Return If(intSign = 0, -decValue, decValue)
             Case &H28
                 Dim intLength As Integer = oReader.ReadByte()
@@ -99,29 +145,54 @@ Public Module TdsValues
                 Dim bytValue() As Byte = oReader.ReadBytes(3)
                 Return New Date(1, 1, 1).AddDays(bytValue(0) Or (CInt(bytValue(1)) << 8) Or (CInt(bytValue(2)) << 16))
             Case &HE7, &HA7, &HEF, &HAF
-                Dim intMax As Integer = oReader.ReadUInt16()
-                oReader.ReadBytes(5)
-                Dim bytValue() As Byte = ReadVariable(oReader, intMax)
+                Dim bytValue() As Byte = ReadVariable(oReader, oType.MaxLength)
                 If bytValue Is Nothing Then Return DBNull.Value
-                Return If(intType = &HE7 OrElse intType = &HEF, Encoding.Unicode.GetString(bytValue), Encoding.GetEncoding(1252).GetString(bytValue))
+                Return If(oType.Type = &HE7 OrElse oType.Type = &HEF, Encoding.Unicode.GetString(bytValue), Encoding.GetEncoding(1252).GetString(bytValue))
             Case &HA5, &HAD
-                Dim intMax As Integer = oReader.ReadUInt16()
-                Dim bytValue() As Byte = ReadVariable(oReader, intMax)
+                Dim bytValue() As Byte = ReadVariable(oReader, oType.MaxLength)
                 If bytValue Is Nothing Then Return DBNull.Value
                 Return bytValue
             Case &HF1
-                If oReader.ReadByte() <> 0 Then Throw New NotSupportedException("typed xml parameter")
                 Dim bytValue() As Byte = ReadVariable(oReader, &HFFFF)
                 If bytValue Is Nothing Then Return DBNull.Value
                 Return Encoding.Unicode.GetString(bytValue).TrimStart(ChrW(&HFEFF))
-            Case &H30, &H32
-                Return CInt(oReader.ReadByte())
+            Case &H30, &H32 : Return CInt(oReader.ReadByte())
             Case &H34 : Return CInt(oReader.ReadInt16())
             Case &H38 : Return oReader.ReadInt32()
-            Case &H7F : Return oReader.ReadInt64()
-            Case Else
-                Throw New NotSupportedException("parameter type 0x" & intType.ToString("X2"))
+            Case Else : Return oReader.ReadInt64()
         End Select
+    End Function
+
+    ''' <summary>
+    ''' A table-valued parameter after its type name: column metadata, optional ordering tokens,
+    ''' then the rows (each behind 0x01) up to 0x00.
+    ''' </summary>
+    Private Function ReadTable(ByVal oReader As BinaryReader) As TableValue
+        Dim oTable As New TableValue
+        Dim lstTypes As New List(Of TypeInfo)
+        Dim intColumns As Integer = oReader.ReadUInt16()
+        If intColumns <> &HFFFF Then
+            For i As Integer = 1 To intColumns
+                oReader.ReadUInt32()
+                oReader.ReadUInt16()
+                lstTypes.Add(ReadTypeInfo(oReader))
+                oReader.ReadBytes(oReader.ReadByte() * 2)
+            Next
+        End If
+        Do
+            Dim intToken As Integer = oReader.ReadByte()
+            If intToken = &H10 Then
+                oReader.ReadBytes(oReader.ReadUInt16() * 3)
+            ElseIf intToken = &H11 Then
+                oReader.ReadBytes(oReader.ReadUInt16() * 2)
+            Else
+                Exit Do
+            End If
+        Loop
+        Do While oReader.ReadByte() = &H1
+            oTable.Rows.Add(lstTypes.Select(Function(t) ReadValue(oReader, t)).ToArray)
+        Loop
+        Return oTable
     End Function
 
     ''' <summary>
