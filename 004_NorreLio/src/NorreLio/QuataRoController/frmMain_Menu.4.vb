@@ -112,7 +112,7 @@ Partial Public Class frmMain_Menu
 
     End Sub
 
-    Private Sub PictureBox6_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub PictureBox6_DoubleClick(sender As Object, e As EventArgs) Handles PictureBox6.DoubleClick
         ' Runs only while Ctrl and Alt are both held.
         If My.Computer.Keyboard.AltKeyDown And My.Computer.Keyboard.CtrlKeyDown Then
             Dim bSettings As clSettings = New clSettings

@@ -9,8 +9,6 @@ Namespace NorreLio.QuataRoController
 Partial Public Class frmMain_Menu
     Inherits Form
 
-    Private Const Ownership2017 As String = "OWNERSHIP_KEY_PLACEHOLDER"
-
 
 #Region " Premium : PRODUCTION CONTROL FUNCTIONS "
 

@@ -1,7 +1,7 @@
 Imports NorreLio.QuataRo.Common
 Imports System.Net
 Imports System.IO
-Imports NorreLio.QuataRoController.Utilities
+Imports Utilities
 
 Namespace NorreLio.QuataRoController
 ''' <summary>

@@ -9,7 +9,7 @@ Partial Public Class frmSettings
 
 #Region "Form Load"
 
-    Private Sub frmSettings_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmSettings_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         LoadTheForm()
 
@@ -194,7 +194,7 @@ Partial Public Class frmSettings
 
             End Try
             nudPromtekSyncInterval.Value = oReg.PromtekTimeDelay
-            nudPromtekSyncInterval.Value = oReg.PromtekTimeDelay
+            nudPromtekSyncTimeOut.Value = oReg.PromtekTimeOut
             txtPromtekEmailTo.Text = oReg.PromtekEmailTo
             txtPromtekEmailFrom.Text = oReg.PromtekEmailFrom
             txtPromtekEmailServer.Text = oReg.PromtekSMTPServer

@@ -431,6 +431,26 @@ Partial Public Class frmSettings
         End Try
     End Sub
 
+    Private Sub cmdPromtekEmailTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPromtekEmailTest.Click
+        Try
+            Dim mail As New MailMessage
+            mail.From = New MailAddress(txtPromtekEmailFrom.Text, txtPromtekEmailFrom.Text)
+            mail.To.Add(txtPromtekEmailTo.Text)
+            mail.IsBodyHtml = False
+            mail.Subject = "QuataRo Test Message"
+            mail.Body = "This message was sent from QuataRo to test email settings."
+            mail.Priority = MailPriority.Normal
+            Dim smtp As New SmtpClient(txtPromtekEmailServer.Text)
+            If chkPromtekMailAuthenticate.Checked = True Then
+                smtp.Credentials = New System.Net.NetworkCredential(txtPromtekEmailUserId.Text, txtPromtekEmailPassword.Text)
+            End If
+            smtp.Send(mail)
+            MessageBox.Show("Mail Sent Successful!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("Failure: " & ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
     Private Sub chkZipFiles_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkZipFiles.CheckedChanged
         If chkZipFiles.Checked = True Then
             optLclNoSecurity.Enabled = True

@@ -87,10 +87,12 @@ Partial Public Class frmSettings
 
                                         End Using
                                         newRelatedCmp.strPriceList = ""
+                                        newRelatedCmp.intCmpAliasID = lstRelatedCompany.Count
                                         lstRelatedCompany.Add(newRelatedCmp)
                                         ' Columns: 1 instance, 2 name without prefix, 5 editable
                                         ' location alias, 6 original location used for matching
-                                        ' below, 12 available price lists, 14 include flag.
+                                        ' below, 12 available price lists, 14 include flag, 15
+                                        ' the alias ID that ties the row to its list entry.
                                         Dim r As Row = flxTarget.Rows.Add()
                                         r(1) = Me.lbInstances.SelectedItems(i)
                                         r(2) = databaseName.Replace(PL_DatabasePrefix, "")
@@ -99,6 +101,7 @@ Partial Public Class frmSettings
                                         r(11) = ""
                                         r(12) = pLists
                                         r(14) = True
+                                        r(TargetCols.intCmpAliasID) = newRelatedCmp.intCmpAliasID
                                     End While
                                     oRead.Close()
 

@@ -2,10 +2,6 @@ Namespace NorreLio.QuataRoController
 Partial Public Class frmSettings
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents txtIxneliaEmailPassword As System.Windows.Forms.TextBox
-    Friend WithEvents txtIxneliaEmailUserId As System.Windows.Forms.TextBox
-    Friend WithEvents chkIxneliaMailAuthenticate As System.Windows.Forms.CheckBox
-
 #Region "Enums"
     ''' <summary>
     ''' Each value is used as a grid column index, so the order must match the columns of
@@ -40,6 +36,7 @@ Partial Public Class frmSettings
         PricelistCombo
         TargetPriceList
         IsEditable
+        intCmpAliasID
     End Enum
 #End Region
     ''' <summary>
@@ -86,11 +83,11 @@ Partial Public Class frmSettings
         GroupBox4.Enabled = chkRelatedCmpSync.Checked
     End Sub
 
-    Private Sub chkIxneliaMailAuthenticate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkIxneliaMailAuthenticate.CheckedChanged
+    Private Sub chkPromtekMailAuthenticate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkPromtekMailAuthenticate.CheckedChanged
         ' Disabling the text boxes does not clear them, so any typed user id and password are
         ' kept.
-        txtIxneliaEmailUserId.Enabled = chkIxneliaMailAuthenticate.Checked
-        txtIxneliaEmailPassword.Enabled = chkIxneliaMailAuthenticate.Checked
+        txtPromtekEmailUserId.Enabled = chkPromtekMailAuthenticate.Checked
+        txtPromtekEmailPassword.Enabled = chkPromtekMailAuthenticate.Checked
     End Sub
     Private Sub chkVectaSync_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkVectaSync.CheckedChanged
         gbxVectaCompanySetup.Enabled = chkVectaSync.Checked
@@ -195,6 +192,7 @@ Public Class RelatedCompanies
     Property m_strVendCode As String
     Property m_strTargetPriceList As String
     Property m_strTargetDatabase As String
+    Property m_intCmpAliasID As Integer
 
     Friend Property strInstanceName As String
         Get
@@ -298,6 +296,14 @@ Public Class RelatedCompanies
         End Get
         Set(value As String)
             m_strTargetDatabase = value
+        End Set
+    End Property
+    Friend Property intCmpAliasID As Integer
+        Get
+            Return m_intCmpAliasID
+        End Get
+        Set(value As Integer)
+            m_intCmpAliasID = value
         End Set
     End Property
 

@@ -54,6 +54,7 @@ Public Class clDBOpts
         Individual = 1
         Enterprise = 3
         Server = 4
+        Premium
     End Enum
 
     Public DBConnectSTR As String = ""

@@ -1,4 +1,4 @@
-Namespace Ralrario.QuataRo.Controller
+Namespace NorreLio.QuataRoController
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmServerPwd
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-Namespace Ralrario.QuataRo.Controller
+Namespace NorreLio.QuataRoController
 Public Class frmServerPwd
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
