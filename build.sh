@@ -9,7 +9,8 @@ RUNNER="$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/
 APPDATA_DIR="$(mktemp -d)"
 set +e
 mkdir -p "$APPDATA_DIR/eventlog"
-XDG_CONFIG_HOME="$APPDATA_DIR" MONO_EVENTLOG_TYPE="local:$APPDATA_DIR/eventlog" MONO_IOMAP=all mono "$RUNNER" tests/bin/Debug/NorreLio.Tests.dll | tee "$APPDATA_DIR/xunit.log"
+# The controller's forms need a display: the tests run under xvfb-run.
+XDG_CONFIG_HOME="$APPDATA_DIR" MONO_EVENTLOG_TYPE="local:$APPDATA_DIR/eventlog" MONO_IOMAP=all xvfb-run -a -s "-screen 0 1600x1200x24" mono "$RUNNER" tests/bin/Debug/NorreLio.Tests.dll | tee "$APPDATA_DIR/xunit.log"
 STATUS=${PIPESTATUS[0]}
 set -e
 SUMMARY=$(grep -E "Total: [0-9]+" "$APPDATA_DIR/xunit.log" | tail -1)

@@ -250,9 +250,12 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-            If ExtendLastCol AndAlso dgvCells.Columns.Count > 0 Then
-                dgvCells.Columns.GetLastColumn(DataGridViewElementStates.Visible, DataGridViewElementStates.None).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-            End If
+            If Not ExtendLastCol Then Exit Sub
+            Dim oLast As DataGridViewColumn = Nothing
+            For Each oCol As DataGridViewColumn In dgvCells.Columns
+                If oCol.Visible Then oLast = oCol
+            Next
+            If oLast IsNot Nothing Then oLast.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         End Sub
 
         Private Sub dgvCells_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles dgvCells.CellBeginEdit

@@ -2,6 +2,12 @@ Namespace My
 
     Partial Friend Class MyApplication
 
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.EnableVisualStyles = True
+            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.NorreLio.QuataRoController.frmMain_Menu
         End Sub
