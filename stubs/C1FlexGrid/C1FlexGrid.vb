@@ -269,8 +269,8 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         ' A check box is committed as soon as it is clicked, as the grid's own check boxes are.
-        Private Sub dgvCells_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvCells.CurrentCellDirtyStateChanged
-            If dgvCells.IsCurrentCellDirty AndAlso TypeOf dgvCells.CurrentCell Is DataGridViewCheckBoxCell Then dgvCells.EndEdit()
+        Private Sub dgvCells_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvCells.CellContentClick
+            If e.RowIndex >= 0 AndAlso TypeOf dgvCells.Rows(e.RowIndex).Cells(e.ColumnIndex) Is DataGridViewCheckBoxCell Then dgvCells.EndEdit()
         End Sub
 
         Private Sub dgvCells_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvCells.CurrentCellChanged
