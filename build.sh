@@ -9,9 +9,9 @@ RUNNER="$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/
 # application-data folder and event log of their own.
 APPDATA_DIR="$(mktemp -d)"
 set +e
-# The updater's forms need a display: Xvfb when there is none.
+# The updater's and the controller's forms need a display: Xvfb when there is none.
 XVFB=()
-[ -n "${DISPLAY:-}" ] || XVFB=(xvfb-run -a)
+[ -n "${DISPLAY:-}" ] || XVFB=(xvfb-run -a -s "-screen 0 1600x1200x24")
 "${XVFB[@]}" scripts/loopback bash tests/run-in-loopback.sh "$APPDATA_DIR" "$RUNNER" | tee "$APPDATA_DIR/xunit.log"
 STATUS=${PIPESTATUS[0]}
 set -e

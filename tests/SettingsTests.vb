@@ -65,8 +65,9 @@ Public Class SettingsTests
         Assert.False(oSettings.IsEncrypted)
         Assert.Equal("plain", oSettings.Server("SQL2").Password)
         Assert.Equal(1433, oSettings.Server("SQL2").PortNumber)
-        Assert.Equal(0L, CLng(oSettings.ERTimeDelay))
-        Assert.Equal(0L, oSettings.ECommerceTimeDelay)
+        Assert.Equal(1L, CLng(oSettings.ERTimeDelay))
+        Assert.Equal(120L, oSettings.ECommerceTimeOut)
+        Assert.False(CBool(oSettings.PromtekMailAuthenticate))
         Assert.False(oSettings.LocalBakOn)
         Assert.Equal("", oSettings.BackupLocation)
     End Sub

@@ -66,8 +66,10 @@ Partial Public Class dsServSettings
 
         ''' <summary>
         ''' A column left out of the file reads as its default, so a fresh store loads without
-        ''' conversion errors. ERTimeDelay and ERTimeOut are text columns read as numbers.
-        ''' InstanceName stays null: a row without it holds settings but no server.
+        ''' conversion errors and within the ranges the settings form accepts: times and dates
+        ''' 1 January 2000, time-outs 120 seconds, other numbers 1, flags False. ERTimeDelay, ERTimeOut
+        ''' and PromtekMailAuth are text columns read as a number and a flag. InstanceName stays null:
+        ''' a row without it holds settings but no server.
         ''' </summary>
         Public Sub New()
             MyBase.New()
@@ -76,15 +78,20 @@ Partial Public Class dsServSettings
             Me.InitClass()
             Me.EndInit()
             For Each dcColumn As Global.System.Data.DataColumn In Me.Columns
+                Dim blnTimeOut As Boolean = dcColumn.ColumnName.EndsWith("TimeOut", StringComparison.OrdinalIgnoreCase)
                 If dcColumn Is Me.columnInstanceName Then Continue For
-                If dcColumn.DataType Is GetType(String) Then
-                    dcColumn.DefaultValue = If(dcColumn Is Me.columnERTimeDelay OrElse dcColumn Is Me.columnERTimeOut, "0", "")
+                If dcColumn Is Me.columnERTimeDelay OrElse dcColumn Is Me.columnERTimeOut Then
+                    dcColumn.DefaultValue = If(blnTimeOut, "120", "1")
+                ElseIf dcColumn Is Me.columnPromtekMailAuth Then
+                    dcColumn.DefaultValue = "False"
+                ElseIf dcColumn.DataType Is GetType(String) Then
+                    dcColumn.DefaultValue = ""
                 ElseIf dcColumn.DataType Is GetType(Date) Then
-                    dcColumn.DefaultValue = Date.MinValue
+                    dcColumn.DefaultValue = New Date(2000, 1, 1)
                 ElseIf dcColumn.DataType Is GetType(Boolean) Then
                     dcColumn.DefaultValue = False
                 Else
-                    dcColumn.DefaultValue = Global.System.Convert.ChangeType(0, dcColumn.DataType)
+                    dcColumn.DefaultValue = Global.System.Convert.ChangeType(If(blnTimeOut, 120, 1), dcColumn.DataType)
                 End If
             Next
             Me.columnPortNumber.DefaultValue = 1433
