@@ -14,10 +14,8 @@ Public Class ControllerTests
     ''' A fresh settings store with one server, so the form can load and save.
     ''' </summary>
     Private Shared Sub SeedSettings()
+        File.Delete(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "/Obberen/ServerProdSet14.xml")
         Dim oSettings As New clSettings
-        For Each oOld As clSettingsServers In New ArrayList(oSettings)
-            oSettings.Remove(oOld.InstanceName)
-        Next
         oSettings.RemoveDays = 30
         oSettings.Add(New clSettingsServers With {.InstanceName = "SQL1", .UserName = "sa", .Password = "pw"})
         oSettings.SaveSettings()

@@ -35,8 +35,6 @@ Public Class ExchangeRateTests
         oSettings.SaveSettings()
         Dim dteFrom As Date = Date.Now.AddSeconds(-1)
 
-        ' Earlier tests' settings classes may have cached the configuration without this section.
-        Configuration.ConfigurationManager.RefreshSection("system.serviceModel/client")
         Dim oService As New NorreLio.QuataRo.QuataRo
         GetType(NorreLio.QuataRo.QuataRo).GetMethod("TimerROE_Elapsed", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oService, New Object() {Nothing, Nothing})
 
