@@ -181,7 +181,9 @@ Public Class SqlEngine
                     Dim oResult As New SqlResult With {.Columns = New List(Of SqlColumn)}
                     Dim strDeclared(rdrSql.FieldCount - 1) As String
                     For i As Integer = 0 To rdrSql.FieldCount - 1
-                        oResult.Columns.Add(New SqlColumn With {.Name = rdrSql.GetName(i)})
+                        ' SQLite names an expression by its text; SQL Server leaves it unnamed.
+                        Dim strName As String = rdrSql.GetName(i)
+                        oResult.Columns.Add(New SqlColumn With {.Name = If(Regex.IsMatch(If(strName, ""), "^\[?[\w ]{1,128}\]?$"), strName, "")})
                         strDeclared(i) = If(rdrSql.GetDataTypeName(i), "").ToLowerInvariant
                     Next
                     Do While rdrSql.Read()

@@ -1,0 +1,57 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports NorreLio.QuataRo.Common
+Imports NorreLio.QuataRoController
+Imports Xunit
+
+''' <summary>
+''' The controller's MySpace Explorer on the FTP server the test run starts (account myspace /
+''' Remote1 on TEST_FTPROOT, reached as ftp.vendor.example through the loopback hosts file).
+''' </summary>
+Public Class MySpaceTests
+    Private Shared Sub Press(ByVal frm As frmMySpace, ByVal strButton As String)
+        GetType(frmMySpace).GetMethod(strButton & "_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, New Object() {Nothing, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub MySpace_ListsDownloadsAndDeletesBackups()
+        Dim strFtp As String = Environment.GetEnvironmentVariable("TEST_FTPROOT")
+        Dim bytZip(5000) As Byte
+        Call New Random(9).NextBytes(bytZip)
+        File.WriteAllBytes(Path.Combine(strFtp, "Inst_paldbkeep_20261201100000.zip"), bytZip)
+        File.WriteAllBytes(Path.Combine(strFtp, "Inst_paldbgone_20261201100000.zip"), bytZip)
+        Dim oSettings As New clSettings
+        If oSettings.Count = 0 Then oSettings.Add(New clSettingsServers With {.InstanceName = "", .UserName = "sa", .Password = "Secret1"})
+        oSettings.RemoteBakOn = True
+        oSettings.RemoteUserName = "myspace"
+        oSettings.RemotePassword = "Remote1"
+        oSettings.SaveSettings()
+        Dim strDownloads As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "dl" & Guid.NewGuid.ToString("N"))).FullName
+        Environment.CurrentDirectory = strDownloads
+
+        Using frm As New frmMySpace, tmrAnswer As New Timer With {.Interval = 200}
+            ' The save dialog is accepted with the name the form proposes, in the current folder.
+            AddHandler tmrAnswer.Tick, Sub()
+                                           For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                               If oForm IsNot frm AndAlso oForm.AcceptButton IsNot Nothing Then oForm.AcceptButton.PerformClick()
+                                           Next
+                                       End Sub
+            tmrAnswer.Start()
+            frm.Show()
+            Press(frm, "btnListBackups")
+            Dim lvwBackups As ListView = CType(frm.Controls.Find("lvwBackups", True)(0), ListView)
+            Assert.Contains(lvwBackups.Items.Cast(Of ListViewItem), Function(i) i.Text = "Inst_paldbkeep_20261201100000.zip")
+
+            lvwBackups.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Inst_paldbkeep_20261201100000.zip").Selected = True
+            Press(frm, "btnDownload")
+            Assert.Equal(bytZip, File.ReadAllBytes(Path.Combine(strDownloads, "Inst_paldbkeep_20261201100000.zip")))
+
+            lvwBackups.SelectedItems.Clear()
+            lvwBackups.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Inst_paldbgone_20261201100000.zip").Selected = True
+            Press(frm, "btnDelete")
+            Assert.False(File.Exists(Path.Combine(strFtp, "Inst_paldbgone_20261201100000.zip")))
+            Assert.True(File.Exists(Path.Combine(strFtp, "Inst_paldbkeep_20261201100000.zip")))
+        End Using
+    End Sub
+End Class
