@@ -1,0 +1,365 @@
+CREATE DATABASE [<<CompName>>]
+GO
+USE [<<CompName>>]
+GO
+CREATE TABLE tblVersion (
+ intVersion int, intCol2 int, intYear int, strCol4 nvarchar(50), intDBVersion int, uidCol6 uniqueidentifier
+)
+GO
+CREATE TABLE tblCompany (
+ strName nvarchar(50), strCountry nvarchar(50), strCountryCode nvarchar(50), dteYearStarts datetime,
+ dteYearEnds datetime, dteLYStarted datetime, dteLYEnded datetime, dteEarliestTran datetime
+)
+GO
+CREATE TABLE tblCoOpts (
+ bitIsVectaRead bit, strVectaFTPPath nvarchar(255), strVectaFTPUserID nvarchar(255),
+ strVectaFTPPassword nvarchar(255), bitManPromtekRead bit, strPromtekFTPPath nvarchar(255),
+ strPromtekFTPUserId nvarchar(255), strPromtekFTPPassword nvarchar(255), strManPromtekLoc nvarchar(50),
+ strCompCode nvarchar(50), strObberenFTPPath nvarchar(255), strObberenFTPUserID nvarchar(255),
+ strObberenFTPPassword nvarchar(255), bitEasyRosterDatabaseUpdate bit, strEasyRosterServerName nvarchar(255),
+ strEasyRosterUsername nvarchar(255), strEasyRosterPassword nvarchar(255), strEasyRosterDatabase nvarchar(255),
+ bitManStandardCost bit, bitNonIntegrated bit, bitARDelAdvSO bit, bitNegInv bit, bitNegInvMovingAvg bit,
+ bitInvExtDescOnSI bit, bitInvExtDescOnSO bit, bitInvExtDescOnSQ bit, bitInvExtDescOnSFHQ bit,
+ bitInvExtDescOnCR bit, bitInvExtDescOnPI bit, bitInvExtDescOnPO bit, bitInvExtDescOnPQ bit,
+ bitInvExtDescOnBRQ bit, strDimUnitOfMeasure nvarchar(50)
+)
+GO
+CREATE TABLE tblPOSOpts (
+ bitActivateERPIntegration bit, bitERPAR bit, strERPSystem nvarchar(50), strERPURL nvarchar(255),
+ strERPUser nvarchar(255), strERPPassword nvarchar(255), dteLastUpdatedSynchTime datetime
+)
+GO
+CREATE TABLE tblPOSDrs (
+ strDrawerName nvarchar(50), intStatus int
+)
+GO
+CREATE TABLE tblVendECom (
+ strURL nvarchar(255), strERPAccountNo nvarchar(50), strERPPassword nvarchar(255), bitSyncAR bit
+)
+GO
+CREATE TABLE tblFTPTracking (
+ dteSystemDateTime datetime, strModule nvarchar(50), strStatus nvarchar(50), strFileName nvarchar(255),
+ strDesc nvarchar(255), strUserName nvarchar(50)
+)
+GO
+CREATE TABLE tblCurrency (
+ strCurrency nvarchar(50), strCurrName nvarchar(50), strCurrSymbol nvarchar(50), bitHome bit,
+ dteUpdateTime time, bitUpdateMon bit, bitUpdateTue bit, bitUpdateWed bit, bitUpdateThu bit, bitUpdateFri bit,
+ bitUpdateSat bit, bitUpdateSun bit
+)
+GO
+CREATE TABLE tblCurrencyExc (
+ strCurrency nvarchar(50), dteDate datetime, decRate decimal(18,6), decMinRate decimal(18,6),
+ decMaxRate decimal(18,6)
+)
+GO
+CREATE TABLE tblAccountType (
+ intAcctTypeID int, strAcctType nvarchar(50)
+)
+GO
+CREATE TABLE tblAccountsLegend (
+ intAccType int, intGLNumberFrom int, intGLNumberTo int
+)
+GO
+CREATE TABLE tblAccounts (
+ intGLNumber int, strDesc nvarchar(255), intAccType int, intAccClass int, decBalance decimal(18,4),
+ bitIsLinkedAccount bit, bitLinkREarnings bit, bitLinkCEarnings bit, bitLinkAP bit, bitLinkPurDisc bit,
+ bitLinkAR bit, bitLinkSalesDisc bit, bitLinkAssCosts bit, bitLinkAdjWriteOff bit, bitDefBank bit,
+ bitLinkPrePay bit, bitLinkDeposit bit, bitLinkExc bit, bitLinkGRV bit, bitLinkAddCost bit,
+ bitLinkDelAdvice bit, bitLinkWIP bit, bitLinkManStandardCost bit
+)
+GO
+CREATE TABLE tblAccountsLY (
+ intGLNumber int, strDesc nvarchar(255), intAccType int, intAccClass int, decBalance decimal(18,4),
+ bitIsLinkedAccount bit, bitLinkREarnings bit, bitLinkCEarnings bit, bitLinkAP bit, bitLinkPurDisc bit,
+ bitLinkAR bit, bitLinkSalesDisc bit, bitLinkAssCosts bit, bitLinkAdjWriteOff bit, bitDefBank bit,
+ bitLinkPrePay bit, bitLinkDeposit bit, bitLinkExc bit, bitLinkGRV bit, bitLinkAddCost bit,
+ bitLinkDelAdvice bit, bitLinkWIP bit, bitLinkManStandardCost bit
+)
+GO
+CREATE TABLE tblAccountsSec (
+ intGLNumber int, strUserName nvarchar(50)
+)
+GO
+CREATE TABLE tblAccountSets (
+ strAcctSet nvarchar(50), intGLAsset int, intGLRevenue int, intGLExpCOGS int, intGLVariance int
+)
+GO
+CREATE TABLE tblJournalEnt (
+ lngJourID bigint, intLineNum int, dteJournalDate datetime, intGLNumber int, decDebits decimal(18,4),
+ decCredits decimal(18,4), intDept int, decDebitsF decimal(18,4), decCreditsF decimal(18,4),
+ strCurrency nvarchar(50), decExchange decimal(18,6), strComment nvarchar(255), strSource nvarchar(50),
+ intModule int, intEntryType int, intPayType int
+)
+GO
+CREATE TABLE tblJournalEntLY (
+ lngJourID bigint, intLineNum int, dteJournalDate datetime, intGLNumber int, decDebits decimal(18,4),
+ decCredits decimal(18,4), intDept int, decDebitsF decimal(18,4), decCreditsF decimal(18,4),
+ strCurrency nvarchar(50), decExchange decimal(18,6), strComment nvarchar(255), strSource nvarchar(50),
+ intModule int, intEntryType int, intPayType int
+)
+GO
+CREATE TABLE tblDepartments (
+ intDept int
+)
+GO
+CREATE TABLE tblTaxCodes (
+ strTaxCode nvarchar(50)
+)
+GO
+CREATE TABLE tblTerms (
+ strTerm nvarchar(50), intCol2 int, intCol3 int, intCol4 int, intCol5 int, intCol6 int, intCol7 int,
+ intCol8 int, intCol9 int, intCol10 int, intCol11 int, intCol12 int, intCol13 int, intCol14 int, intCol15 int
+)
+GO
+CREATE TABLE tblCountries (
+ strCountryCode nvarchar(50)
+)
+GO
+CREATE TABLE tblCustomerCat (
+ strCustCategory nvarchar(50)
+)
+GO
+CREATE TABLE tblTenderTypes (
+ strName nvarchar(50)
+)
+GO
+CREATE TABLE tblTradeDiscMatrix (
+ strMatrixType nvarchar(50)
+)
+GO
+CREATE TABLE tblValueBased (
+ strValueBased nvarchar(50)
+)
+GO
+CREATE TABLE tblDeliveryMethods (
+ strDelMethodCode nvarchar(50)
+)
+GO
+CREATE TABLE tblCustomers (
+ strCustName nvarchar(50), strStreet1 nvarchar(255), strStreet2 nvarchar(255), strCity nvarchar(50),
+ strProvince nvarchar(50), strPostal nvarchar(50), strPhone nvarchar(50), strCellPhone nvarchar(50),
+ strFax nvarchar(50), strEmail nvarchar(255), strVAT nvarchar(50), strCK nvarchar(50), decBalDue decimal(18,4),
+ decYTDPurch decimal(18,4), decOpenOrders decimal(18,4), intDelMethod int, bitCreditCtrl bit,
+ decCreditLimit decimal(18,4), bitCreditHold bit, bitInactive bit, dteUpdated datetime,
+ strContact nvarchar(50), strField1 nvarchar(50), strField2 nvarchar(50), strField3 nvarchar(50),
+ strField4 nvarchar(50), strField5 nvarchar(50), strField6 nvarchar(50), strTaxCode nvarchar(50),
+ dteSince datetime, strNotes nvarchar(max), strPricelist nvarchar(50), uID uniqueidentifier,
+ decIntRate decimal(18,4), strCustDesc nvarchar(255), strCountry nvarchar(50), strTerm nvarchar(50),
+ intDept int, strCurrency nvarchar(50), decBalDueF decimal(18,4), decYTDPurchF decimal(18,4),
+ decOpenOrdersF decimal(18,4), strField7 nvarchar(50), strField8 nvarchar(50), strField9 nvarchar(50),
+ strField10 nvarchar(50), strField11 nvarchar(50), strField12 nvarchar(50), strEmailInv nvarchar(255),
+ strEmailStat nvarchar(255), strCustCategory nvarchar(50), strCountryCode nvarchar(50),
+ strTenderType nvarchar(50), decTradeDiscPerc decimal(18,4), decCreditLimitOverride decimal(18,4),
+ dteCreditLimitExpiryDate datetime, intPartialBackorders int, bitWithholdTax bit,
+ strWithholdTaxCode nvarchar(50), strINVFormDocName nvarchar(50), strORDFormDocName nvarchar(50),
+ bitMatrixType bit, strMatrixType nvarchar(50), strParentCust nvarchar(50), strValueBased nvarchar(50),
+ bitInvWorkflowNew bit, bitInvWorkflowDA bit, bitInvWorkflowSO bit, strWebsite nvarchar(255),
+ strRSTTerminalSync nvarchar(50), strContact2 nvarchar(50), strSuburb nvarchar(50), strEmailOso nvarchar(255),
+ intNAPrintMethod int, strDelMethodCode nvarchar(50), strField13 nvarchar(50), strField14 nvarchar(50),
+ strField15 nvarchar(50), strField16 nvarchar(50), strFacebook nvarchar(255), strLinkedIn nvarchar(255),
+ strField17 nvarchar(50), strField18 nvarchar(50), bitExclCommission bit, streComPassword nvarchar(255),
+ dteRowUpdated datetime, geoCoord geography, intGLNumberAR int, intGLNumberDeposit int,
+ imgPicture varbinary(max)
+)
+GO
+CREATE TABLE tblEmployees (
+ strEmpNumber nvarchar(50), strEmpName nvarchar(50), strTitle nvarchar(50), strSurname nvarchar(50),
+ strTagNo nvarchar(50), strTelNo nvarchar(50), strEmail nvarchar(255), intDept int,
+ strDefaultApprover nvarchar(50), bitInactive bit, dteLastUpdated datetime, dteSince datetime,
+ uID uniqueidentifier, dteInactiveDate datetime, strField1 nvarchar(50), strField2 nvarchar(50),
+ strField3 nvarchar(50), strField4 nvarchar(50), strField5 nvarchar(50), strField6 nvarchar(50),
+ strField7 nvarchar(50), strField8 nvarchar(50), strField9 nvarchar(50), strField10 nvarchar(50),
+ strField11 nvarchar(50), strField12 nvarchar(50), strCustNumber nvarchar(50), imgEmpPhoto varbinary(max),
+ lngProfileId bigint, dteBudgetDate datetime, bitNonBudgetRefNo bit, strPinNo nvarchar(50)
+)
+GO
+CREATE TABLE tblVendors (
+ strVendName nvarchar(50)
+)
+GO
+CREATE TABLE tblInvLoc (
+ strLocName nvarchar(50)
+)
+GO
+CREATE TABLE tblInvLocBin (
+ lngID bigint, strLocName nvarchar(50), strBinCode nvarchar(50)
+)
+GO
+CREATE TABLE tblInvCat (
+ strCategory nvarchar(50), bitDefault bit
+)
+GO
+CREATE TABLE tblInv (
+ strPartNumber nvarchar(50), strDesc nvarchar(255), strCategory nvarchar(50), intType int,
+ bitInvSerialType bit, strInvSerialType nvarchar(50), strBarcode nvarchar(50), bitInactive bit,
+ bitOtherCmp bit, decBuyToStock decimal(18,4), decLastPPUnit decimal(18,4), decSumOnHand decimal(18,4),
+ decSumAvail decimal(18,4), decSumValue decimal(18,4), strUnitOfMeasure nvarchar(50), intExpAcct int,
+ bitAutoBuild bit, bitAutoBuildSameLoc bit, decLastManCost decimal(18,4), dteLastPurchase datetime,
+ dteDateLastSale datetime, dteLastUpdated datetime, decSumCOGSYTD decimal(18,4),
+ decSumAmtSoldYTD decimal(18,4), decSumQtySoldYTD decimal(18,4), intSumNumTransYTD int
+)
+GO
+CREATE TABLE tblInvExt (
+ strPartNumber nvarchar(50), strLocName nvarchar(50), strAcctSet nvarchar(50), bitDefault bit, bitInactive bit,
+ decOnHand decimal(18,4), decAvail decimal(18,4), decValue decimal(18,4)
+)
+GO
+CREATE TABLE tblInvExtBin (
+ strPartNumber nvarchar(50), strLocName nvarchar(50), lngBinId bigint, bitDefault bit, bitAllowed bit,
+ decOnHand decimal(18,4), decAvail decimal(18,4)
+)
+GO
+CREATE TABLE tblInvBOM (
+ strPartNumber nvarchar(50), strPartItemNumber nvarchar(50), intQtyToUse int, strLocName nvarchar(50)
+)
+GO
+CREATE TABLE tblInvVend (
+ strPartNumber nvarchar(50), strVendName nvarchar(50), strItemCode nvarchar(50), strItemDesc nvarchar(255),
+ intWarrantyDays int, decPrice decimal(18,4), bitPreferred bit, decDiscPerc decimal(18,4),
+ decLandedCostFactor decimal(18,4), decLocalPrice decimal(18,4), decOnHand decimal(18,4),
+ decAvail decimal(18,4), bitOtherCmp bit, strLocName nvarchar(50)
+)
+GO
+CREATE TABLE tblInvTracking (
+ lngInvTrackID bigint
+)
+GO
+CREATE TABLE tblInvLotExt (
+ strPartNumber nvarchar(50), strLotNumber nvarchar(50), strLocName nvarchar(50), decQty decimal(18,4),
+ bitExpiryDate bit, dteExpiryDate datetime, dteUpdatedDate datetime, lngBinId bigint, dteCol9 datetime
+)
+GO
+CREATE TABLE tblInvSerialExt (
+ strPartNumber nvarchar(50), strSerialNumber nvarchar(50), strLocName nvarchar(50), decQty decimal(18,4),
+ intStatus int, strDocID nvarchar(50), dteUpdatedDate datetime, bitDimensionExist bit,
+ strDimension nvarchar(255), lngBinId bigint, dteCol11 datetime
+)
+GO
+CREATE TABLE tblSerialNumberTracking (
+ strPartNumber nvarchar(50), strSerialNumber nvarchar(50), strUserName nvarchar(50), dteUpdatedDate datetime,
+ intType int, strDocID nvarchar(50), intLineNo int, decQty decimal(18,4), strLocation nvarchar(50),
+ intStatus int, bitExpiryDate bit, dteExpiryDate datetime, lngBinId bigint
+)
+GO
+CREATE TABLE tblInvAdjDoc (
+ strAdjDocID nvarchar(50) PRIMARY KEY, intAdjDocID int, lngInvTrackID bigint, lngJourID bigint,
+ dteSystemDate datetime, dteJournalDate datetime, strUserName nvarchar(50), strLocName nvarchar(50),
+ strComment nvarchar(255), intAccount int, decTotal decimal(18,4), intDept int, strFileName nvarchar(255),
+ intCol14 int, strCol15 nvarchar(50), strCol16 nvarchar(50), strCol17 nvarchar(50)
+)
+GO
+CREATE TABLE tblInvAdjDocDT (
+ strAdjDocID nvarchar(50), intLineNo int, strPartNumber nvarchar(50), decQty decimal(18,4),
+ decUnitCost decimal(18,4), decAmount decimal(18,4), lngBinId bigint, intCol8 int, intCol9 int, intCol10 int
+)
+GO
+CREATE TABLE tblInvAdjDocDTPrj (
+ strAdjDocID nvarchar(50), intLineNo int, strProjNumber nvarchar(50), strStage nvarchar(50)
+)
+GO
+CREATE TABLE tblInvAdjDocDTSerial (
+ strAdjDocID nvarchar(50), intLineNo int, strSerialNumber nvarchar(50), decQty decimal(18,4),
+ strUnit nvarchar(50), bitExpiryDate bit, dteExpiryDate datetime, intSerialLotType int, lngBinId bigint
+)
+GO
+CREATE TABLE tblPriceData (
+ strPricelist nvarchar(50), strDesc nvarchar(255), bitInactive bit, bitPriceIncl bit, strTaxCode nvarchar(50)
+)
+GO
+CREATE TABLE tblPricelists (
+ uidPriceBasedID uniqueidentifier, strPricelist nvarchar(50), intPriceListType int,
+ decPercentage decimal(18,4), intRoundPrices int, bitUpdateSellingPrice bit, bitOnlySellingPriceIncrease bit,
+ bitShowZeroSellingPrice bit, dteRowUpdated datetime, uidLinkPricelistId uniqueidentifier
+)
+GO
+CREATE TABLE tblPriceListsByDate (
+ uidPriceBasedID uniqueidentifier, strPricelist nvarchar(50), dteStartDate datetime, dteFinishDate datetime,
+ bitInactive bit, dteRowUpdated datetime
+)
+GO
+CREATE TABLE tblPricelistsCat (
+ uidPriceBasedID uniqueidentifier, strPricelist nvarchar(50), strCategory nvarchar(50),
+ decMarkup decimal(18,4), dteRowUpdated datetime
+)
+GO
+CREATE TABLE tblPricelistsCatBuyout (
+ uidPriceBasedID uniqueidentifier, strPricelist nvarchar(50), strCategory nvarchar(50),
+ decBuyoutMarkup decimal(18,4), dteRowUpdated datetime
+)
+GO
+CREATE TABLE tblInvPrice (
+ uidPriceBasedID uniqueidentifier, strPartNumber nvarchar(50), strPricelist nvarchar(50),
+ decSelling decimal(18,4), decEstLocalCost decimal(18,4), decEstImportCost decimal(18,4),
+ bitPromotionalPricing bit, dtePromotionalStartDate datetime, dtePromotionalEndDate datetime,
+ decPromotionalPrice decimal(18,4), dteRowUpdated datetime, bitCashPricing bit, decCashPrice decimal(18,4)
+)
+GO
+CREATE TABLE tblInvoiceDoc (
+ strInvDocID nvarchar(50), strCustName nvarchar(50), dteSystemDate datetime, dteSystemDateTime datetime,
+ dteJournalDate datetime, strUserName nvarchar(50), strReference nvarchar(255), strSalesName nvarchar(50),
+ decSubTotal decimal(18,4), decVAT decimal(18,4), decTotal decimal(18,4), bitHistoryTrans bit, intSentDoc int
+)
+GO
+CREATE TABLE tblInvoiceDocDT (
+ strInvDocID nvarchar(50), intLineNo int, strPartNumber nvarchar(50), decQty decimal(18,4),
+ strUnit nvarchar(50), decPriceEaExc decimal(18,4), decLineTotExc decimal(18,4), decLineTaxAmt decimal(18,4),
+ decPriceEaInc decimal(18,4), strTaxCode nvarchar(50), decLineDiscPerc decimal(18,4),
+ decLineDiscAmt decimal(18,4)
+)
+GO
+CREATE TABLE tblInvoiceDocDTSerial (
+ strInvDocID nvarchar(50), intLineNo int, strSerialNumber nvarchar(50)
+)
+GO
+CREATE TABLE tblManJob (
+ strJBDocID nvarchar(50), strReference nvarchar(255), intType int
+)
+GO
+CREATE TABLE tblManJobByProd (
+ strJBDocID nvarchar(50), strPartNumber nvarchar(50), strLocation nvarchar(50), intCol4 int,
+ decQty decimal(18,4), strPartDesc nvarchar(255), dteRevDate datetime, strCol8 nvarchar(50)
+)
+GO
+CREATE TABLE tblManJobByProdSerial (
+ strJBDocID nvarchar(50), strPartNumber nvarchar(50), strSerialNumber nvarchar(50), decQty decimal(18,4),
+ strUnit nvarchar(50), bitExpiryDate bit, dteExpiryDate datetime, intSerialLotType int, lngBinId bigint
+)
+GO
+CREATE TABLE tblManJobClose (
+ lngID bigint IDENTITY(1,1), strJBDocID nvarchar(50), dteSystemDate datetime, strUserName nvarchar(50),
+ intType int, strPartNumber nvarchar(50), decManQty decimal(18,4), decManQtyClosed decimal(18,4),
+ decManUnitCost decimal(18,4), decManAmount decimal(18,4), lngJourID bigint, decLRC decimal(18,4),
+ decActualCost decimal(18,4), decStandardCost decimal(18,4), bitManStandardCost bit, dteJournalDate datetime,
+ strFileName nvarchar(255)
+)
+GO
+CREATE TABLE tblManJobCloseBin (
+ strInvDocID nvarchar(50), intLineNo int, lngBinId bigint, decQty decimal(18,4)
+)
+GO
+CREATE TABLE tblManWIP (
+ lngID bigint IDENTITY(1,1), strWIPDocID nvarchar(50), strJBDocID nvarchar(50), lngInvTrackID bigint,
+ lngJourID bigint, dteSystemDate datetime, dteJournalDate datetime, strUserName nvarchar(50), intType int,
+ strFileName nvarchar(255)
+)
+GO
+CREATE TABLE tblManWIPCompInv (
+ strWIPDocID nvarchar(50), intLineNo int, strPartNumber nvarchar(50), strLocName nvarchar(50),
+ decQty decimal(18,4), decUnitCost decimal(18,4), decPostAmount decimal(18,4), lngBinId bigint
+)
+GO
+CREATE TABLE tblManWIPCompLab (
+ strWIPDocID nvarchar(50), intLineNo int, strCode nvarchar(50), strDesc nvarchar(255), decQty decimal(18,4),
+ decUnitCost decimal(18,4), decPostAmount decimal(18,4)
+)
+GO
+CREATE TABLE tblManWIPCompMach (
+ strWIPDocID nvarchar(50), intLineNo int, strCode nvarchar(50), strDesc nvarchar(255), decQty decimal(18,4),
+ decUnitCost decimal(18,4), decPostAmount decimal(18,4)
+)
+GO
+CREATE TABLE tblManWIPCompOverhead (
+ strWIPDocID nvarchar(50), decPostAmount decimal(18,4)
+)
+GO
