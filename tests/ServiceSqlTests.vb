@@ -150,5 +150,16 @@ Public Class ServiceSqlTests
         Assert.Single(Directory.GetFiles(strFtp, "DefaultInstance_paldbalpha_*.zip"))
         Assert.DoesNotContain(Directory.GetFiles(strFtp), Function(f) f.Contains("otherdb"))
         Assert.True(MailsAbout("My Space Remote Backup Completed.") > 0)
+
+        ' A wrong FTP password: the code's upload error mail, and nothing more on the server.
+        Dim intFiles As Integer = Directory.GetFiles(strFtp).Length
+        oSettings = New clSettings
+        oSettings.RemotePassword = "Wrong1"
+        oSettings.SaveSettings()
+        CallHost(oService, "OnStart", New Object() {New String() {}})
+        CallHost(oService, "OnCustomCommand", 223)
+        CallHost(oService, "OnStop")
+        Assert.True(MailsAbout("Error uploading backup. Will retry for 10 attempts before final failure.") > 0)
+        Assert.Equal(intFiles, Directory.GetFiles(strFtp).Length)
     End Sub
 End Class
