@@ -50,7 +50,7 @@ Namespace Utilities.FTP
             Return New FTPdirectory(strListing, directory)
         End Function
 
-        Public Function Upload(ByVal localFilename As String, ByVal targetFilename As String) As Boolean
+        Public Sub Upload(ByVal localFilename As String, ByVal targetFilename As String)
             Dim ftpRequest As FtpWebRequest = GetRequest(targetFilename, WebRequestMethods.Ftp.UploadFile)
             Using fsLocal As FileStream = File.OpenRead(localFilename)
                 ftpRequest.ContentLength = fsLocal.Length
@@ -59,28 +59,24 @@ Namespace Utilities.FTP
                 End Using
             End Using
             ftpRequest.GetResponse().Close()
-            Return True
-        End Function
+        End Sub
 
-        Public Function Download(ByVal sourceFilename As String, ByVal localFilename As String, ByVal PermitOverwrite As Boolean) As Boolean
+        Public Sub Download(ByVal sourceFilename As String, ByVal localFilename As String, ByVal PermitOverwrite As Boolean)
             If File.Exists(localFilename) AndAlso Not PermitOverwrite Then Throw New ApplicationException("Target file already exists")
             Using wrResponse As WebResponse = GetResponse(sourceFilename, WebRequestMethods.Ftp.DownloadFile), fsLocal As FileStream = File.Create(localFilename)
                 wrResponse.GetResponseStream().CopyTo(fsLocal)
             End Using
-            Return True
-        End Function
+        End Sub
 
-        Public Function FtpDelete(ByVal filename As String) As Boolean
+        Public Sub FtpDelete(ByVal filename As String)
             GetResponse(filename, WebRequestMethods.Ftp.DeleteFile).Close()
-            Return True
-        End Function
+        End Sub
 
-        Public Function FtpRename(ByVal sourceFilename As String, ByVal newName As String) As Boolean
+        Public Sub FtpRename(ByVal sourceFilename As String, ByVal newName As String)
             Dim ftpRequest As FtpWebRequest = GetRequest(sourceFilename, WebRequestMethods.Ftp.Rename)
             ftpRequest.RenameTo = newName
             ftpRequest.GetResponse().Close()
-            Return True
-        End Function
+        End Sub
 
         ''' <summary>
         ''' Looks the file up in its folder's listing, which every server gives in any transfer
@@ -128,13 +124,12 @@ Namespace Utilities.FTP
             Directory
         End Enum
 
-        Private Shared ReadOnly UnixFormat As New Regex("^(?<dir>[\-ld])[\w\-]{9}\s+\d+\s+\S+\s+\S+\s+(?<size>\d+)\s+(?<month>\w{3})\s+(?<day>\d{1,2})\s+(?<timeyear>\d{1,2}:\d{2}|\d{4})\s+(?<name>.+)$")
-        Private Shared ReadOnly WindowsFormat As New Regex("^(?<date>\d{2}-\d{2}-\d{2,4}\s+\d{2}:\d{2}\s*[AP]M)\s+(?<dir><DIR>|(?<size>\d+))\s+(?<name>.+)$", RegexOptions.IgnoreCase)
+        Private Shared ReadOnly UnixFormat As New Regex("^(?<dir>[\-ld])[\w\-]{9}\s+\d+\s+\S+\s+\S+\s+(?<size>\d+)\s+\w{3}\s+\d{1,2}\s+(?:\d{1,2}:\d{2}|\d{4})\s+(?<name>.+)$")
+        Private Shared ReadOnly WindowsFormat As New Regex("^\d{2}-\d{2}-\d{2,4}\s+\d{2}:\d{2}\s*[AP]M\s+(?<dir><DIR>|(?<size>\d+))\s+(?<name>.+)$", RegexOptions.IgnoreCase)
 
         Public ReadOnly Filename As String
         Public ReadOnly Path As String
         Public ReadOnly Size As Long
-        Public ReadOnly FileDateTime As Date
         Public ReadOnly FileType As DirectoryEntryTypes
 
         Public Sub New(ByVal line As String, ByVal path As String)
@@ -145,15 +140,10 @@ Namespace Utilities.FTP
                 Filename = mUnix.Groups("name").Value
                 Size = CLng(mUnix.Groups("size").Value)
                 FileType = If(mUnix.Groups("dir").Value = "d", DirectoryEntryTypes.Directory, DirectoryEntryTypes.File)
-                Dim strTimeYear As String = mUnix.Groups("timeyear").Value
-                Dim strDate As String = mUnix.Groups("month").Value & " " & mUnix.Groups("day").Value & " " & If(strTimeYear.Contains(":"), Date.Today.Year.ToString & " " & strTimeYear, strTimeYear)
-                Date.TryParse(strDate, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, FileDateTime)
-                If FileDateTime > Date.Now.AddDays(1) Then FileDateTime = FileDateTime.AddYears(-1)
             ElseIf mWindows.Success Then
                 Filename = mWindows.Groups("name").Value
                 FileType = If(mWindows.Groups("dir").Value.ToUpper = "<DIR>", DirectoryEntryTypes.Directory, DirectoryEntryTypes.File)
                 If FileType = DirectoryEntryTypes.File Then Size = CLng(mWindows.Groups("size").Value)
-                Date.TryParse(mWindows.Groups("date").Value, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, FileDateTime)
             Else
                 Throw New ApplicationException("Unable to parse line: " & line)
             End If

@@ -77,7 +77,6 @@ Public Class SqlEngine
     Public Function Transaction(ByVal oState As SessionState, ByVal strCommand As String) As SqlResult
         Try
             Execute(CType(oState.Connection, SqliteConnection), strCommand)
-            oState.InTransaction = strCommand = "BEGIN"
             Return Nothing
         Catch ex As SqliteException
             Return SqlResult.Failure(3902, ex.Message)
@@ -476,7 +475,8 @@ Public Class SqlEngine
             oResult.Rows.Add(New Object() {objHeader(0) & "_log", Path.Combine(m_Folder, objHeader(0) & "_log.ldf"), "L", Nothing})
         Else
             oResult.Columns = Columns("BackupName", "BackupDescription", "BackupType", "ExpirationDate", "Compressed", "Position", "DeviceType", "UserName", "ServerName", "DatabaseName", "DatabaseVersion", "DatabaseCreationDate", "BackupSize", "FirstLSN", "LastLSN", "CheckpointLSN", "DatabaseBackupLSN", "BackupStartDate", "BackupFinishDate", "SortOrder", "CodePage", "UnicodeLocaleId", "UnicodeComparisonStyle", "CompatibilityLevel", "SoftwareVendorId", "SoftwareVersionMajor", "SoftwareVersionMinor", "SoftwareVersionBuild", "MachineName")
-            oResult.Rows.Add(New Object() {"", objHeader(1), "1", Nothing, "0", "1", "2", objHeader(2), objHeader(3), objHeader(0), "904", objHeader(7), CStr(New FileInfo(strBackup).Length), "", "", "", "", objHeader(5), objHeader(6), "52", "0", "1033", "196609", CStr(objHeader(8)), "4608", "15", "0", "2000", objHeader(4)})
+            ' Only the columns the header holds are filled; the others are NULL.
+            oResult.Rows.Add(New Object() {Nothing, objHeader(1), Nothing, Nothing, Nothing, Nothing, Nothing, objHeader(2), objHeader(3), objHeader(0), Nothing, objHeader(7), CStr(New FileInfo(strBackup).Length), Nothing, Nothing, Nothing, Nothing, objHeader(5), objHeader(6), Nothing, Nothing, Nothing, Nothing, CStr(objHeader(8)), Nothing, Nothing, Nothing, Nothing, objHeader(4)})
         End If
         Return oResult
     End Function

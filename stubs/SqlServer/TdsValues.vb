@@ -46,7 +46,6 @@ Public Class SessionState
     Public Database As String = "master"
     Public Connection As Object
     Public TransactionNumber As Long = 0
-    Public InTransaction As Boolean = False
 End Class
 
 Public Module TdsValues
@@ -62,10 +61,9 @@ Public Module TdsValues
     End Class
 
     ''' <summary>
-    ''' A table-valued parameter: its type's name and its rows.
+    ''' A table-valued parameter's rows (its column names come from the table type).
     ''' </summary>
     Public Class TableValue
-        Public TypeName As String
         Public Rows As New List(Of Object())
     End Class
 

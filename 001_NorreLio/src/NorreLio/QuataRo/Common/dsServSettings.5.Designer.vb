@@ -27,13 +27,6 @@ Partial Public Class dsServSettings
         End Get
     End Property
 
-    Public Overrides Function Clone() As Global.System.Data.DataSet
-        Dim cln As dsServSettings = CType(MyBase.Clone, dsServSettings)
-        cln.tabletblSettings = CType(cln.Tables("tblSettings"), tblSettingsDataTable)
-        cln.tabletblSettings.InitVars()
-        Return cln
-    End Function
-
     Public Delegate Sub tblSettingsRowChangeEventHandler(ByVal sender As Object, ByVal e As tblSettingsRowChangeEvent)
 
     Public Class tblSettingsRowChangeEvent
