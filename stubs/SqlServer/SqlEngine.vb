@@ -338,7 +338,7 @@ Public Class SqlEngine
                 Dim strType() As String = LookUpObject(cnDatabase, Regex.Replace(strParts(1), "^(\[?dbo\]?\.)|\[|\]", ""), "TYPE")
                 If strType Is Nothing Then Return New List(Of SqlResult) From {SqlResult.Failure(2715, "Column, parameter, or variable " & strParts(0) & ": Cannot find data type " & strParts(1) & ".")}
                 Dim strTable As String = "tvp_" & strParts(0).TrimStart("@"c)
-                Execute(cnDatabase, "DROP TABLE IF EXISTS temp." & strTable & "; CREATE TEMP TABLE " & strTable & " (" & strType(1) & ")")
+                Execute(cnDatabase, "DROP TABLE IF EXISTS temp." & strTable & "; " & Rewrite("CREATE TABLE temp." & strTable & " (" & strType(1) & ")"))
                 Dim intColumns As Integer = SplitTopLevel(strType(1)).Count
                 For Each objRow() As Object In CType(objValue, TdsValues.TableValue).Rows
                     Using cmdRow As New SqliteCommand("INSERT INTO temp." & strTable & " VALUES (" & String.Join(", ", Enumerable.Range(0, intColumns).Select(Function(i) "@c" & i)) & ")", cnDatabase)

@@ -90,6 +90,8 @@ Public Module TdsValues
                 oReader.ReadBytes(5)
             Case &HA5, &HAD
                 oType.MaxLength = oReader.ReadUInt16()
+            Case &H2A
+                oType.Scale = oReader.ReadByte()
             Case &HF1
                 If oReader.ReadByte() <> 0 Then Throw New NotSupportedException("typed xml parameter")
                 oType.MaxLength = &HFFFF
@@ -142,6 +144,14 @@ Public Module TdsValues
                 If intLength = 0 Then Return DBNull.Value
                 Dim bytValue() As Byte = oReader.ReadBytes(3)
                 Return New Date(1, 1, 1).AddDays(bytValue(0) Or (CInt(bytValue(1)) << 8) Or (CInt(bytValue(2)) << 16))
+            Case &H2A
+                ' datetime2: the time in units of 10^-scale seconds, then the days as date has them.
+                Dim intLength As Integer = oReader.ReadByte()
+                If intLength = 0 Then Return DBNull.Value
+                Dim bytValue() As Byte = oReader.ReadBytes(intLength)
+                Dim bytTime(7) As Byte
+                Array.Copy(bytValue, bytTime, intLength - 3)
+                Return New Date(1, 1, 1).AddDays(bytValue(intLength - 3) Or (CInt(bytValue(intLength - 2)) << 8) Or (CInt(bytValue(intLength - 1)) << 16)).AddTicks(BitConverter.ToInt64(bytTime, 0) * CLng(Math.Pow(10, 7 - oType.Scale)))
             Case &HE7, &HA7, &HEF, &HAF
                 Dim bytValue() As Byte = ReadVariable(oReader, oType.MaxLength)
                 If bytValue Is Nothing Then Return DBNull.Value
