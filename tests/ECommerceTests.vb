@@ -1,0 +1,92 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Reflection
+Imports NorreLio.QuataRo.Common
+Imports Xunit
+
+''' <summary>
+''' TimerECommerce's invoice sync from a company database to the e-commerce endpoint's stand-in
+''' (stubs/ECommerce), started here on localhost:8098 for the account ACC100 / Ecom1, with mail
+''' received by the loopback SMTP server into TEST_MAILDIR.
+''' </summary>
+Public Class ECommerceTests
+    Private Const Url As String = "http://localhost:8098/"
+
+    Private Shared Function Sql(ByVal strDatabase As String, ByVal strSql As String) As Object
+        Using cnSql As New SqlConnection("Database=" & strDatabase & ";Server=" & Environment.MachineName & ";User ID=sa;Password=Secret1;Pooling=FALSE")
+            cnSql.Open()
+            Return New SqlCommand(strSql, cnSql).ExecuteScalar
+        End Using
+    End Function
+
+    Private Shared Sub Host(ByVal oService As NorreLio.QuataRo.QuataRo, ByVal strMethod As String, ParamArray args() As Object)
+        GetType(NorreLio.QuataRo.QuataRo).GetMethod(strMethod, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oService, args)
+    End Sub
+
+    ''' <summary>Adds a new invoice (intSentDoc 0) for Acme with one line of the part.</summary>
+    Private Shared Sub NewInvoice(ByVal strDatabase As String, ByVal strDocNo As String, ByVal strPart As String)
+        Sql(strDatabase, "INSERT INTO tblInvoiceDoc VALUES ('" & strDocNo & "', 'Acme', '2026-12-14 00:00:00.000', GETDATE(), '2026-12-14 00:00:00.000', 'admin', 'Web order', NULL, 10, 1.5, 11.5, 0, 0);" &
+            "INSERT INTO tblInvoiceDocDT VALUES ('" & strDocNo & "', 1, '" & strPart & "', 2, 'EA', 5, 10, 1.5, 5.75, 'VAT', 0, 0)")
+    End Sub
+
+    ''' <summary>
+    ''' A company database with e-commerce on for the stand-in (the account's password as given), the
+    ''' settings that name it for the sync, and two new invoices, IN-0001 with a serial number.
+    ''' </summary>
+    Private Shared Sub MakeCompany(ByVal strDatabase As String)
+        Sql("master", "CREATE DATABASE " & strDatabase)
+        Sql(strDatabase, "CREATE TABLE tblVersion (intVersion int, bitServerRunning bit); INSERT INTO tblVersion VALUES (23, 0);" &
+            "CREATE TABLE tblVendECom (strURL nvarchar(255), strERPAccountNo nvarchar(50), strERPPassword nvarchar(255), bitSyncAR bit); INSERT INTO tblVendECom VALUES ('localhost:8098', 'ACC100', 'Ecom1', 1);" &
+            "CREATE TABLE tblCustomers (strCustName nvarchar(50), strStreet1 nvarchar(255), strStreet2 nvarchar(255), strCity nvarchar(50), strProvince nvarchar(50), strPostal nvarchar(50), strCountry nvarchar(50), strPhone nvarchar(50), strContact nvarchar(50));" &
+            "INSERT INTO tblCustomers VALUES ('Acme', '12 Main Road', 'Suite 4', 'Cape Town', 'Western Cape', '8001', 'South Africa', '021 555 0100', 'Jane Smith');" &
+            "CREATE TABLE tblInv (strPartNumber nvarchar(50), strDesc nvarchar(255)); INSERT INTO tblInv VALUES ('BOLT-10', 'Bolt 10mm'), ('NUT-10', 'Nut 10mm');" &
+            "CREATE TABLE tblInvoiceDoc (strInvDocID nvarchar(50), strCustName nvarchar(50), dteSystemDate datetime, dteSystemDateTime datetime, dteJournalDate datetime, strUserName nvarchar(50), strReference nvarchar(255), strSalesName nvarchar(50), decSubTotal decimal(18,4), decVAT decimal(18,4), decTotal decimal(18,4), bitHistoryTrans bit, intSentDoc int);" &
+            "CREATE TABLE tblInvoiceDocDT (strInvDocID nvarchar(50), intLineNo int, strPartNumber nvarchar(50), decQty decimal(18,4), strUnit nvarchar(50), decPriceEaExc decimal(18,4), decLineTotExc decimal(18,4), decLineTaxAmt decimal(18,4), decPriceEaInc decimal(18,4), strTaxCode nvarchar(50), decLineDiscPerc decimal(18,4), decLineDiscAmt decimal(18,4));" &
+            "CREATE TABLE tblInvoiceDocDTSerial (strInvDocID nvarchar(50), intLineNo int, strSerialNumber nvarchar(50)); INSERT INTO tblInvoiceDocDTSerial VALUES ('IN-0001', 1, 'SN-77')")
+        NewInvoice(strDatabase, "IN-0001", "BOLT-10")
+        NewInvoice(strDatabase, "IN-0002", "NUT-10")
+        Dim oSettings As New clSettings
+        For Each oOld As clSettingsServers In New ArrayList(oSettings)
+            oSettings.Remove(oOld.InstanceName)
+        Next
+        oSettings.Add(New clSettingsServers With {.InstanceName = "", .UserName = "sa", .Password = "Secret1"})
+        oSettings.ECommerceOn = True
+        oSettings.ECommerceInstance = clSettingsServers.InstanceNamePlaceholder
+        oSettings.ECommerceDatabase = strDatabase
+        oSettings.ErrorReportOn = True
+        oSettings.ErrorSMTP = "127.0.0.1"
+        oSettings.ErrorFrom = "service@example.test"
+        oSettings.ErrorTo = "admin@example.test"
+        oSettings.SaveSettings()
+    End Sub
+
+    Private Shared Function SentDoc(ByVal strDatabase As String, ByVal strDocNo As String) As Integer
+        Return CInt(Sql(strDatabase, "SELECT intSentDoc FROM tblInvoiceDoc WHERE strInvDocID = '" & strDocNo & "'"))
+    End Function
+
+    Private Shared Function Mails(ByVal strText As String) As List(Of String)
+        Return Directory.GetFiles(Path.Combine(Environment.GetEnvironmentVariable("TEST_MAILDIR"), "new")).Select(Function(f) File.ReadAllText(f)).Where(Function(m) m.Contains(strText)).ToList
+    End Function
+
+    <Fact>
+    Public Sub Tick_PostsTheNewInvoices_AndMarksThemSent()
+        MakeCompany("paldbecom")
+        Dim strHeld As String = Path.Combine(Path.GetTempPath(), "ecom" & Guid.NewGuid.ToString("N"))
+        Dim oEndpoint As Net.HttpListener = ECommerceStandIn.ECommerce.Start(Url, strHeld, "ACC100", "Ecom1")
+        Dim oService As New NorreLio.QuataRo.QuataRo
+        Host(oService, "OnStart", New Object() {New String() {}})
+        Try
+            Host(oService, "TimerECommerce_Elapsed", Nothing, Nothing)
+            Assert.Equal(1, SentDoc("paldbecom", "IN-0001"))
+            Assert.Equal(1, SentDoc("paldbecom", "IN-0002"))
+            Dim xHeld As XElement = XElement.Load(Path.Combine(strHeld, "IN-0001.xml"))
+            Assert.Equal("Acme", xHeld.Element("custname").Value)
+            Assert.Equal("BOLT-10", xHeld.Element("lines").Element("line").Element("partnumber").Value)
+            Assert.Equal("SN-77", xHeld.Element("serialnos").Element("line").Element("serialno").Value)
+            Assert.True(File.Exists(Path.Combine(strHeld, "IN-0002.xml")))
+        Finally
+            Host(oService, "OnStop")
+            oEndpoint.Stop()
+        End Try
+    End Sub
+End Class
