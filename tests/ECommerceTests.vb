@@ -89,4 +89,31 @@ Public Class ECommerceTests
             oEndpoint.Stop()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Tick_WithADuplicateOrAWrongPassword_LeavesTheNewInvoiceUnsent_AndMailsTheError()
+        MakeCompany("paldbecomerr")
+        Dim oEndpoint As Net.HttpListener = ECommerceStandIn.ECommerce.Start(Url, Path.Combine(Path.GetTempPath(), "ecom" & Guid.NewGuid.ToString("N")), "ACC100", "Ecom1")
+        Dim oService As New NorreLio.QuataRo.QuataRo
+        Host(oService, "OnStart", New Object() {New String() {}})
+        Try
+            Host(oService, "TimerECommerce_Elapsed", Nothing, Nothing)
+            ' IN-0001 posted again beside the new IN-0003: the endpoint takes neither, the mail lists
+            ' the duplicate in its table, and the code marks the duplicate sent as the endpoint has it.
+            Sql("paldbecomerr", "UPDATE tblInvoiceDoc SET intSentDoc = 0 WHERE strInvDocID = 'IN-0001'")
+            NewInvoice("paldbecomerr", "IN-0003", "BOLT-10")
+            Host(oService, "TimerECommerce_Elapsed", Nothing, Nothing)
+            Assert.Equal(0, SentDoc("paldbecomerr", "IN-0003"))
+            Assert.Equal(1, SentDoc("paldbecomerr", "IN-0001"))
+            Assert.Contains(Mails("Invoice Already Processed"), Function(m) m.Contains("<td>I0001</td>"))
+
+            Sql("paldbecomerr", "UPDATE tblVendECom SET strERPPassword = 'wrong'")
+            Host(oService, "TimerECommerce_Elapsed", Nothing, Nothing)
+            Assert.Equal(0, SentDoc("paldbecomerr", "IN-0003"))
+            Assert.NotEmpty(Mails("ECommerce Synchronizing - Invalid ERP Account Password"))
+        Finally
+            Host(oService, "OnStop")
+            oEndpoint.Stop()
+        End Try
+    End Sub
 End Class

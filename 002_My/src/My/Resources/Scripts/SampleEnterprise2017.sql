@@ -556,10 +556,10 @@ INSERT INTO tblInvPrice (uidPriceBasedID, strPartNumber, strPricelist, decSellin
  ('D2B1A6C4-5E7F-4A8B-9C0D-1E2F3A4B5C6D', 'NUT-10', 'Retail', 2.4, 1.2, 0),
  ('D2B1A6C4-5E7F-4A8B-9C0D-1E2F3A4B5C6D', 'WASHER-10', 'Retail', 0.8, 0.4, 0)
 GO
-INSERT INTO tblCustomers (strCustName, strContact, strStreet1, strCity, strPostal, strCountry, strCountryCode, strEmail, decBalDue, decYTDPurch, decOpenOrders, bitCreditCtrl, decCreditLimit, bitCreditHold, bitInactive, dteSince, dteUpdated, uID, strTerm, strCurrency, strPricelist, strTaxCode, intDept) VALUES
- ('Acme Traders', 'Jane Smith', '12 Main Road', 'Cape Town', '8001', 'South Africa', 'ZA', 'acme@example.com', 0, 0, 0, 0, 0, 0, 0, '2026-03-01 00:00:00.000', '2026-03-01 00:00:00.000', 'B1D2F3A4-5C6E-4F70-8192-A3B4C5D6E7F8', '30 Days From Invoice', 'ZAR', 'Retail', 'VAT', 1),
- ('Bright Hardware', 'Peter Jones', '4 Long Street', 'Durban', '4001', 'South Africa', 'ZA', 'bright@example.com', 0, 0, 0, 0, 0, 0, 0, '2026-03-01 00:00:00.000', '2026-03-01 00:00:00.000', 'C2E3A4B5-6D7F-4081-92A3-B4C5D6E7F809', '30 Days From Invoice', 'ZAR', 'Retail', 'VAT', 1),
- ('Coastal Builders', 'Mary Brown', '9 Beach Road', 'Port Elizabeth', '6001', 'South Africa', 'ZA', 'coastal@example.com', 0, 0, 0, 0, 0, 0, 0, '2026-03-01 00:00:00.000', '2026-03-01 00:00:00.000', 'D3F4B5C6-7E80-4192-A3B4-C5D6E7F8091A', '30 Days From Invoice', 'ZAR', 'Retail', 'VAT', 1)
+INSERT INTO tblCustomers (strCustName, strContact, strStreet1, strStreet2, strCity, strProvince, strPostal, strCountry, strCountryCode, strPhone, strEmail, decBalDue, decYTDPurch, decOpenOrders, bitCreditCtrl, decCreditLimit, bitCreditHold, bitInactive, dteSince, dteUpdated, uID, strTerm, strCurrency, strPricelist, strTaxCode, intDept) VALUES
+ ('Acme Traders', 'Jane Smith', '12 Main Road', '', 'Cape Town', 'Western Cape', '8001', 'South Africa', 'ZA', '021 555 0100', 'acme@example.com', 0, 0, 0, 0, 0, 0, 0, '2026-03-01 00:00:00.000', '2026-03-01 00:00:00.000', 'B1D2F3A4-5C6E-4F70-8192-A3B4C5D6E7F8', '30 Days From Invoice', 'ZAR', 'Retail', 'VAT', 1),
+ ('Bright Hardware', 'Peter Jones', '4 Long Street', '', 'Durban', 'KwaZulu-Natal', '4001', 'South Africa', 'ZA', '031 555 0100', 'bright@example.com', 0, 0, 0, 0, 0, 0, 0, '2026-03-01 00:00:00.000', '2026-03-01 00:00:00.000', 'C2E3A4B5-6D7F-4081-92A3-B4C5D6E7F809', '30 Days From Invoice', 'ZAR', 'Retail', 'VAT', 1),
+ ('Coastal Builders', 'Mary Brown', '9 Beach Road', '', 'Port Elizabeth', 'Eastern Cape', '6001', 'South Africa', 'ZA', '041 555 0100', 'coastal@example.com', 0, 0, 0, 0, 0, 0, 0, '2026-03-01 00:00:00.000', '2026-03-01 00:00:00.000', 'D3F4B5C6-7E80-4192-A3B4-C5D6E7F8091A', '30 Days From Invoice', 'ZAR', 'Retail', 'VAT', 1)
 GO
 INSERT INTO tblVendors (strVendName, strVendDesc, strCity, strCurrency, bitInactive) VALUES
  ('Steel Supplies', 'Steel Supplies (Pty) Ltd', 'Johannesburg', 'ZAR', 0)
