@@ -11,6 +11,7 @@ Imports Xunit
 ''' </summary>
 Public Class ECommerceTests
     Private Const Url As String = "http://localhost:8098/"
+    Private Const Ownership2017 As String = "Obberen Accounting (c) 2017 NorreLio - All Rights Reserved"
 
     Private Shared Function Sql(ByVal strDatabase As String, ByVal strSql As String) As Object
         Using cnSql As New SqlConnection("Database=" & strDatabase & ";Server=" & Environment.MachineName & ";User ID=sa;Password=Secret1;Pooling=FALSE")
@@ -30,13 +31,17 @@ Public Class ECommerceTests
     End Sub
 
     ''' <summary>
-    ''' A company database with e-commerce on for the stand-in (the account's password as given), the
+    ''' A company database with e-commerce on for the stand-in (the account's URL and password as
+    ''' given, or encrypted with clEncryption where tblPOPIDetails marks the encrypting schema), the
     ''' settings that name it for the sync, and two new invoices, IN-0001 with a serial number.
     ''' </summary>
-    Private Shared Sub MakeCompany(ByVal strDatabase As String)
+    Private Shared Sub MakeCompany(ByVal strDatabase As String, Optional ByVal bEncrypted As Boolean = False)
+        Dim oEnc As New NorreLio.Obberen.Common.Settings.clEncryption
         Sql("master", "CREATE DATABASE " & strDatabase)
         Sql(strDatabase, "CREATE TABLE tblVersion (intVersion int, bitServerRunning bit); INSERT INTO tblVersion VALUES (23, 0);" &
-            "CREATE TABLE tblVendECom (strURL nvarchar(255), strERPAccountNo nvarchar(50), strERPPassword nvarchar(255), bitSyncAR bit); INSERT INTO tblVendECom VALUES ('localhost:8098', 'ACC100', 'Ecom1', 1);" &
+            If(bEncrypted, "CREATE TABLE tblPOPIDetails (intID int);", "") &
+            "CREATE TABLE tblVendECom (strURL nvarchar(255), strERPAccountNo nvarchar(50), strERPPassword nvarchar(255), bitSyncAR bit); INSERT INTO tblVendECom VALUES ('" &
+            If(bEncrypted, oEnc.uEncryptString("localhost:8098", Ownership2017), "localhost:8098") & "', 'ACC100', '" & If(bEncrypted, oEnc.uEncryptString("Ecom1", Ownership2017), "Ecom1") & "', 1);" &
             "CREATE TABLE tblCustomers (strCustName nvarchar(50), strStreet1 nvarchar(255), strStreet2 nvarchar(255), strCity nvarchar(50), strProvince nvarchar(50), strPostal nvarchar(50), strCountry nvarchar(50), strPhone nvarchar(50), strContact nvarchar(50));" &
             "INSERT INTO tblCustomers VALUES ('Acme', '12 Main Road', 'Suite 4', 'Cape Town', 'Western Cape', '8001', 'South Africa', '021 555 0100', 'Jane Smith');" &
             "CREATE TABLE tblInv (strPartNumber nvarchar(50), strDesc nvarchar(255)); INSERT INTO tblInv VALUES ('BOLT-10', 'Bolt 10mm'), ('NUT-10', 'Nut 10mm');" &
@@ -70,7 +75,7 @@ Public Class ECommerceTests
 
     <Fact>
     Public Sub Tick_PostsTheNewInvoices_AndMarksThemSent()
-        MakeCompany("paldbecom")
+        MakeCompany("paldbecom", True)
         Dim strHeld As String = Path.Combine(Path.GetTempPath(), "ecom" & Guid.NewGuid.ToString("N"))
         Dim oEndpoint As Net.HttpListener = ECommerceStandIn.ECommerce.Start(Url, strHeld, "ACC100", "Ecom1")
         Dim oService As New NorreLio.QuataRo.QuataRo
