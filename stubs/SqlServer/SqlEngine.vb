@@ -6,6 +6,7 @@
 Imports System.IO
 Imports System.Text
 Imports System.Text.RegularExpressions
+Imports System.Xml.XPath
 Imports Mono.Data.Sqlite
 
 Public Class SqlEngine
@@ -156,7 +157,7 @@ Public Class SqlEngine
         If Regex.IsMatch(strText, "^(BACKUP|RESTORE|CREATE\s+DATABASE|ALTER\s+DATABASE|DROP\s+DATABASE|ALTER\s+LOGIN)\b", Opts) Then
             Return SqlResult.Failure(102, "Incorrect syntax near '" & strText.Split(" "c)(0) & "'.", 15)
         End If
-        Return RunSqlite(oState, Rewrite(ExpandFunctions(oState, strText)), dicParams)
+        Return RunSqlite(oState, Rewrite(ExpandFunctions(oState, ShredXml(oState, strText, dicParams))), dicParams)
     End Function
 
     ''' <summary>
@@ -394,6 +395,49 @@ Public Class SqlEngine
                 Exit For
             Next
             If Not blnChanged Then Exit For
+        Next
+        Return strText
+    End Function
+
+    ''' <summary>
+    ''' An xml parameter's nodes: "@x.nodes('path') AS T(c)" becomes a temporary table with a row per
+    ''' node and a column per "T.c.value('path', 'type')" the statement reads (XPath relative to the
+    ''' node; no node gives NULL), which stand in their places.
+    ''' </summary>
+    Private Function ShredXml(ByVal oState As SessionState, ByVal strSql As String, ByVal dicParams As Dictionary(Of String, Object)) As String
+        Dim strText As String = strSql
+        For Each mNodes As Match In Regex.Matches(strSql, "(@\w+)\.nodes\s*\(\s*'((?:[^']|'')*)'\s*\)\s+(?:AS\s+)?(\w+)\s*\(\s*(\w+)\s*\)", Opts)
+            If Not dicParams.ContainsKey(mNodes.Groups(1).Value) Then Continue For
+            Dim strAlias As String = mNodes.Groups(3).Value
+            Dim lstValues As New List(Of String())
+            strText = Regex.Replace(strText, "\b" & strAlias & "\s*\.\s*" & mNodes.Groups(4).Value & "\s*\.\s*value\s*\(\s*'((?:[^']|'')*)'\s*,\s*'([^']*)'\s*\)",
+                                    Function(m)
+                                        lstValues.Add(New String() {m.Groups(1).Value.Replace("''", "'"), m.Groups(2).Value})
+                                        Return strAlias & ".v" & (lstValues.Count - 1)
+                                    End Function, Opts)
+            Dim strTable As String = "xml_" & strAlias
+            Dim cnDatabase As SqliteConnection = CType(oState.Connection, SqliteConnection)
+            Execute(cnDatabase, "DROP TABLE IF EXISTS temp." & strTable & "; CREATE TEMP TABLE " & strTable & " (" & String.Join(", ", lstValues.Select(Function(v, i) "v" & i & " " & v(1))) & ")")
+            Dim objXml As Object = dicParams(mNodes.Groups(1).Value)
+            If Not TypeOf objXml Is DBNull Then
+                For Each navNode As XPathNavigator In New XPathDocument(New StringReader(CStr(objXml))).CreateNavigator.Select(mNodes.Groups(2).Value.Replace("''", "'"))
+                    Using cmdRow As New SqliteCommand("INSERT INTO temp." & strTable & " VALUES (" & String.Join(", ", lstValues.Select(Function(v, i) "@v" & i)) & ")", cnDatabase)
+                        For i As Integer = 0 To lstValues.Count - 1
+                            Dim objValue As Object = navNode.Evaluate(lstValues(i)(0))
+                            If TypeOf objValue Is XPathNodeIterator Then
+                                Dim itNodes As XPathNodeIterator = CType(objValue, XPathNodeIterator)
+                                objValue = If(itNodes.MoveNext, CObj(itNodes.Current.Value), DBNull.Value)
+                            End If
+                            If lstValues(i)(1).StartsWith("bit", StringComparison.OrdinalIgnoreCase) AndAlso Not TypeOf objValue Is DBNull Then
+                                objValue = If(String.Equals(CStr(objValue), "true", StringComparison.OrdinalIgnoreCase) OrElse CStr(objValue) = "1", 1L, 0L)
+                            End If
+                            cmdRow.Parameters.Add(New SqliteParameter("@v" & i, ToSqlite(objValue)))
+                        Next
+                        cmdRow.ExecuteNonQuery()
+                    End Using
+                Next
+            End If
+            strText = strText.Replace(mNodes.Value, "temp." & strTable & " AS " & strAlias)
         Next
         Return strText
     End Function

@@ -605,7 +605,7 @@ Class clGLEntry
             cmdInsert.Parameters.AddWithValue("@SQCurrency", If(String.IsNullOrEmpty(aEntry.CurrencyCode), m_CurrencyCode, aEntry.CurrencyCode))
             cmdInsert.Parameters.AddWithValue("@SQExchange", If(aEntry.ExchangeRate = 0, m_ExchangeRate, aEntry.ExchangeRate))
             cmdInsert.Parameters.AddWithValue("@SQComment", If(aEntry.Comment, If(Comment, "")))
-            cmdInsert.Parameters.AddWithValue("@SQSource", If(aEntry.Source, If(Source, "")))
+            cmdInsert.Parameters.AddWithValue("@SQSource", If(String.IsNullOrEmpty(aEntry.Source), If(Source, ""), aEntry.Source))
             cmdInsert.Parameters.AddWithValue("@SQModule", CInt(CallingModule))
             cmdInsert.Parameters.AddWithValue("@SQEntryType", CInt(EntryType))
             cmdInsert.Parameters.AddWithValue("@SQPayType", CInt(PayType))

@@ -248,7 +248,13 @@ CREATE TABLE tblInvVend (
 )
 GO
 CREATE TABLE tblInvTracking (
- lngInvTrackID bigint
+ lngInvTrackID bigint, dteSystemDate datetime, dteJournalDate datetime, strUserName nvarchar(50), lngJourID bigint,
+ intModule int, strSource nvarchar(50), strDesc nvarchar(255), intEntryType int
+)
+GO
+CREATE TABLE tblInvTrackingDT (
+ lngInvTrackID bigint, intLineNo int, strPartNumber nvarchar(50), strLocName nvarchar(50), decQty decimal(18,4),
+ decValue decimal(18,4)
 )
 GO
 CREATE TABLE tblInvLotExt (
