@@ -6,13 +6,14 @@ Namespace NorreLio.Obberen.Common.Settings
 Public Module mEnums
 
     ''' <summary>
-    ''' Numbers 1 to 5 are the intAcctTypeID values of tblAccountType.
+    ''' Numbers 1 to 5 are the intAcctTypeID values of tblAccountType, as uCheckGLBalanced and
+    ''' clAcctLegend.IsCreditAccountType read them (1 assets … 5 expenses).
     ''' </summary>
     Public Enum PL_AccountType
-        OperatingIncome = 1
-        Asset = 2
-        Liability = 3
-        Equity = 4
+        Asset = 1
+        Liability = 2
+        Equity = 3
+        OperatingIncome = 4
         OperatingExpense = 5
         PL_AccType_Revenue = OperatingIncome
         PL_AccType_Asset = Asset
