@@ -591,6 +591,8 @@ Public Class SqlEngine
         strText = Regex.Replace(strText, "\bISNULL\s*\(", "IFNULL(", RegexOptions.IgnoreCase)
         strText = Regex.Replace(strText, "\bWITH\s*\(\s*NOLOCK\s*\)", "", RegexOptions.IgnoreCase)
         strText = Regex.Replace(strText, "(\[[^\]]+\]|\b\w+)\s*\+=\s*", "$1 = $1 + ")
+        ' A + beside a text literal joins text (SQLite's ||); the literals are matched whole.
+        strText = Regex.Replace(strText, "'(?:[^']|'')*'|\+", Function(m) If(m.Value <> "+" OrElse Not (strText.Substring(0, m.Index).TrimEnd.EndsWith("'") OrElse strText.Substring(m.Index + 1).TrimStart.StartsWith("'")), m.Value, "||"))
         If Regex.IsMatch(strText, "^\s*CREATE\s+TABLE\b", RegexOptions.IgnoreCase) Then
             strText = Regex.Replace(strText, "\(\s*max\s*\)", "", RegexOptions.IgnoreCase)
             strText = Regex.Replace(strText, "\b(n?varchar|n?char|n?text)\b(\s*\(\s*\d+\s*\))?", "$0 COLLATE NOCASE", RegexOptions.IgnoreCase)

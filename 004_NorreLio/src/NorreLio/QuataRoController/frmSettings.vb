@@ -32,10 +32,10 @@ Partial Public Class frmSettings
     ''' </summary>
     Private oReg As clSettings
     ''' <summary>
-    ''' A String field starts as Nothing. The VB = operator treats Nothing as equal to an empty
-    ''' string, but calling a member such as Length or Trim on it throws NullReferenceException.
+    ''' The company databases' name prefix (clDBOpts): the database lists show the names holding it,
+    ''' without it.
     ''' </summary>
-    Private PL_DatabasePrefix As String
+    Private PL_DatabasePrefix As String = NorreLio.Obberen.Common.Database.clDBOpts.DatabasePrefix
     ''' <summary>
     ''' These list fields start as Nothing until assigned. Calling Add or For Each before assignment
     ''' throws NullReferenceException rather than behaving as an empty list.
