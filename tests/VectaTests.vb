@@ -41,7 +41,8 @@ Public Class VectaTests
 
     ''' <summary>
     ''' The Enterprise sample with Vecta on and the FTP account in tblCoOpts, an invoice, a sales
-    ''' order, a quote and a vendor transaction; the service's settings point Vecta at it.
+    ''' order, a quote and a vendor transaction; the service's settings point Vecta at it; old
+    ''' files under /Import.
     ''' </summary>
     Private Shared Function Company(ByVal strFtpPassword As String, ByVal strVectaInstance As String) As NorreLio.QuataRo.QuataRo
         If CInt(Sql("master", "SELECT COUNT(*) FROM master.dbo.sysdatabases WHERE name = @p0", Db)) = 0 Then
@@ -55,6 +56,11 @@ Public Class VectaTests
                 "INSERT INTO tblOrderDocDT (strOrdDocID, intLineNo, strPartNumber, decQty) VALUES ('SO0001', 1, 'NUT-10', 5), ('SQ0001', 1, 'WASHER-10', 7), ('SQ0001', 2, 'BOLT-10', 1);" &
                 "INSERT INTO tblVendTrans (lngVendTrID, strVendName, decInvAmount, intTransType, bitReversed) VALUES (1, 'Steel Supplies', 250, 1, 0)")
         End If
+        ' Each upload is preceded by a delete of the old file, which fails where there is none.
+        Directory.CreateDirectory(Import)
+        For Each strFile As String In Files.Keys
+            File.WriteAllText(Path.Combine(Import, strFile & ".csv"), "old")
+        Next
         Dim oEnc As New clEncryption
         Sql(Db, "UPDATE tblCoOpts SET bitIsVectaRead = 1, strVectaFTPPath = @p0, strVectaFTPUserID = @p1, strVectaFTPPassword = @p2",
             oEnc.uEncryptString("127.0.0.1", Key), oEnc.uEncryptString("myspace", Key), oEnc.uEncryptString(strFtpPassword, Key))
@@ -93,11 +99,6 @@ Public Class VectaTests
 
     <Fact>
     Public Sub Tick_WritesTheFourteenViewsAsCsv_AndReplacesThemUnderImport()
-        ' Each upload is preceded by a delete of the old file, which fails where there is none.
-        Directory.CreateDirectory(Import)
-        For Each strFile As String In Files.Keys
-            File.WriteAllText(Path.Combine(Import, strFile & ".csv"), "old")
-        Next
         Try
             Tick(Company("Remote1", clSettingsServers.InstanceNamePlaceholder))
             For Each kvFile As KeyValuePair(Of String, String) In Files
@@ -120,9 +121,12 @@ Public Class VectaTests
             File.Delete(Path.Combine(Local, "ProductVendor.csv"))
             Tick(Company("Wrong1", clSettingsServers.InstanceNamePlaceholder))
             Assert.True(File.Exists(Path.Combine(Local, "ProductVendor.csv")))
+            Assert.Equal("old", File.ReadAllText(Path.Combine(Import, "ProductVendor.csv")))
             Assert.True(MailsAbout("Error uploading Vecta Sync Product Vendor File to Vecta FTP site.") > 0)
 
+            File.Delete(Path.Combine(Local, "ProductVendor.csv"))
             Tick(Company("Remote1", ""))
+            Assert.False(File.Exists(Path.Combine(Local, "ProductVendor.csv")))
             Using oLog As New EventLog("Application")
                 Assert.Contains(oLog.Entries.Cast(Of EventLogEntry), Function(e) e.TimeWritten >= dteFrom AndAlso e.Message = "Vecta Sync Settings Access Error: Vecta Sync Settings have not been setup properly.")
             End Using
