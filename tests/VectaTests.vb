@@ -72,6 +72,7 @@ Public Class VectaTests
         oSettings.Add(New clSettingsServers With {.InstanceName = "", .UserName = "sa", .Password = "Secret1"})
         oSettings.VectaInstance = strVectaInstance
         oSettings.VectaDatabase = clSettingsServers.InstanceNamePlaceholder & "," & Db
+        oSettings.VectaLastSync = Date.MinValue
         oSettings.ErrorReportOn = True
         oSettings.ErrorSMTP = "127.0.0.1"
         oSettings.ErrorFrom = "service@example.test"
@@ -101,6 +102,7 @@ Public Class VectaTests
     Public Sub Tick_WritesTheFourteenViewsAsCsv_AndReplacesThemUnderImport()
         Try
             Tick(Company("Remote1", clSettingsServers.InstanceNamePlaceholder))
+            Assert.True(New clSettings().VectaLastSync > Date.Now.AddMinutes(-5))
             For Each kvFile As KeyValuePair(Of String, String) In Files
                 Dim strLines() As String = File.ReadAllLines(Path.Combine(Local, kvFile.Key & ".csv"))
                 Assert.Equal(1 + CInt(Sql(Db, "SELECT COUNT(*) FROM [dbo].[Vecta." & kvFile.Value & "]")), strLines.Length)

@@ -38,6 +38,9 @@ Partial Public Class QuataRo
             ' blank.
             Exit Sub
         End Try
+        ' The run is recorded as TimerBackup records LastBackup, so TimerVecta's rule counts from it.
+        objSettings.VectaLastSync = Now
+        objSettings.SaveSettings()
 
         ' strConn is declared outside both loops. It is set to "" only here, once per run. After
         ' the first match it keeps the last matched connection string through later entries and
