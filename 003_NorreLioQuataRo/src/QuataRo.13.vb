@@ -171,6 +171,10 @@ Partial Public Class QuataRo
                             Dim datatable As New DataTable
                             datatable = FetchItemOnHand(NNconString, xInfo, xInfo(4), bUpdate)
 
+                            ' FetchItemOnHand gives Nothing when the company cannot be read: no
+                            ' rows to sync then.
+                            If datatable Is Nothing Then datatable = New DataTable
+
                             Ds = New DataSet
                             ' Clone copies only the schema, so the fetched rows are imported into
                             ' the new table one by one.
@@ -209,7 +213,9 @@ Partial Public Class QuataRo
                                              decAvailable = invGroup.Sum(Function(r) CInt(r("decAvailable"))),
                                              strVendItemCode = invGroup(0)("strVendItemCode"),
                                              strVendNo = invGroup(0)("strVendNo")
-
+                                    ' The query runs when it is listed, so it is listed before the
+                                    ' table it reads is cleared.
+                                    Dim iArr = grp.ToList
 
                                     Ds.Tables(0).Clear()
                                     ' The loop below writes by column position. The fetched column
@@ -221,7 +227,6 @@ Partial Public Class QuataRo
                                     Ds.Tables(0).Columns.Add("decLandedCostFactor", GetType(Decimal))
                                     Ds.Tables(0).Columns.Add("decLocalPrice", GetType(Decimal))
                                     Ds.Tables(0).Columns.Add("bitOtherCmp", GetType(Boolean))
-                                    Dim iArr = grp.ToList
 
                                     For t As Integer = 0 To iArr.Count - 1
                                         Dim dr As DataRow = Ds.Tables(0).Rows.Add()

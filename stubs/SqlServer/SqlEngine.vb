@@ -20,6 +20,8 @@ Public Class SqlEngine
         SqliteFunction.RegisterFunction(GetType(FnLen))
         SqliteFunction.RegisterFunction(GetType(FnCharIndex))
         SqliteFunction.RegisterFunction(GetType(FnHasDbAccess))
+        SqliteFunction.RegisterFunction(GetType(FnObjectId))
+        SqliteFunction.RegisterFunction(GetType(FnStuff))
     End Sub
 
     Public Sub New(ByVal strFolder As String)
@@ -77,6 +79,7 @@ Public Class SqlEngine
     Public Function Transaction(ByVal oState As SessionState, ByVal strCommand As String) As SqlResult
         Try
             Execute(CType(oState.Connection, SqliteConnection), strCommand)
+            oState.InTransaction = (strCommand = "BEGIN")
             Return Nothing
         Catch ex As SqliteException
             Return SqlResult.Failure(3902, ex.Message)
@@ -93,12 +96,14 @@ Public Class SqlEngine
             lstResults.Add(DefineObject(oState, strSql.Trim))
             Return lstResults
         End If
-        For Each strStatement As String In SplitStatements(strSql)
+        ' SqlBulkCopy's first batch has no semicolons around SET FMTONLY ON / OFF.
+        For Each strStatement As String In SplitStatements(Regex.Replace(strSql, "\bSET\s+FMTONLY\s+(ON|OFF)\b", ";$0;", Opts))
             Dim oResult As SqlResult = ExecuteStatement(oState, strStatement, dicParams)
             If oResult Is Nothing Then Continue For
             lstResults.Add(oResult)
             If oResult.ErrorMessage IsNot Nothing Then Exit For
         Next
+        oState.FmtOnly = False
         Return lstResults
     End Function
 
@@ -121,6 +126,25 @@ Public Class SqlEngine
         Dim strText As String = strStatement.Trim
         If strText.Length = 0 OrElse Regex.IsMatch(strText, "^SET\s+NOCOUNT\s+(ON|OFF)$", Opts) Then Return Nothing
         Dim mMatch As Match
+
+        ' SqlBulkCopy: the transaction count, the destination's columns without rows (FMTONLY), their
+        ' collations, then "insert bulk" naming the table the BULKLOAD message fills.
+        If Regex.IsMatch(strText, "^select\s+@@trancount$", Opts) Then
+            Return New SqlResult With {.Columns = New List(Of SqlColumn) From {New SqlColumn With {.Name = "", .Kind = ColumnKind.Int}}, .Rows = New List(Of Object()) From {New Object() {If(oState.InTransaction, 1, 0)}}}
+        End If
+        mMatch = Regex.Match(strText, "^SET\s+FMTONLY\s+(ON|OFF)$", Opts)
+        If mMatch.Success Then oState.FmtOnly = (mMatch.Groups(1).Value.ToUpperInvariant = "ON") : Return Nothing
+        mMatch = Regex.Match(strText, "^exec\s+\S*sp_tablecollations_100\s+N?'[^']*?\.?\[?([^'\]]+)\]?'$", Opts)
+        If mMatch.Success Then
+            Dim oCollations As SqlResult = RunSqlite(oState, "SELECT cid + 1 AS colid, name, NULL AS tds_collation, NULL AS collation_name FROM pragma_table_info('" & mMatch.Groups(1).Value.Replace("'", "''") & "')", dicParams)
+            If oCollations.Columns IsNot Nothing Then oCollations.Columns(2).Kind = ColumnKind.Binary
+            Return oCollations
+        End If
+        mMatch = Regex.Match(strText, "^insert\s+bulk\s+" & NameOrParam, Opts)
+        If mMatch.Success Then
+            oState.BulkTable = Value(Regex.Replace(mMatch.Groups(1).Value, "^\[?dbo\]?\.", "", RegexOptions.IgnoreCase), dicParams)
+            Return New SqlResult
+        End If
 
         mMatch = Regex.Match(strText, "^use\s+" & NameOrParam & "$", Opts)
         If mMatch.Success Then
@@ -156,7 +180,33 @@ Public Class SqlEngine
         If Regex.IsMatch(strText, "^(BACKUP|RESTORE|CREATE\s+DATABASE|ALTER\s+DATABASE|DROP\s+DATABASE|ALTER\s+LOGIN)\b", Opts) Then
             Return SqlResult.Failure(102, "Incorrect syntax near '" & strText.Split(" "c)(0) & "'.", 15)
         End If
-        Return RunSqlite(oState, Rewrite(ExpandFunctions(oState, strText)), dicParams)
+
+        ' A batch's variables (DECLARE, SELECT @v = …), a temporary table dropped when it exists, and
+        ' INSERT … EXEC sp_executesql running the batch a variable holds (its statements one a line).
+        mMatch = Regex.Match(strText, "^DECLARE\s+(@\w+)\s", Opts)
+        If mMatch.Success Then dicParams(mMatch.Groups(1).Value) = DBNull.Value : Return Nothing
+        mMatch = Regex.Match(strText, "^SELECT\s+(@\w+)\s*=\s*(.*)$", Opts)
+        If mMatch.Success Then
+            Dim oValue As SqlResult = ExecuteStatement(oState, "SELECT " & mMatch.Groups(2).Value, dicParams)
+            If oValue.ErrorMessage IsNot Nothing Then Return oValue
+            dicParams(mMatch.Groups(1).Value) = If(oValue.Rows.Count > 0, oValue.Rows(0)(0), DBNull.Value)
+            Return Nothing
+        End If
+        mMatch = Regex.Match(strText, "^IF\s+OBJECT_ID\s*\(\s*N?'tempdb\.\w*\.(#\w+)'\s*\)\s+IS\s+NOT\s+NULL\s+DROP\s+TABLE\s+#\w+$", Opts)
+        If mMatch.Success Then strText = "DROP TABLE IF EXISTS temp.[" & mMatch.Groups(1).Value & "]"
+        mMatch = Regex.Match(strText, "^INSERT\s+INTO\s+" & NameOrParam.Replace("\w+)", "#?\w+)") & "\s*\(([^)]*)\)\s*EXEC\s+(?:sys\.)?sp_executesql\s+(@\w+)$", Opts)
+        If mMatch.Success Then
+            Dim lstRows As New List(Of Object())
+            If Not TypeOf dicParams(mMatch.Groups(3).Value) Is DBNull Then
+                For Each oPart As SqlResult In Execute(oState, CStr(dicParams(mMatch.Groups(3).Value)).Replace(vbCr, ";"), dicParams)
+                    If oPart.ErrorMessage IsNot Nothing Then Return oPart
+                    lstRows.AddRange(oPart.Rows)
+                Next
+            End If
+            Return InsertRows(oState, mMatch.Groups(1).Value.Trim("["c, "]"c), mMatch.Groups(2).Value.Split(","c).Select(Function(c) c.Trim.Trim("["c, "]"c)).ToList, lstRows)
+        End If
+        ' OBJECT_ID of a computed name ("[db].[dbo].[table]") looks in that database's file.
+        Return RunSqlite(oState, Regex.Replace(Rewrite(ExpandFunctions(oState, strText)), "\bOBJECT_ID\s*\(", "OBJECT_ID('" & MasterFile.Replace("'", "''") & "', ", RegexOptions.IgnoreCase), dicParams)
     End Function
 
     ''' <summary>
@@ -166,6 +216,13 @@ Public Class SqlEngine
     Private Function RunSqlite(ByVal oState As SessionState, ByVal strSql As String, ByVal dicParams As Dictionary(Of String, Object)) As SqlResult
         Dim cnDatabase As SqliteConnection = CType(oState.Connection, SqliteConnection)
         Try
+            ' Another database's table ("[db].[table]" once dbo is gone): its file attached under its name.
+            For Each mOther As Match In Regex.Matches(strSql, "\[([^\]]+)\]\s*\.\s*\[")
+                Dim strFile As String = DatabaseFile(mOther.Groups(1).Value)
+                If strFile IsNot Nothing AndAlso Scalar(cnDatabase, "SELECT COUNT(*) FROM pragma_database_list WHERE name = @n", mOther.Groups(1).Value).Equals(0L) Then
+                    Execute(cnDatabase, "ATTACH DATABASE '" & strFile.Replace("'", "''") & "' AS [" & mOther.Groups(1).Value & "]")
+                End If
+            Next
             Using cmdSql As New SqliteCommand(strSql, cnDatabase)
                 For Each mParam As Match In Regex.Matches(strSql, "@\w+")
                     If dicParams.ContainsKey(mParam.Value) AndAlso Not cmdSql.Parameters.Contains(mParam.Value) Then
@@ -200,6 +257,7 @@ Public Class SqlEngine
                     For i As Integer = 0 To oResult.Columns.Count - 1
                         SetKind(oResult.Columns(i), strDeclared(i), oResult.Rows, i)
                     Next
+                    If oState.FmtOnly Then oResult.Rows.Clear()
                     Return oResult
                 End Using
             End Using
@@ -264,6 +322,31 @@ Public Class SqlEngine
         If strMessage.Contains("already exists") Then Return SqlResult.Failure(2714, "There is already an object named in the database. " & strMessage)
         If strMessage.Contains("syntax error") Then Return SqlResult.Failure(102, "Incorrect syntax. " & strMessage, 15)
         Return SqlResult.Failure(50000, strMessage)
+    End Function
+
+    ''' <summary>
+    ''' The rows of a BULKLOAD message, into the table the last "insert bulk" named, in the session's
+    ''' transaction.
+    ''' </summary>
+    Public Function BulkInsert(ByVal oState As SessionState, ByVal lstNames As List(Of String), ByVal lstRows As List(Of Object())) As SqlResult
+        Return InsertRows(oState, oState.BulkTable, lstNames, lstRows)
+    End Function
+
+    Private Function InsertRows(ByVal oState As SessionState, ByVal strTable As String, ByVal lstNames As List(Of String), ByVal lstRows As List(Of Object())) As SqlResult
+        Dim cnDatabase As SqliteConnection = CType(oState.Connection, SqliteConnection)
+        Try
+            For Each objRow() As Object In lstRows
+                Using cmdRow As New SqliteCommand("INSERT INTO [" & strTable & "] ([" & String.Join("], [", lstNames) & "]) VALUES (" & String.Join(", ", Enumerable.Range(0, lstNames.Count).Select(Function(i) "@c" & i)) & ")", cnDatabase)
+                    For i As Integer = 0 To lstNames.Count - 1
+                        cmdRow.Parameters.Add(New SqliteParameter("@c" & i, ToSqlite(objRow(i))))
+                    Next
+                    cmdRow.ExecuteNonQuery()
+                End Using
+            Next
+        Catch ex As SqliteException
+            Return MapError(ex)
+        End Try
+        Return New SqlResult With {.RowsAffected = lstRows.Count}
     End Function
 
 #End Region
@@ -581,7 +664,13 @@ Public Class SqlEngine
     End Function
 
     Friend Shared Function Rewrite(ByVal strSql As String) As String
+        Const Literal As String = "(?>'(?:[^']|'')*')"
         Dim strText As String = Regex.Replace(strSql, "(?<![\w'])N'", "'")
+        ' (SELECT x FROM … FOR XML PATH(''), TYPE).value('.', …): the rows' x joined into one text.
+        strText = Regex.Replace(strText, "\(\s*SELECT\s+((?:" & Literal & "|[^'])*?)\s+FROM\s+((?:" & Literal & "|[^'])*?)\s+FOR\s+XML\s+PATH\s*\(\s*''\s*\)\s*(?:,\s*TYPE\s*\)\s*\.\s*value\s*\(\s*'\.'\s*,\s*'[^']*'\s*\)|\))", "(SELECT group_concat($1, '') FROM $2)", Opts)
+        ' A + beside a quoted text joins texts (SQLite's ||).
+        strText = Regex.Replace(strText, Literal & "|\+(?!=)", Function(m) If(m.Value <> "+" OrElse Not (Regex.IsMatch(strText.Substring(0, m.Index), "'\s*$") OrElse Regex.IsMatch(strText.Substring(m.Index + 1), "^\s*'")), m.Value, "||"))
+        strText = Regex.Replace(strText, "\bCONVERT\s*\(\s*datetime\s*,\s*(" & Literal & ")\s*,\s*\d+\s*\)", "$1", RegexOptions.IgnoreCase)
         strText = Regex.Replace(strText, "\bmaster\s*\.\s*(dbo)?\s*\.\s*sysdatabases\b", "mcat.sysdatabases", RegexOptions.IgnoreCase)
         strText = Regex.Replace(strText, "\b(master\s*\.\s*)?sys\s*\.\s*master_files\b", "sys_master_files", RegexOptions.IgnoreCase)
         strText = Regex.Replace(strText, "\bsys\s*\.\s*(databases|tables|columns)\b", "sys_$1", RegexOptions.IgnoreCase)
@@ -595,7 +684,10 @@ Public Class SqlEngine
             strText = Regex.Replace(strText, "\(\s*max\s*\)", "", RegexOptions.IgnoreCase)
             strText = Regex.Replace(strText, "\b(n?varchar|n?char|n?text)\b(\s*\(\s*\d+\s*\))?", "$0 COLLATE NOCASE", RegexOptions.IgnoreCase)
             strText = Regex.Replace(strText, "\b(big)?int\s+IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)(\s+NOT\s+NULL)?(\s+PRIMARY\s+KEY)?", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
+            strText = Regex.Replace(strText, "^\s*CREATE\s+TABLE\s+#", "CREATE TEMP TABLE #", RegexOptions.IgnoreCase)
         End If
+        ' A temporary table (#name) keeps its name in SQLite's temp schema.
+        strText = Regex.Replace(strText, "(?<![\w\[#'])#(\w+)", "[#$1]")
         Return RewriteTop(strText)
     End Function
 
@@ -757,6 +849,33 @@ Public Class FnCharIndex
 End Class
 
 ''' <summary>
+''' OBJECT_ID(master file, "[db].[dbo].[name]" or "[db].[name]"): the table's or view's row id in
+''' that database's file, NULL when the database or the object is missing.
+''' </summary>
+<SqliteFunction(Name:="OBJECT_ID", Arguments:=2, FuncType:=FunctionType.Scalar)>
+Public Class FnObjectId
+    Inherits SqliteFunction
+    Public Overrides Function Invoke(ByVal args() As Object) As Object
+        If args(1) Is Nothing OrElse TypeOf args(1) Is DBNull Then Return DBNull.Value
+        Dim strParts() As String = Convert.ToString(args(1)).Split("."c).Select(Function(p) p.Trim("["c, "]"c)).ToArray
+        If strParts.Length < 2 Then Return DBNull.Value
+        Using cnMaster As New SqliteConnection("Data Source=" & Convert.ToString(args(0)) & ";Version=3;")
+            cnMaster.Open()
+            Dim cmdFile As New SqliteCommand("SELECT filename FROM sysdatabases WHERE name = @n", cnMaster)
+            cmdFile.Parameters.Add(New SqliteParameter("@n", strParts(0)))
+            Dim objFile As Object = cmdFile.ExecuteScalar()
+            If objFile Is Nothing OrElse TypeOf objFile Is DBNull Then Return DBNull.Value
+            Using cnOther As New SqliteConnection("Data Source=" & CStr(objFile) & ";Version=3;")
+                cnOther.Open()
+                Dim cmdObject As New SqliteCommand("SELECT rowid FROM sqlite_master WHERE type IN ('table', 'view') AND name = @n COLLATE NOCASE", cnOther)
+                cmdObject.Parameters.Add(New SqliteParameter("@n", strParts(strParts.Length - 1)))
+                Return If(cmdObject.ExecuteScalar(), DBNull.Value)
+            End Using
+        End Using
+    End Function
+End Class
+
+''' <summary>
 ''' Every login of the stand-in may use every database.
 ''' </summary>
 <SqliteFunction(Name:="HAS_DBACCESS", Arguments:=1, FuncType:=FunctionType.Scalar)>
@@ -764,6 +883,21 @@ Public Class FnHasDbAccess
     Inherits SqliteFunction
     Public Overrides Function Invoke(ByVal args() As Object) As Object
         Return 1L
+    End Function
+End Class
+
+''' <summary>
+''' STUFF(text, start, length, insert): the text with length characters from start replaced.
+''' </summary>
+<SqliteFunction(Name:="STUFF", Arguments:=4, FuncType:=FunctionType.Scalar)>
+Public Class FnStuff
+    Inherits SqliteFunction
+    Public Overrides Function Invoke(ByVal args() As Object) As Object
+        If args.Take(3).Any(Function(a) a Is Nothing OrElse TypeOf a Is DBNull) Then Return DBNull.Value
+        Dim strText As String = Convert.ToString(args(0))
+        Dim intStart As Integer = CInt(args(1)) - 1
+        If intStart < 0 OrElse intStart > strText.Length Then Return DBNull.Value
+        Return strText.Remove(intStart, Math.Min(CInt(args(2)), strText.Length - intStart)).Insert(intStart, Convert.ToString(args(3)))
     End Function
 End Class
 

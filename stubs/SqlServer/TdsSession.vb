@@ -1,6 +1,6 @@
 ' Stand-in for SQL Server (a host we lack here): one client connection speaking TDS 7.4 as Mono's
 ' SqlClient does: PRELOGIN (no encryption), LOGIN7, SQL batches, RPC (sp_executesql and procedures by
-' name), transaction requests and attention. The statements go to SqlEngine.
+' name), transaction requests, bulk loads (SqlBulkCopy) and attention. The statements go to SqlEngine.
 Imports System.IO
 Imports System.Net.Sockets
 Imports System.Text
@@ -31,6 +31,7 @@ Public Class TdsSession
                     Case &H1 : Batch(bytMessage)
                     Case &H3 : Rpc(bytMessage)
                     Case &HE : TransactionRequest(bytMessage)
+                    Case &H7 : BulkLoad(bytMessage)
                     Case &H6 : WriteDone(&HFD, &H20, 0, 0) : Flush()
                     Case Else : Exit Do
                 End Select
@@ -192,6 +193,31 @@ Public Class TdsSession
             lstResults = m_Engine.ExecuteProcedure(m_State, strProcedure, lstValues)
         End If
         WriteResults(lstResults, True)
+        Flush()
+    End Sub
+
+    ''' <summary>
+    ''' BULKLOAD: COLMETADATA of the columns sent, ROW tokens, DONE; the table is the one the batch
+    ''' before named ("insert bulk").
+    ''' </summary>
+    Private Sub BulkLoad(ByVal bytMessage() As Byte)
+        Dim oReader As New BinaryReader(New MemoryStream(bytMessage))
+        Dim lstNames As New List(Of String)
+        Dim lstTypes As New List(Of TdsValues.TypeInfo)
+        Dim lstRows As New List(Of Object())
+        If oReader.ReadByte() = &H81 Then
+            Dim intColumns As Integer = oReader.ReadUInt16()
+            For i As Integer = 1 To intColumns
+                oReader.ReadUInt32()
+                oReader.ReadUInt16()
+                lstTypes.Add(TdsValues.ReadTypeInfo(oReader))
+                lstNames.Add(Encoding.Unicode.GetString(oReader.ReadBytes(oReader.ReadByte() * 2)))
+            Next
+            Do While oReader.ReadByte() = &HD1
+                lstRows.Add(lstTypes.Select(Function(t) TdsValues.ReadValue(oReader, t)).ToArray)
+            Loop
+        End If
+        WriteResults(New List(Of SqlResult) From {m_Engine.BulkInsert(m_State, lstNames, lstRows)}, False)
         Flush()
     End Sub
 

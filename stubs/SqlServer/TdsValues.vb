@@ -46,6 +46,9 @@ Public Class SessionState
     Public Database As String = "master"
     Public Connection As Object
     Public TransactionNumber As Long = 0
+    Public InTransaction As Boolean
+    Public FmtOnly As Boolean
+    Public BulkTable As String
 End Class
 
 Public Module TdsValues

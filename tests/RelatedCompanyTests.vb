@@ -1,0 +1,109 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Reflection
+Imports NorreLio.Obberen.Common.Database
+Imports NorreLio.QuataRo.Common
+Imports Xunit
+
+''' <summary>
+''' TimerRelatedCompany's sync from member companies into their group company on the SQL Server
+''' stand-in (started by tests/run-in-loopback.sh with the login sa / Secret1). Member and group are
+''' copies of clDBOpts' Business sample.
+''' </summary>
+Public Class RelatedCompanyTests
+    Private Shared ReadOnly Master As String = "Database=master;Server=" & Environment.MachineName & ";User ID=sa;Password=Secret1;Pooling=FALSE"
+    ''' <summary>tblCustomers' columns FetchCustomerFile reads without a NULL check, which the sample leaves NULL.</summary>
+    Private Const CustomerTexts As String = "strStreet2,strProvince,strPhone,strCellPhone,strFax,strVAT,strCK,strField1,strField2,strField3,strField4,strField5,strField6,strNotes,strCustDesc," &
+        "strField7,strField8,strField9,strField10,strField11,strField12,strEmailInv,strEmailStat,strCustCategory,strMatrixType,strParentCust,strWebsite,strRSTTerminalSync,strEmailOso," &
+        "strField13,strField14,strField15,strField16,strField17,strField18"
+    Private Const CustomerNumbers As String = "intDelMethod,decIntRate,decBalDueF,decYTDPurchF,decOpenOrdersF,decTradeDiscPerc,decCreditLimitOverride,intPartialBackorders,bitWithholdTax," &
+        "bitMatrixType,bitInvWorkflowNew,bitInvWorkflowDA,bitInvWorkflowSO,intNAPrintMethod,bitExclCommission"
+
+    Private Shared Function Sql(ByVal strDatabase As String, ByVal strSql As String, ParamArray aobjValues() As Object) As Object
+        Using cnSql As New SqlConnection(Master.Replace("Database=master", "Database=" & strDatabase))
+            cnSql.Open()
+            Dim cmdSql As New SqlCommand(strSql, cnSql)
+            For i As Integer = 0 To aobjValues.Length - 1
+                cmdSql.Parameters.AddWithValue("@p" & i, aobjValues(i))
+            Next
+            Return cmdSql.ExecuteScalar
+        End Using
+    End Function
+
+    ''' <summary>A copy of the Business sample (restored through clDBOpts when missing) under another name.</summary>
+    Private Shared Sub MakeCompany(ByVal strDatabase As String)
+        If CInt(Sql("master", "SELECT COUNT(*) FROM master.dbo.sysdatabases WHERE name = 'paldbSampleBusiness'")) = 0 Then
+            Using cnMaster As New SqlConnection(Master)
+                cnMaster.Open()
+                Call New clDBOpts(cnMaster, clDBOpts.ObberenApplication.Business).RestoreSampleDB()
+            End Using
+        End If
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), strDatabase & Guid.NewGuid.ToString("N") & ".palbk")
+        Sql("master", "BACKUP DATABASE [paldbSampleBusiness] TO DISK = @p0", strFile)
+        Sql("master", "RESTORE DATABASE [" & strDatabase & "] FROM DISK = @p0 WITH REPLACE", strFile)
+    End Sub
+
+    Private Shared Sub Host(ByVal oService As NorreLio.QuataRo.QuataRo, ByVal strMethod As String, ParamArray args() As Object)
+        GetType(NorreLio.QuataRo.QuataRo).GetMethod(strMethod, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oService, args)
+    End Sub
+
+    <Fact>
+    Public Sub Tick_CopiesTheMembersItemsStockCustomersCreditAndPrices_SecondTickUpdatesWithoutDoubling_MissingMemberOnlyLogged()
+        MakeCompany("paldbRelMember")
+        MakeCompany("paldbRelGroup")
+        ' The member: a fourth item without a price, customers with the columns the fetch reads, credit control on one.
+        Sql("paldbRelMember", "INSERT INTO tblInv (strPartNumber, strDesc, strCategory, intType, bitInvSerialType, strInvSerialType, strBarcode, bitInactive, bitOtherCmp, strUnitOfMeasure) VALUES ('PIPE-20', 'Pipe 20mm', 'General', 1, 0, '', 'BC0004', 0, 0, 'EA');" &
+            "INSERT INTO tblInvExt (strPartNumber, strLocName, strAcctSet, bitDefault, bitInactive, decOnHand, decAvail, decValue) VALUES ('PIPE-20', 'MAIN', 'Default', 1, 0, 7, 7, 0);" &
+            "UPDATE tblCustomers SET " & String.Join(", ", CustomerTexts.Split(","c).Select(Function(c) c & " = ''")) & ", " & String.Join(", ", CustomerNumbers.Split(","c).Select(Function(c) c & " = 0")) & ", dteCreditLimitExpiryDate = '2027-02-28 00:00:00.000';" &
+            "UPDATE tblCustomers SET bitCreditCtrl = 1, decCreditLimit = 5000, decIntRate = 2 WHERE strCustName = 'Acme Traders'")
+        ' The group: no items, stock, customers or prices yet; a second supplier for the missing member.
+        Sql("paldbRelGroup", "DELETE FROM tblInv; DELETE FROM tblInvExt; DELETE FROM tblInvVend; DELETE FROM tblCustomers; DELETE FROM tblInvPrice; DELETE FROM tblPricelists; DELETE FROM tblPriceListsByDate;" &
+            "UPDATE tblCoOpts SET strDimUnitOfMeasure = ''; INSERT INTO tblVendors (strVendName) VALUES ('Gone Supplies')")
+
+        Dim oSettings As New clSettings
+        For Each oOld As clSettingsServers In New ArrayList(oSettings)
+            oSettings.Remove(oOld.InstanceName)
+        Next
+        oSettings.Add(New clSettingsServers With {.InstanceName = "", .UserName = "sa", .Password = "Secret1"})
+        oSettings.RelatedCmpSyncOn = True
+        oSettings.RelatedCompanyInstance = clSettingsServers.InstanceNamePlaceholder
+        ' As the Related Company tab writes it: the group, then its members, the first of them gone.
+        oSettings.RelatedCompanyDatabase = "<Default Instance>,paldbRelGroup $$ <Default Instance>,paldbRelGone,MAIN,MAIN,Gone Supplies,False,True,False,False,False,, || " &
+            "<Default Instance>,paldbRelMember,MAIN,MAIN,Steel Supplies,True,True,True,True,True,Retail,Retail"
+        oSettings.SaveSettings()
+
+        Dim oService As New NorreLio.QuataRo.QuataRo
+        Host(oService, "OnStart", New Object() {New String() {}})
+        Try
+            Dim dteFrom As Date = Date.Now.AddSeconds(-1)
+            Host(oService, "TimerRelatedCompany_Elapsed", Nothing, Nothing)
+            Using oLog As New EventLog("Application")
+                Assert.Contains(oLog.Entries.Cast(Of EventLogEntry), Function(e) e.TimeWritten >= dteFrom AndAlso e.Message = "No Records to sync on Company for Item On Hand")
+            End Using
+            Const Group As String = "paldbRelGroup"
+            Assert.Equal(4, CInt(Sql(Group, "SELECT COUNT(*) FROM tblInv INNER JOIN tblInvExt ON tblInv.strPartNumber = tblInvExt.strPartNumber AND tblInvExt.bitDefault = 1 WHERE bitOtherCmp = 1")))
+            Assert.Equal(4, CInt(Sql(Group, "SELECT COUNT(*) FROM tblInvVend WHERE strVendName = 'Steel Supplies' AND strLocName = 'MAIN' AND bitOtherCmp = 1")))
+            Assert.Equal(7D, CDec(Sql(Group, "SELECT decOnHand FROM tblInvVend WHERE strPartNumber = 'PIPE-20'")))
+            Assert.Equal(3, CInt(Sql(Group, "SELECT COUNT(*) FROM tblCustomers")))
+            Assert.Equal(5000D, CDec(Sql(Group, "SELECT decCreditLimit FROM tblCustomers WHERE strCustName = 'Acme Traders' AND bitCreditCtrl = 1 AND decIntRate = 2")))
+            Assert.Equal(5D, CDec(Sql(Group, "SELECT decSelling FROM tblInvPrice WHERE strPartNumber = 'BOLT-10' AND strPricelist = 'Retail'")))
+            Assert.Equal(0D, CDec(Sql(Group, "SELECT decSelling FROM tblInvPrice WHERE strPartNumber = 'PIPE-20' AND strPricelist = 'Retail'")))
+
+            ' Changes in the member reach the group on the next tick; nothing is doubled.
+            Sql("paldbRelMember", "UPDATE tblInv SET strDesc = 'Bolt 10mm zinc' WHERE strPartNumber = 'BOLT-10'; UPDATE tblInvExt SET decOnHand = 80 WHERE strPartNumber = 'BOLT-10';" &
+                "UPDATE tblCustomers SET decCreditLimit = 6000 WHERE strCustName = 'Acme Traders'; UPDATE tblInvPrice SET decSelling = 5.5 WHERE strPartNumber = 'BOLT-10'")
+            Host(oService, "TimerRelatedCompany_Elapsed", Nothing, Nothing)
+            Assert.Equal("Bolt 10mm zinc", CStr(Sql(Group, "SELECT strDesc FROM tblInv WHERE strPartNumber = 'BOLT-10'")))
+            Assert.Equal(80D, CDec(Sql(Group, "SELECT decOnHand FROM tblInvVend WHERE strPartNumber = 'BOLT-10'")))
+            Assert.Equal(6000D, CDec(Sql(Group, "SELECT decCreditLimit FROM tblCustomers WHERE strCustName = 'Acme Traders'")))
+            Assert.Equal(5.5D, CDec(Sql(Group, "SELECT decSelling FROM tblInvPrice WHERE strPartNumber = 'BOLT-10'")))
+            Assert.Equal(4, CInt(Sql(Group, "SELECT COUNT(*) FROM tblInv")))
+            Assert.Equal(4, CInt(Sql(Group, "SELECT COUNT(*) FROM tblInvVend")))
+            Assert.Equal(3, CInt(Sql(Group, "SELECT COUNT(*) FROM tblCustomers")))
+            Assert.Equal(4, CInt(Sql(Group, "SELECT COUNT(*) FROM tblInvPrice")))
+            Assert.Equal(1, CInt(Sql(Group, "SELECT COUNT(*) FROM tblPricelists")))
+        Finally
+            Host(oService, "OnStop")
+        End Try
+    End Sub
+End Class
