@@ -32,10 +32,9 @@ Partial Public Class frmSettings
     ''' </summary>
     Private oReg As clSettings
     ''' <summary>
-    ''' A String field starts as Nothing. The VB = operator treats Nothing as equal to an empty
-    ''' string, but calling a member such as Length or Trim on it throws NullReferenceException.
+    ''' The company databases' name prefix, as the service's PL_DatabasePrefix.
     ''' </summary>
-    Private PL_DatabasePrefix As String
+    Private PL_DatabasePrefix As String = "paldb"
     ''' <summary>
     ''' These list fields start as Nothing until assigned. Calling Add or For Each before assignment
     ''' throws NullReferenceException rather than behaving as an empty list.
