@@ -667,7 +667,7 @@ Public Class SqlEngine
         Const Literal As String = "(?>'(?:[^']|'')*')"
         Dim strText As String = Regex.Replace(strSql, "(?<![\w'])N'", "'")
         ' (SELECT x FROM … FOR XML PATH(''), TYPE).value('.', …): the rows' x joined into one text.
-        strText = Regex.Replace(strText, "\(\s*SELECT\s+((?:" & Literal & "|[^'])*?)\s+FROM\s+((?:" & Literal & "|[^'])*?)\s+FOR\s+XML\s+PATH\s*\(\s*''\s*\)\s*(?:,\s*TYPE\s*\)\s*\.\s*value\s*\(\s*'\.'\s*,\s*'[^']*'\s*\)|\))", "(SELECT group_concat($1, '') FROM $2)", Opts)
+        If strText.IndexOf("FOR XML", StringComparison.OrdinalIgnoreCase) >= 0 Then strText = Regex.Replace(strText, "\(\s*SELECT\s+((?:" & Literal & "|[^'])*?)\s+FROM\s+((?:" & Literal & "|[^'])*?)\s+FOR\s+XML\s+PATH\s*\(\s*''\s*\)\s*(?:,\s*TYPE\s*\)\s*\.\s*value\s*\(\s*'\.'\s*,\s*'[^']*'\s*\)|\))", "(SELECT group_concat($1, '') FROM $2)", Opts)
         ' A + beside a quoted text joins texts (SQLite's ||).
         strText = Regex.Replace(strText, Literal & "|\+(?!=)", Function(m) If(m.Value <> "+" OrElse Not (Regex.IsMatch(strText.Substring(0, m.Index), "'\s*$") OrElse Regex.IsMatch(strText.Substring(m.Index + 1), "^\s*'")), m.Value, "||"))
         strText = Regex.Replace(strText, "\bCONVERT\s*\(\s*datetime\s*,\s*(" & Literal & ")\s*,\s*\d+\s*\)", "$1", RegexOptions.IgnoreCase)
