@@ -12,12 +12,6 @@ Imports Xunit
 ''' </summary>
 Public Class RelatedCompanyTests
     Private Shared ReadOnly Master As String = "Database=master;Server=" & Environment.MachineName & ";User ID=sa;Password=Secret1;Pooling=FALSE"
-    ''' <summary>tblCustomers' columns FetchCustomerFile reads without a NULL check, which the sample leaves NULL.</summary>
-    Private Const CustomerTexts As String = "strStreet2,strProvince,strPhone,strCellPhone,strFax,strVAT,strCK,strField1,strField2,strField3,strField4,strField5,strField6,strNotes,strCustDesc," &
-        "strField7,strField8,strField9,strField10,strField11,strField12,strEmailInv,strEmailStat,strCustCategory,strMatrixType,strParentCust,strWebsite,strRSTTerminalSync,strEmailOso," &
-        "strField13,strField14,strField15,strField16,strField17,strField18"
-    Private Const CustomerNumbers As String = "intDelMethod,decIntRate,decBalDueF,decYTDPurchF,decOpenOrdersF,decTradeDiscPerc,decCreditLimitOverride,intPartialBackorders,bitWithholdTax," &
-        "bitMatrixType,bitInvWorkflowNew,bitInvWorkflowDA,bitInvWorkflowSO,intNAPrintMethod,bitExclCommission"
 
     Private Shared Function Sql(ByVal strDatabase As String, ByVal strSql As String, ParamArray aobjValues() As Object) As Object
         Using cnSql As New SqlConnection(Master.Replace("Database=master", "Database=" & strDatabase))
@@ -51,14 +45,13 @@ Public Class RelatedCompanyTests
     Public Sub Tick_CopiesTheMembersItemsStockCustomersCreditAndPrices_SecondTickUpdatesWithoutDoubling_MissingMemberOnlyLogged()
         MakeCompany("paldbRelMember")
         MakeCompany("paldbRelGroup")
-        ' The member: a fourth item without a price, customers with the columns the fetch reads, credit control on one.
+        ' The member: a fourth item without a price, credit control on one customer.
         Sql("paldbRelMember", "INSERT INTO tblInv (strPartNumber, strDesc, strCategory, intType, bitInvSerialType, strInvSerialType, strBarcode, bitInactive, bitOtherCmp, strUnitOfMeasure) VALUES ('PIPE-20', 'Pipe 20mm', 'General', 1, 0, '', 'BC0004', 0, 0, 'EA');" &
             "INSERT INTO tblInvExt (strPartNumber, strLocName, strAcctSet, bitDefault, bitInactive, decOnHand, decAvail, decValue) VALUES ('PIPE-20', 'MAIN', 'Default', 1, 0, 7, 7, 0);" &
-            "UPDATE tblCustomers SET " & String.Join(", ", CustomerTexts.Split(","c).Select(Function(c) c & " = ''")) & ", " & String.Join(", ", CustomerNumbers.Split(","c).Select(Function(c) c & " = 0")) & ", dteCreditLimitExpiryDate = '2027-02-28 00:00:00.000';" &
             "UPDATE tblCustomers SET bitCreditCtrl = 1, decCreditLimit = 5000, decIntRate = 2 WHERE strCustName = 'Acme Traders'")
         ' The group: no items, stock, customers or prices yet; a second supplier for the missing member.
         Sql("paldbRelGroup", "DELETE FROM tblInv; DELETE FROM tblInvExt; DELETE FROM tblInvVend; DELETE FROM tblCustomers; DELETE FROM tblInvPrice; DELETE FROM tblPricelists; DELETE FROM tblPriceListsByDate;" &
-            "UPDATE tblCoOpts SET strDimUnitOfMeasure = ''; INSERT INTO tblVendors (strVendName) VALUES ('Gone Supplies')")
+            "INSERT INTO tblVendors (strVendName) VALUES ('Gone Supplies')")
 
         Dim oSettings As New clSettings
         For Each oOld As clSettingsServers In New ArrayList(oSettings)

@@ -138,29 +138,29 @@ CREATE TABLE tblDeliveryMethods (
 )
 GO
 CREATE TABLE tblCustomers (
- strCustName nvarchar(50), strStreet1 nvarchar(255), strStreet2 nvarchar(255), strCity nvarchar(50),
- strProvince nvarchar(50), strPostal nvarchar(50), strPhone nvarchar(50), strCellPhone nvarchar(50),
- strFax nvarchar(50), strEmail nvarchar(255), strVAT nvarchar(50), strCK nvarchar(50), decBalDue decimal(18,4),
- decYTDPurch decimal(18,4), decOpenOrders decimal(18,4), intDelMethod int, bitCreditCtrl bit,
- decCreditLimit decimal(18,4), bitCreditHold bit, bitInactive bit, dteUpdated datetime,
- strContact nvarchar(50), strField1 nvarchar(50), strField2 nvarchar(50), strField3 nvarchar(50),
- strField4 nvarchar(50), strField5 nvarchar(50), strField6 nvarchar(50), strTaxCode nvarchar(50),
- dteSince datetime, strNotes nvarchar(max), strPricelist nvarchar(50), uID uniqueidentifier,
- decIntRate decimal(18,4), strCustDesc nvarchar(255), strCountry nvarchar(50), strTerm nvarchar(50),
- intDept int, strCurrency nvarchar(50), decBalDueF decimal(18,4), decYTDPurchF decimal(18,4),
- decOpenOrdersF decimal(18,4), strField7 nvarchar(50), strField8 nvarchar(50), strField9 nvarchar(50),
- strField10 nvarchar(50), strField11 nvarchar(50), strField12 nvarchar(50), strEmailInv nvarchar(255),
- strEmailStat nvarchar(255), strCustCategory nvarchar(50), strCountryCode nvarchar(50),
- strTenderType nvarchar(50), decTradeDiscPerc decimal(18,4), decCreditLimitOverride decimal(18,4),
- dteCreditLimitExpiryDate datetime, intPartialBackorders int, bitWithholdTax bit,
- strWithholdTaxCode nvarchar(50), strINVFormDocName nvarchar(50), strORDFormDocName nvarchar(50),
- bitMatrixType bit, strMatrixType nvarchar(50), strParentCust nvarchar(50), strValueBased nvarchar(50),
- bitInvWorkflowNew bit, bitInvWorkflowDA bit, bitInvWorkflowSO bit, strWebsite nvarchar(255),
- strRSTTerminalSync nvarchar(50), strContact2 nvarchar(50), strSuburb nvarchar(50), strEmailOso nvarchar(255),
- intNAPrintMethod int, strDelMethodCode nvarchar(50), strField13 nvarchar(50), strField14 nvarchar(50),
- strField15 nvarchar(50), strField16 nvarchar(50), strFacebook nvarchar(255), strLinkedIn nvarchar(255),
- strField17 nvarchar(50), strField18 nvarchar(50), bitExclCommission bit, streComPassword nvarchar(255),
- dteRowUpdated datetime, geoCoord geography, intGLNumberAR int, intGLNumberDeposit int,
+ strCustName nvarchar(50) DEFAULT '', strStreet1 nvarchar(255) DEFAULT '', strStreet2 nvarchar(255) DEFAULT '', strCity nvarchar(50) DEFAULT '',
+ strProvince nvarchar(50) DEFAULT '', strPostal nvarchar(50) DEFAULT '', strPhone nvarchar(50) DEFAULT '', strCellPhone nvarchar(50) DEFAULT '',
+ strFax nvarchar(50) DEFAULT '', strEmail nvarchar(255) DEFAULT '', strVAT nvarchar(50) DEFAULT '', strCK nvarchar(50) DEFAULT '', decBalDue decimal(18,4) DEFAULT 0,
+ decYTDPurch decimal(18,4) DEFAULT 0, decOpenOrders decimal(18,4) DEFAULT 0, intDelMethod int DEFAULT 0, bitCreditCtrl bit DEFAULT 0,
+ decCreditLimit decimal(18,4) DEFAULT 0, bitCreditHold bit DEFAULT 0, bitInactive bit DEFAULT 0, dteUpdated datetime DEFAULT CURRENT_TIMESTAMP,
+ strContact nvarchar(50) DEFAULT '', strField1 nvarchar(50) DEFAULT '', strField2 nvarchar(50) DEFAULT '', strField3 nvarchar(50) DEFAULT '',
+ strField4 nvarchar(50) DEFAULT '', strField5 nvarchar(50) DEFAULT '', strField6 nvarchar(50) DEFAULT '', strTaxCode nvarchar(50) DEFAULT '',
+ dteSince datetime DEFAULT CURRENT_TIMESTAMP, strNotes nvarchar(max) DEFAULT '', strPricelist nvarchar(50) DEFAULT '', uID uniqueidentifier,
+ decIntRate decimal(18,4) DEFAULT 0, strCustDesc nvarchar(255) DEFAULT '', strCountry nvarchar(50) DEFAULT '', strTerm nvarchar(50) DEFAULT '',
+ intDept int DEFAULT 0, strCurrency nvarchar(50) DEFAULT '', decBalDueF decimal(18,4) DEFAULT 0, decYTDPurchF decimal(18,4) DEFAULT 0,
+ decOpenOrdersF decimal(18,4) DEFAULT 0, strField7 nvarchar(50) DEFAULT '', strField8 nvarchar(50) DEFAULT '', strField9 nvarchar(50) DEFAULT '',
+ strField10 nvarchar(50) DEFAULT '', strField11 nvarchar(50) DEFAULT '', strField12 nvarchar(50) DEFAULT '', strEmailInv nvarchar(255) DEFAULT '',
+ strEmailStat nvarchar(255) DEFAULT '', strCustCategory nvarchar(50) DEFAULT '', strCountryCode nvarchar(50) DEFAULT '',
+ strTenderType nvarchar(50) DEFAULT '', decTradeDiscPerc decimal(18,4) DEFAULT 0, decCreditLimitOverride decimal(18,4) DEFAULT 0,
+ dteCreditLimitExpiryDate datetime DEFAULT CURRENT_TIMESTAMP, intPartialBackorders int DEFAULT 0, bitWithholdTax bit DEFAULT 0,
+ strWithholdTaxCode nvarchar(50) DEFAULT '', strINVFormDocName nvarchar(50) DEFAULT '', strORDFormDocName nvarchar(50) DEFAULT '',
+ bitMatrixType bit DEFAULT 0, strMatrixType nvarchar(50) DEFAULT '', strParentCust nvarchar(50) DEFAULT '', strValueBased nvarchar(50) DEFAULT '',
+ bitInvWorkflowNew bit DEFAULT 0, bitInvWorkflowDA bit DEFAULT 0, bitInvWorkflowSO bit DEFAULT 0, strWebsite nvarchar(255) DEFAULT '',
+ strRSTTerminalSync nvarchar(50) DEFAULT '', strContact2 nvarchar(50) DEFAULT '', strSuburb nvarchar(50) DEFAULT '', strEmailOso nvarchar(255) DEFAULT '',
+ intNAPrintMethod int DEFAULT 0, strDelMethodCode nvarchar(50) DEFAULT '', strField13 nvarchar(50) DEFAULT '', strField14 nvarchar(50) DEFAULT '',
+ strField15 nvarchar(50) DEFAULT '', strField16 nvarchar(50) DEFAULT '', strFacebook nvarchar(255) DEFAULT '', strLinkedIn nvarchar(255) DEFAULT '',
+ strField17 nvarchar(50) DEFAULT '', strField18 nvarchar(50) DEFAULT '', bitExclCommission bit DEFAULT 0, streComPassword nvarchar(255) DEFAULT '',
+ dteRowUpdated datetime DEFAULT CURRENT_TIMESTAMP, geoCoord geography, intGLNumberAR int DEFAULT 0, intGLNumberDeposit int DEFAULT 0,
  imgPicture varbinary(max)
 )
 GO
@@ -370,8 +370,8 @@ GO
 INSERT INTO tblCompany (strName, strCountry, strCountryCode, dteYearStarts, dteYearEnds, dteLYStarted, dteLYEnded, dteEarliestTran) VALUES
  ('Sample Business', 'South Africa', 'ZA', '2026-03-01 00:00:00.000', '2027-02-28 00:00:00.000', '2025-03-01 00:00:00.000', '2026-02-28 00:00:00.000', '2025-03-01 00:00:00.000')
 GO
-INSERT INTO tblCoOpts (bitIsVectaRead, bitManPromtekRead, strManPromtekLoc, bitEasyRosterDatabaseUpdate, bitManStandardCost, bitNonIntegrated, bitARDelAdvSO, bitNegInv, bitNegInvMovingAvg, bitInvExtDescOnSI, bitInvExtDescOnSO, bitInvExtDescOnSQ, bitInvExtDescOnSFHQ, bitInvExtDescOnCR, bitInvExtDescOnPI, bitInvExtDescOnPO, bitInvExtDescOnPQ, bitInvExtDescOnBRQ) VALUES
- (0, 0, 'MAIN', 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0)
+INSERT INTO tblCoOpts (bitIsVectaRead, bitManPromtekRead, strManPromtekLoc, bitEasyRosterDatabaseUpdate, bitManStandardCost, bitNonIntegrated, bitARDelAdvSO, bitNegInv, bitNegInvMovingAvg, bitInvExtDescOnSI, bitInvExtDescOnSO, bitInvExtDescOnSQ, bitInvExtDescOnSFHQ, bitInvExtDescOnCR, bitInvExtDescOnPI, bitInvExtDescOnPO, bitInvExtDescOnPQ, bitInvExtDescOnBRQ, strDimUnitOfMeasure) VALUES
+ (0, 0, 'MAIN', 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 'mm')
 GO
 INSERT INTO tblPOSOpts (bitActivateERPIntegration, bitERPAR) VALUES
  (0, 0)
