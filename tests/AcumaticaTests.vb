@@ -1,6 +1,4 @@
-Imports System.Data.SqlClient
 Imports System.IO
-Imports System.Reflection
 Imports NorreLio.Obberen.Common.Settings
 Imports NorreLio.QuataRo.Common
 Imports Xunit
@@ -11,7 +9,6 @@ Imports Xunit
 ''' AccountRef MEALS, C003 without.
 ''' </summary>
 Public Class AcumaticaTests
-    Private Const Key As String = "Obberen Accounting (c) 2017 NorreLio - All Rights Reserved"
     Private Const Url As String = "http://localhost:8096/"
     ''' <summary>tblCustomers' columns in the order of the job's INSERT … VALUES.</summary>
     Private Const Columns As String = "strCustName,strStreet1,strStreet2,strCity,strProvince,strPostal,strPhone,strCellPhone,strFax,strEmail,strVAT,strCK," &
@@ -19,21 +16,6 @@ Public Class AcumaticaTests
         "strNotes,strPricelist,uID,decIntRate,strCustDesc,strCountry,strTerm,intDept,strCurrency,decBalDueF,decYTDPurchF,decOpenOrdersF," &
         "strField7,strField8,strField9,strField10,strField11,strField12,strEmailInv,strEmailStat,strCustCategory,strCountryCode,strTenderType,decTradeDiscPerc,decCreditLimitOverride,dteCreditLimitExpiryDate,intPartialBackorders,bitWithholdTax,strWithholdTaxCode," &
         "strINVFormDocName,strORDFormDocName,bitMatrixType,strMatrixType,strParentCust,strValueBased,bitInvWorkflowNew,bitInvWorkflowDA,bitInvWorkflowSO,strWebsite,strRSTTerminalSync,strContact2,strSuburb,strEmailOso,intNAPrintMethod,strDelMethodCode,strField13,strField14,strField15,strField16,strFacebook,strLinkedIn,strField17,strField18,bitExclCommission,streComPassword,dteRowUpdated,geoCoord,intGLNumberAR,intGLNumberDeposit,imgPicture"
-
-    Private Shared Function Sql(ByVal strDatabase As String, ByVal strSql As String, ParamArray aobjValues() As Object) As Object
-        Using cnSql As New SqlConnection("Database=" & strDatabase & ";Server=" & Environment.MachineName & ";User ID=sa;Password=Secret1;Pooling=FALSE")
-            cnSql.Open()
-            Dim cmdSql As New SqlCommand(strSql, cnSql)
-            For i As Integer = 0 To aobjValues.Length - 1
-                cmdSql.Parameters.AddWithValue("@p" & i, aobjValues(i))
-            Next
-            Return cmdSql.ExecuteScalar
-        End Using
-    End Function
-
-    Private Shared Sub Host(ByVal oService As NorreLio.QuataRo.QuataRo, ByVal strMethod As String, ParamArray args() As Object)
-        GetType(NorreLio.QuataRo.QuataRo).GetMethod(strMethod, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oService, args)
-    End Sub
 
     <Fact>
     Public Sub Tick_BringsTheMealsCustomersWhenIntegrationIsOn_AndLogsAWrongPassword()
@@ -46,12 +28,7 @@ Public Class AcumaticaTests
             "CREATE TABLE tblCompany (strCountry nvarchar(50), strCountryCode nvarchar(5), dteYearEnds datetime); INSERT INTO tblCompany VALUES ('South Africa', 'ZA', '2027-02-28 00:00:00.000');" &
             "CREATE TABLE tblCustomers (" & strTable & "); INSERT INTO tblCustomers (strCustName, strCustDesc, decCreditLimit, decBalDue, bitInactive) VALUES ('C001', 'Old canteen', 0, 0, 1)")
         Sql("paldberp", "INSERT INTO tblPOSOpts VALUES (1, 1, 'Acumatica', @p0, 'admin', @p1, NULL)", Url & "Soap/Screen.asmx", New clEncryption().uEncryptString("Erp1", Key))
-        Dim oSettings As New clSettings
-        For Each oOld As clSettingsServers In New ArrayList(oSettings)
-            oSettings.Remove(oOld.InstanceName)
-        Next
-        oSettings.Add(New clSettingsServers With {.InstanceName = "", .UserName = "sa", .Password = "Secret1"})
-        oSettings.SaveSettings()
+        NewSettings().SaveSettings()
 
         Dim oErp As Net.HttpListener = AcumaticaStandIn.Acumatica.Start(Url, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "customers.txt"), "admin", "Erp1")
         Dim oService As New NorreLio.QuataRo.QuataRo

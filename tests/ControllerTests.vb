@@ -21,10 +21,6 @@ Public Class ControllerTests
         oSettings.SaveSettings()
     End Sub
 
-    Private Shared Function Ctl(Of T As Control)(ByVal frm As Form, ByVal strName As String) As T
-        Return CType(frm.Controls.Find(strName, True)(0), T)
-    End Function
-
     <Fact>
     Public Sub Settings_LoadsFromTheFile_OkSavesTheChangedFields_AndTheyShowAgain()
         SeedSettings()

@@ -12,24 +12,6 @@ Imports Xunit
 ''' (started by tests/run-in-loopback.sh with the login sa / Secret1).
 ''' </summary>
 Public Class DatabaseJobsTests
-    Private Shared ReadOnly Master As String = "Database=master;Server=" & Environment.MachineName & ";User ID=sa;Password=Secret1;Pooling=FALSE"
-
-    Private Shared Function Sql(ByVal strDatabase As String, ByVal strSql As String) As Object
-        Using cnSql As New SqlConnection(Master.Replace("Database=master", "Database=" & strDatabase))
-            cnSql.Open()
-            Return New SqlCommand(strSql, cnSql).ExecuteScalar
-        End Using
-    End Function
-
-    Private Shared Function Exists(ByVal strDatabase As String) As Boolean
-        Using cnSql As New SqlConnection(Master)
-            cnSql.Open()
-            Dim cmdSql As New SqlCommand("SELECT COUNT(*) FROM master.dbo.sysdatabases WHERE name = @Name", cnSql)
-            cmdSql.Parameters.AddWithValue("@Name", strDatabase)
-            Return CInt(cmdSql.ExecuteScalar) = 1
-        End Using
-    End Function
-
     ''' <summary>A company database with one row, backed up as the service does; returns the file.</summary>
     Private Shared Function MakeBackup(ByVal strDatabase As String) As String
         Sql("master", "CREATE DATABASE [" & strDatabase & "]")

@@ -1,6 +1,4 @@
-Imports System.Data.SqlClient
 Imports System.IO
-Imports System.Reflection
 Imports NorreLio.QuataRo.Common
 Imports Xunit
 
@@ -11,18 +9,6 @@ Imports Xunit
 ''' </summary>
 Public Class ECommerceTests
     Private Const Url As String = "http://localhost:8098/"
-    Private Const Ownership2017 As String = "Obberen Accounting (c) 2017 NorreLio - All Rights Reserved"
-
-    Private Shared Function Sql(ByVal strDatabase As String, ByVal strSql As String) As Object
-        Using cnSql As New SqlConnection("Database=" & strDatabase & ";Server=" & Environment.MachineName & ";User ID=sa;Password=Secret1;Pooling=FALSE")
-            cnSql.Open()
-            Return New SqlCommand(strSql, cnSql).ExecuteScalar
-        End Using
-    End Function
-
-    Private Shared Sub Host(ByVal oService As NorreLio.QuataRo.QuataRo, ByVal strMethod As String, ParamArray args() As Object)
-        GetType(NorreLio.QuataRo.QuataRo).GetMethod(strMethod, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oService, args)
-    End Sub
 
     ''' <summary>Adds a new invoice (intSentDoc 0) for Acme with one line of the part.</summary>
     Private Shared Sub NewInvoice(ByVal strDatabase As String, ByVal strDocNo As String, ByVal strPart As String)
@@ -41,7 +27,7 @@ Public Class ECommerceTests
         Sql(strDatabase, "CREATE TABLE tblVersion (intVersion int, bitServerRunning bit); INSERT INTO tblVersion VALUES (23, 0);" &
             If(bEncrypted, "CREATE TABLE tblPOPIDetails (intID int);", "") &
             "CREATE TABLE tblVendECom (strURL nvarchar(255), strERPAccountNo nvarchar(50), strERPPassword nvarchar(255), bitSyncAR bit); INSERT INTO tblVendECom VALUES ('" &
-            If(bEncrypted, oEnc.uEncryptString("localhost:8098", Ownership2017), "localhost:8098") & "', 'ACC100', '" & If(bEncrypted, oEnc.uEncryptString("Ecom1", Ownership2017), "Ecom1") & "', 1);" &
+            If(bEncrypted, oEnc.uEncryptString("localhost:8098", Key), "localhost:8098") & "', 'ACC100', '" & If(bEncrypted, oEnc.uEncryptString("Ecom1", Key), "Ecom1") & "', 1);" &
             "CREATE TABLE tblCustomers (strCustName nvarchar(50), strStreet1 nvarchar(255), strStreet2 nvarchar(255), strCity nvarchar(50), strProvince nvarchar(50), strPostal nvarchar(50), strCountry nvarchar(50), strPhone nvarchar(50), strContact nvarchar(50));" &
             "INSERT INTO tblCustomers VALUES ('Acme', '12 Main Road', 'Suite 4', 'Cape Town', 'Western Cape', '8001', 'South Africa', '021 555 0100', 'Jane Smith');" &
             "CREATE TABLE tblInv (strPartNumber nvarchar(50), strDesc nvarchar(255)); INSERT INTO tblInv VALUES ('BOLT-10', 'Bolt 10mm'), ('NUT-10', 'Nut 10mm');" &
@@ -50,27 +36,15 @@ Public Class ECommerceTests
             "CREATE TABLE tblInvoiceDocDTSerial (strInvDocID nvarchar(50), intLineNo int, strSerialNumber nvarchar(50)); INSERT INTO tblInvoiceDocDTSerial VALUES ('IN-0001', 1, 'SN-77')")
         NewInvoice(strDatabase, "IN-0001", "BOLT-10")
         NewInvoice(strDatabase, "IN-0002", "NUT-10")
-        Dim oSettings As New clSettings
-        For Each oOld As clSettingsServers In New ArrayList(oSettings)
-            oSettings.Remove(oOld.InstanceName)
-        Next
-        oSettings.Add(New clSettingsServers With {.InstanceName = "", .UserName = "sa", .Password = "Secret1"})
+        Dim oSettings As clSettings = NewSettings(True)
         oSettings.ECommerceOn = True
         oSettings.ECommerceInstance = clSettingsServers.InstanceNamePlaceholder
         oSettings.ECommerceDatabase = strDatabase
-        oSettings.ErrorReportOn = True
-        oSettings.ErrorSMTP = "127.0.0.1"
-        oSettings.ErrorFrom = "service@example.test"
-        oSettings.ErrorTo = "admin@example.test"
         oSettings.SaveSettings()
     End Sub
 
     Private Shared Function SentDoc(ByVal strDatabase As String, ByVal strDocNo As String) As Integer
         Return CInt(Sql(strDatabase, "SELECT intSentDoc FROM tblInvoiceDoc WHERE strInvDocID = '" & strDocNo & "'"))
-    End Function
-
-    Private Shared Function Mails(ByVal strText As String) As List(Of String)
-        Return Directory.GetFiles(Path.Combine(Environment.GetEnvironmentVariable("TEST_MAILDIR"), "new")).Select(Function(f) File.ReadAllText(f)).Where(Function(m) m.Contains(strText)).ToList
     End Function
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.Reflection
 Imports NorreLio.QuataRo.Common
 Imports Xunit
 
@@ -9,15 +7,6 @@ Imports Xunit
 ''' (USD 1, ZAR 18.5, EUR 0.925, GBP 0.8).
 ''' </summary>
 Public Class ExchangeRateTests
-    Private Shared ReadOnly Master As String = "Database=master;Server=" & Environment.MachineName & ";User ID=sa;Password=Secret1;Pooling=FALSE"
-
-    Private Shared Function Sql(ByVal strDatabase As String, ByVal strSql As String) As Object
-        Using cnSql As New SqlConnection(Master.Replace("Database=master", "Database=" & strDatabase))
-            cnSql.Open()
-            Return New SqlCommand(strSql, cnSql).ExecuteScalar
-        End Using
-    End Function
-
     <Fact>
     Public Sub Tick_RatesTheCurrenciesDueToday_LeavesTheRest_AndLogsAnUnknownCurrency()
         Dim strDay As String = Date.Today.DayOfWeek.ToString.Substring(0, 3)
@@ -27,16 +16,11 @@ Public Class ExchangeRateTests
             "CREATE TABLE tblCurrencyExc (strCurrency nvarchar(3), dteDate datetime, decRate decimal(18,6), decMinRate decimal(18,6), decMaxRate decimal(18,6));" &
             "INSERT INTO tblCurrency VALUES ('ZAR', 1, '00:00', 0), ('USD', 0, '00:00', 1), ('EUR', 0, '00:00', 1), ('GBP', 0, '00:00', 1), ('XXX', 0, '00:00', 1);" &
             "INSERT INTO tblCurrencyExc VALUES ('GBP', '" & Date.Today.ToString("yyyy-MM-dd") & " 00:00:00.000', 22, 21.5, 22.5)")
-        Dim oSettings As New clSettings
-        For Each oOld As clSettingsServers In New ArrayList(oSettings)
-            oSettings.Remove(oOld.InstanceName)
-        Next
-        oSettings.Add(New clSettingsServers With {.InstanceName = "", .UserName = "sa", .Password = "Secret1"})
-        oSettings.SaveSettings()
+        NewSettings().SaveSettings()
         Dim dteFrom As Date = Date.Now.AddSeconds(-1)
 
         Dim oService As New NorreLio.QuataRo.QuataRo
-        GetType(NorreLio.QuataRo.QuataRo).GetMethod("TimerROE_Elapsed", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oService, New Object() {Nothing, Nothing})
+        Host(oService, "TimerROE_Elapsed", Nothing, Nothing)
 
         Assert.Equal(18.5D, CDec(Sql("paldbrates", "SELECT decRate FROM tblCurrencyExc WHERE strCurrency = 'USD'")))
         Assert.Equal(18D, CDec(Sql("paldbrates", "SELECT decMinRate FROM tblCurrencyExc WHERE strCurrency = 'USD'")))

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports NorreLio.QuataRo.Common
 Imports NorreLio.QuataRoController
@@ -10,10 +9,6 @@ Imports Xunit
 ''' Remote1 on TEST_FTPROOT, reached as ftp.vendor.example through the loopback hosts file).
 ''' </summary>
 Public Class MySpaceTests
-    Private Shared Sub Press(ByVal frm As frmMySpace, ByVal strButton As String)
-        GetType(frmMySpace).GetMethod(strButton & "_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, New Object() {Nothing, EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub MySpace_ListsAndDeletesBackups()
         Dim strFtp As String = Environment.GetEnvironmentVariable("TEST_FTPROOT")
@@ -31,12 +26,12 @@ Public Class MySpaceTests
         ' unloading, so it was tried by hand (README) and only listing and deleting run here.
         Using frm As New frmMySpace
             frm.Show()
-            Press(frm, "btnListBackups")
+            Host(frm, "btnListBackups_Click", Nothing, EventArgs.Empty)
             Dim lvwBackups As ListView = CType(frm.Controls.Find("lvwBackups", True)(0), ListView)
             Assert.Contains(lvwBackups.Items.Cast(Of ListViewItem), Function(i) i.Text = "Inst_paldbkeep_20261201100000.zip")
 
             lvwBackups.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Inst_paldbgone_20261201100000.zip").Selected = True
-            Press(frm, "btnDelete")
+            Host(frm, "btnDelete_Click", Nothing, EventArgs.Empty)
             Assert.False(File.Exists(Path.Combine(strFtp, "Inst_paldbgone_20261201100000.zip")))
             Assert.True(File.Exists(Path.Combine(strFtp, "Inst_paldbkeep_20261201100000.zip")))
         End Using

@@ -1,6 +1,4 @@
-Imports System.Data.SqlClient
 Imports System.IO
-Imports System.Reflection
 Imports NorreLio.Obberen.Common.Database
 Imports NorreLio.QuataRo.Common
 Imports Xunit
@@ -11,34 +9,12 @@ Imports Xunit
 ''' copies of clDBOpts' Business sample.
 ''' </summary>
 Public Class RelatedCompanyTests
-    Private Shared ReadOnly Master As String = "Database=master;Server=" & Environment.MachineName & ";User ID=sa;Password=Secret1;Pooling=FALSE"
-
-    Private Shared Function Sql(ByVal strDatabase As String, ByVal strSql As String, ParamArray aobjValues() As Object) As Object
-        Using cnSql As New SqlConnection(Master.Replace("Database=master", "Database=" & strDatabase))
-            cnSql.Open()
-            Dim cmdSql As New SqlCommand(strSql, cnSql)
-            For i As Integer = 0 To aobjValues.Length - 1
-                cmdSql.Parameters.AddWithValue("@p" & i, aobjValues(i))
-            Next
-            Return cmdSql.ExecuteScalar
-        End Using
-    End Function
-
     ''' <summary>A copy of the Business sample (restored through clDBOpts when missing) under another name.</summary>
     Private Shared Sub MakeCompany(ByVal strDatabase As String)
-        If CInt(Sql("master", "SELECT COUNT(*) FROM master.dbo.sysdatabases WHERE name = 'paldbSampleBusiness'")) = 0 Then
-            Using cnMaster As New SqlConnection(Master)
-                cnMaster.Open()
-                Call New clDBOpts(cnMaster, clDBOpts.ObberenApplication.Business).RestoreSampleDB()
-            End Using
-        End If
+        MakeSample(clDBOpts.ObberenApplication.Business)
         Dim strFile As String = Path.Combine(Path.GetTempPath(), strDatabase & Guid.NewGuid.ToString("N") & ".palbk")
         Sql("master", "BACKUP DATABASE [paldbSampleBusiness] TO DISK = @p0", strFile)
         Sql("master", "RESTORE DATABASE [" & strDatabase & "] FROM DISK = @p0 WITH REPLACE", strFile)
-    End Sub
-
-    Private Shared Sub Host(ByVal oService As NorreLio.QuataRo.QuataRo, ByVal strMethod As String, ParamArray args() As Object)
-        GetType(NorreLio.QuataRo.QuataRo).GetMethod(strMethod, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oService, args)
     End Sub
 
     <Fact>
@@ -53,11 +29,7 @@ Public Class RelatedCompanyTests
         Sql("paldbRelGroup", "DELETE FROM tblInv; DELETE FROM tblInvExt; DELETE FROM tblInvVend; DELETE FROM tblCustomers; DELETE FROM tblInvPrice; DELETE FROM tblPricelists; DELETE FROM tblPriceListsByDate;" &
             "INSERT INTO tblVendors (strVendName) VALUES ('Gone Supplies')")
 
-        Dim oSettings As New clSettings
-        For Each oOld As clSettingsServers In New ArrayList(oSettings)
-            oSettings.Remove(oOld.InstanceName)
-        Next
-        oSettings.Add(New clSettingsServers With {.InstanceName = "", .UserName = "sa", .Password = "Secret1"})
+        Dim oSettings As clSettings = NewSettings()
         oSettings.RelatedCmpSyncOn = True
         oSettings.RelatedCompanyInstance = clSettingsServers.InstanceNamePlaceholder
         ' As the Related Company tab writes it: the group, then its members, the first of them gone.

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports NorreLio.QuataRo.Common
 Imports Xunit
 
@@ -7,10 +6,6 @@ Imports Xunit
 ''' read back from the local event log the test run points MONO_EVENTLOG_TYPE at.
 ''' </summary>
 Public Class ServiceTests
-
-    Private Shared Sub CallHost(ByVal oService As NorreLio.QuataRo.QuataRo, ByVal strMethod As String, ParamArray args() As Object)
-        GetType(NorreLio.QuataRo.QuataRo).GetMethod(strMethod, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oService, args)
-    End Sub
 
     Private Shared Function EntriesSince(ByVal dteFrom As Date) As List(Of EventLogEntry)
         Dim lstEntries As New List(Of EventLogEntry)
@@ -34,9 +29,9 @@ Public Class ServiceTests
         Dim dteFrom As Date = Date.Now.AddSeconds(-1)
         Dim oService As New NorreLio.QuataRo.QuataRo
         Assert.Equal("PalladSERV", oService.ServiceName)
-        CallHost(oService, "OnStart", New Object() {New String() {}})
-        CallHost(oService, "OnCustomCommand", 222)
-        CallHost(oService, "OnStop")
+        Host(oService, "OnStart", New Object() {New String() {}})
+        Host(oService, "OnCustomCommand", 222)
+        Host(oService, "OnStop")
 
         Dim lstMessages As List(Of String) = EntriesSince(dteFrom).ConvertAll(Function(e) e.Message)
         Assert.DoesNotContain(lstMessages, Function(m) m.StartsWith("On Start Error") OrElse m.StartsWith("On Stop Error"))

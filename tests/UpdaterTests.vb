@@ -55,7 +55,7 @@ Public Class UpdaterTests
         Dim strFile As String = Path.Combine(Downloads, "history.rtf")
         Using oFound As frmUpdatesFound = frmMain.FillFound(frmMain.CheckForUpdate(Args), Args), tmrAnswer As Timer = AnswerDialogs()
             oFound.rtfSave.FileName = strFile
-            GetType(frmUpdatesFound).GetMethod("lnkSaveToFile_LinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(oFound, {oFound.lnkSaveToFile, Nothing})
+            Host(oFound, "lnkSaveToFile_LinkClicked", oFound.lnkSaveToFile, Nothing)
         End Using
         Dim strRtf As String = File.ReadAllText(strFile)
         Assert.StartsWith("{\rtf", strRtf)
