@@ -206,6 +206,15 @@ Public Class SqlEngine
             End If
             Return InsertRows(oState, mMatch.Groups(1).Value.Trim("["c, "]"c), mMatch.Groups(2).Value.Split(","c).Select(Function(c) c.Trim.Trim("["c, "]"c)).ToList, lstRows)
         End If
+        ' ALTER TABLE … ADD with several columns: SQLite adds one column a statement.
+        mMatch = Regex.Match(strText, "^(ALTER\s+TABLE\s+\S+\s+ADD)\s+(.*)$", Opts)
+        If mMatch.Success AndAlso SplitTopLevel(mMatch.Groups(2).Value).Count > 1 Then
+            For Each strColumn As String In SplitTopLevel(mMatch.Groups(2).Value)
+                Dim oAdded As SqlResult = ExecuteStatement(oState, mMatch.Groups(1).Value & " " & strColumn, dicParams)
+                If oAdded.ErrorMessage IsNot Nothing Then Return oAdded
+            Next
+            Return New SqlResult
+        End If
         ' OBJECT_ID of a computed name ("[db].[dbo].[table]") looks in that database's file.
         Return RunSqlite(oState, Regex.Replace(Rewrite(ExpandFunctions(oState, ShredXml(oState, strText, dicParams))), "\bOBJECT_ID\s*\(", "OBJECT_ID('" & MasterFile.Replace("'", "''") & "', ", RegexOptions.IgnoreCase), dicParams)
     End Function
@@ -724,7 +733,7 @@ Public Class SqlEngine
         strText = Regex.Replace(strText, "(\[[^\]]+\]|\b\w+)\s*\+=\s*", "$1 = $1 + ")
         ' A + beside a text literal joins text (SQLite's ||); the literals are matched whole.
         strText = Regex.Replace(strText, "'(?:[^']|'')*'|\+", Function(m) If(m.Value <> "+" OrElse Not (strText.Substring(0, m.Index).TrimEnd.EndsWith("'") OrElse strText.Substring(m.Index + 1).TrimStart.StartsWith("'")), m.Value, "||"))
-        If Regex.IsMatch(strText, "^\s*CREATE\s+TABLE\b", RegexOptions.IgnoreCase) Then
+        If Regex.IsMatch(strText, "^\s*(CREATE|ALTER)\s+TABLE\b", RegexOptions.IgnoreCase) Then
             strText = Regex.Replace(strText, "\(\s*max\s*\)", "", RegexOptions.IgnoreCase)
             strText = Regex.Replace(strText, "\b(n?varchar|n?char|n?text)\b(\s*\(\s*\d+\s*\))?", "$0 COLLATE NOCASE", RegexOptions.IgnoreCase)
             strText = Regex.Replace(strText, "\b(big)?int\s+IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)(\s+NOT\s+NULL)?(\s+PRIMARY\s+KEY)?", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
