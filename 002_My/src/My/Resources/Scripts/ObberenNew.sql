@@ -363,3 +363,8 @@ CREATE TABLE tblManWIPCompOverhead (
  strWIPDocID nvarchar(50), decPostAmount decimal(18,4)
 )
 GO
+CREATE TABLE tblUsersSets (
+ strUserName nvarchar(50), strKey nvarchar(50), strSetting nvarchar(255), intSetting int, decSetting decimal(18,4),
+ dteSetting datetime, bitSetting bit
+)
+GO

@@ -474,3 +474,8 @@ CREATE TABLE tblDocuments (
  strType nvarchar(50), intSize bigint, strUserName nvarchar(50), bitEnc bit, intAttachOn int
 )
 GO
+CREATE TABLE tblUsersSets (
+ strUserName nvarchar(50), strKey nvarchar(50), strSetting nvarchar(255), intSetting int, decSetting decimal(18,4),
+ dteSetting datetime, bitSetting bit
+)
+GO

@@ -364,6 +364,11 @@ CREATE TABLE tblManWIPCompOverhead (
  strWIPDocID nvarchar(50), decPostAmount decimal(18,4)
 )
 GO
+CREATE TABLE tblUsersSets (
+ strUserName nvarchar(50), strKey nvarchar(50), strSetting nvarchar(255), intSetting int, decSetting decimal(18,4),
+ dteSetting datetime, bitSetting bit
+)
+GO
 INSERT INTO tblVersion (intVersion, intCol2, intYear, strCol4, intDBVersion, uidCol6, intCol7, bitServerRunning) VALUES
  (83, 83, 2023, '1.0', 1, 'A1C3E5F7-0B2D-4F6A-8C1E-3A5B7D9F1C2E', 100081, 0)
 GO

@@ -474,6 +474,11 @@ CREATE TABLE tblDocuments (
  strType nvarchar(50), intSize bigint, strUserName nvarchar(50), bitEnc bit, intAttachOn int
 )
 GO
+CREATE TABLE tblUsersSets (
+ strUserName nvarchar(50), strKey nvarchar(50), strSetting nvarchar(255), intSetting int, decSetting decimal(18,4),
+ dteSetting datetime, bitSetting bit
+)
+GO
 INSERT INTO tblVersion (intVersion, intCol2, intYear, strCol4, intDBVersion, uidCol6, intCol7, bitServerRunning) VALUES
  (1297, 1297, 2023, '1.0', 3, 'A1C3E5F7-0B2D-4F6A-8C1E-3A5B7D9F1C2E', 100081, 0)
 GO
