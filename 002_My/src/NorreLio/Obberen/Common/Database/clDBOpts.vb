@@ -182,7 +182,11 @@ Public Class clDBOpts
         Dim dinfo As New DirectoryInfo(Environment.GetFolderPath(SpecialFolder.ApplicationData))
         Dim dSecurity As New DirectorySecurity()
         dSecurity.AddAccessRule(New FileSystemAccessRule("Everyone", FileSystemRights.Modify, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
-        dinfo.SetAccessControl(dSecurity)
+        Try
+            dinfo.SetAccessControl(dSecurity)
+        Catch ex As PlatformNotSupportedException
+            ' Mono on Linux has no folder ACLs: the folder's file permissions stand.
+        End Try
 
         Dim mscmdbk As New SqlCommand
         mscmdbk.Connection = cn
