@@ -411,6 +411,11 @@ CREATE TABLE tblManWIPCompOverhead (
  strWIPDocID nvarchar(50), decPostAmount decimal(18,4)
 )
 GO
+CREATE TABLE tblUsersSets (
+ strUserName nvarchar(50), strKey nvarchar(50), strSetting nvarchar(255), intSetting int, decSetting decimal(18,4),
+ dteSetting datetime, bitSetting bit
+)
+GO
 CREATE TABLE tblContacts (
  lngID bigint, strCustName nvarchar(50), strName nvarchar(50), intJobTitle int, strJobTitle nvarchar(50),
  strTel nvarchar(50), strCell nvarchar(50), strFax nvarchar(50), strEmail nvarchar(255),
@@ -472,10 +477,5 @@ CREATE TABLE tblDocuments (
  lngDocumentID bigint IDENTITY(1,1), strDocumentNumber nvarchar(50), strFileName nvarchar(255),
  strDescription nvarchar(255), strExtension nvarchar(50), varFile varbinary(max), dteModified datetime,
  strType nvarchar(50), intSize bigint, strUserName nvarchar(50), bitEnc bit, intAttachOn int
-)
-GO
-CREATE TABLE tblUsersSets (
- strUserName nvarchar(50), strKey nvarchar(50), strSetting nvarchar(255), intSetting int, decSetting decimal(18,4),
- dteSetting datetime, bitSetting bit
 )
 GO
