@@ -1,4 +1,6 @@
+Imports System.Data.SqlClient
 Imports System.IO
+Imports NorreLio.Obberen.Common.Database
 Imports NorreLio.Obberen.Common.Settings
 Imports NorreLio.QuataRo.Common
 Imports Xunit
@@ -108,5 +110,26 @@ Public Class SettingsTests
         Assert.Equal("Srv-Secret", oServersRead("Main").Password)
         Assert.Equal("HOST\SQL1", oServersRead.ActiveServer.ServerLocation)
         Assert.Equal(",1500", oServersRead("Main").PortString)
+    End Sub
+
+    <Fact>
+    Public Sub clUserSet_KeepsTheDefaultAndANamedUsersSettingsApart_InTheCompany()
+        Dim blnMade As Boolean = MakeSample(clDBOpts.ObberenApplication.Business)
+        Try
+            Using cnCompany As New SqlConnection(Master.Replace("Database=master", "Database=paldbSampleBusiness"))
+                Dim oDefault As New clUserSet(cnCompany, True) With {.DaysCustStat = 45, .PickTicketLoc = "MAIN"}
+                oDefault.SaveSettingsOnAppClose()
+                Dim oJane As New clUserSet(cnCompany, False, "jane") With {.DaysCustStat = 60, .PickTicketLoc = "WAREHOUSE"}
+                oJane.SaveSettingsOnAppClose()
+
+                oDefault = New clUserSet(cnCompany, True)
+                oJane = New clUserSet(cnCompany, False, "jane")
+                Assert.Equal({45, 60}, {oDefault.DaysCustStat, oJane.DaysCustStat})
+                Assert.Equal({"MAIN", "WAREHOUSE"}, {oDefault.PickTicketLoc, oJane.PickTicketLoc})
+                Assert.Equal(30, New clUserSet(cnCompany, False, "bob").DaysCustStat)
+            End Using
+        Finally
+            If blnMade Then DropDatabase("paldbSampleBusiness")
+        End Try
     End Sub
 End Class
