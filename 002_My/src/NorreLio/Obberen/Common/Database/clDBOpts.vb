@@ -257,6 +257,11 @@ Public Class clDBOpts
                 RunScriptViews()
                 RunScriptSPs()
                 RunScriptFunctions()
+            Case ObberenApplication.Premium
+                RunScript(Replace(My.Resources.Sample2017.SampleEnterprise2017, "paldbSampleEnterprise", "paldbSamplePremium"))
+                RunScriptViews()
+                RunScriptSPs()
+                RunScriptFunctions()
         End Select
 
     End Sub
