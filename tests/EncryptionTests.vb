@@ -37,7 +37,25 @@ Public Class EncryptionTests
             oEncF.EncryptOrDecryptFile(Path.Combine(strFolder, "a.zip.enc"), Path.Combine(strFolder, "c.zip"), "pw2", clEncryptionF.CryptoAction.ActionDecrypt)
         Catch ex As CryptographicException
         End Try
-        Assert.NotEqual(bytData, File.ReadAllBytes(Path.Combine(strFolder, "c.zip")))
+        Assert.False(File.Exists(Path.Combine(strFolder, "c.zip")) AndAlso File.ReadAllBytes(Path.Combine(strFolder, "c.zip")).SequenceEqual(bytData))
+        Directory.Delete(strFolder, True)
+    End Sub
+
+    ''' <summary>A decryption that fails leaves an existing output as it was and writes none where there
+    ''' was none. The file is cut short by one block, whose zero bytes are no padding: it fails every
+    ''' time, where a wrong password fails nearly always.</summary>
+    <Fact>
+    Public Sub clEncryptionF_AFailedDecryption_WritesNoOutput()
+        Dim strFolder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "encf" & Guid.NewGuid.ToString("N"))).FullName
+        Dim strEnc As String = Path.Combine(strFolder, "a.zip.enc")
+        File.WriteAllBytes(Path.Combine(strFolder, "a.zip"), New Byte(70000) {})
+        Dim oEncF As New clEncryptionF
+        oEncF.EncryptOrDecryptFile(Path.Combine(strFolder, "a.zip"), strEnc, "pw1", clEncryptionF.CryptoAction.ActionEncrypt)
+        File.WriteAllBytes(strEnc, File.ReadAllBytes(strEnc).Take(CInt(New FileInfo(strEnc).Length) - 16).ToArray())
+        Assert.Throws(Of CryptographicException)(Sub() oEncF.EncryptOrDecryptFile(strEnc, Path.Combine(strFolder, "a.zip"), "pw1", clEncryptionF.CryptoAction.ActionDecrypt))
+        Assert.Equal(New Byte(70000) {}, File.ReadAllBytes(Path.Combine(strFolder, "a.zip")))
+        Assert.Throws(Of CryptographicException)(Sub() oEncF.EncryptOrDecryptFile(strEnc, Path.Combine(strFolder, "b.zip"), "pw1", clEncryptionF.CryptoAction.ActionDecrypt))
+        Assert.Equal({"a.zip", "a.zip.enc"}, Directory.GetFiles(strFolder).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
         Directory.Delete(strFolder, True)
     End Sub
 End Class
