@@ -474,6 +474,8 @@ Partial Public Class frmSettings
         Try
             lvwServers.BeginUpdate()
             lvwServers.Items.Clear()
+            cboInstanceName.Items.Clear() : cboPODInstanceName.Items.Clear() : cboEasyRosterInstanceName.Items.Clear()
+            cboPromtekInstanceName.Items.Clear() : lbInstances.Items.Clear() : cboVectaInstanceName.Items.Clear()
             Dim oS As clSettingsServers
             For Each oS In oReg
                 Dim oLI As ListViewItem = lvwServers.Items.Add(oS.InstanceNameFormatted, 0)
