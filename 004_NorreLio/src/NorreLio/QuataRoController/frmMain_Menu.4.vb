@@ -99,7 +99,7 @@ Partial Public Class frmMain_Menu
 
             ' The updater must sit in the startup folder; any failure is ignored without a
             ' message.
-            Process.Start(Application.StartupPath & "\ObberenUpdaterServer.exe", strCommandLine)
+            Process.Start(IO.Path.Combine(Application.StartupPath, "ObberenUpdaterServer.exe"), strCommandLine)
         Catch
             'do nothing
         End Try
