@@ -21,8 +21,8 @@ Public Class VectaTests
 
     ''' <summary>
     ''' The Enterprise sample with Vecta on and the FTP account in tblCoOpts, an invoice, a sales
-    ''' order, a quote and a vendor transaction; the service's settings point Vecta at it; old
-    ''' files under /Import.
+    ''' order, a quote and a vendor transaction; the service's settings point Vecta at it and switch
+    ''' it on; /Import empty.
     ''' </summary>
     Private Shared Function Company(ByVal strFtpPassword As String, ByVal strVectaInstance As String) As NorreLio.QuataRo.QuataRo
         If MakeSample(clDBOpts.ObberenApplication.Enterprise) Then
@@ -32,16 +32,14 @@ Public Class VectaTests
                 "INSERT INTO tblOrderDocDT (strOrdDocID, intLineNo, strPartNumber, decQty) VALUES ('SO0001', 1, 'NUT-10', 5), ('SQ0001', 1, 'WASHER-10', 7), ('SQ0001', 2, 'BOLT-10', 1);" &
                 "INSERT INTO tblVendTrans (lngVendTrID, strVendName, decInvAmount, intTransType, bitReversed) VALUES (1, 'Steel Supplies', 250, 1, 0)")
         End If
-        ' Each upload is preceded by a delete of the old file, which fails where there is none.
+        If Directory.Exists(Import) Then Directory.Delete(Import, True)
         Directory.CreateDirectory(Import)
-        For Each strFile As String In Files.Keys
-            File.WriteAllText(Path.Combine(Import, strFile & ".csv"), "old")
-        Next
         Dim oEnc As New clEncryption
         Sql(Db, "UPDATE tblCoOpts SET bitIsVectaRead = 1, strVectaFTPPath = @p0, strVectaFTPUserID = @p1, strVectaFTPPassword = @p2",
             oEnc.uEncryptString("127.0.0.1", Key), oEnc.uEncryptString("myspace", Key), oEnc.uEncryptString(strFtpPassword, Key))
 
         Dim oSettings As clSettings = NewSettings(True)
+        oSettings.VectaSyncOn = True
         oSettings.VectaInstance = strVectaInstance
         oSettings.VectaDatabase = clSettingsServers.InstanceNamePlaceholder & "," & Db
         oSettings.VectaLastSync = Date.MinValue
@@ -58,8 +56,10 @@ Public Class VectaTests
     End Sub
 
     <Fact>
-    Public Sub Tick_WritesTheFourteenViewsAsCsv_AndReplacesThemUnderImport()
+    Public Sub Tick_WritesTheFourteenViewsAsCsv_AndUploadsThemToAnEmptyImport()
         Try
+            ' A sample another class left lacks the rows Company adds to one it makes.
+            If Exists(Db) Then DropDatabase(Db)
             Tick(Company("Remote1", clSettingsServers.InstanceNamePlaceholder))
             Assert.True(New clSettings().VectaLastSync > Date.Now.AddMinutes(-5))
             For Each kvFile As KeyValuePair(Of String, String) In Files
@@ -75,14 +75,14 @@ Public Class VectaTests
     End Sub
 
     <Fact>
-    Public Sub Tick_WithAWrongFtpPasswordMailsTheUploadError_AndWithoutAnInstanceTheSettingsError()
+    Public Sub Tick_WithAWrongFtpPasswordMailsTheUploadError_WithoutAnInstanceTheSettingsError_AndSwitchedOffDoesNothing()
         Dim dteFrom As Date = Date.Now.AddSeconds(-1)
         Try
             Directory.CreateDirectory(Local)
             File.Delete(Path.Combine(Local, "ProductVendor.csv"))
             Tick(Company("Wrong1", clSettingsServers.InstanceNamePlaceholder))
             Assert.True(File.Exists(Path.Combine(Local, "ProductVendor.csv")))
-            Assert.Equal("old", File.ReadAllText(Path.Combine(Import, "ProductVendor.csv")))
+            Assert.False(File.Exists(Path.Combine(Import, "ProductVendor.csv")))
             Assert.NotEmpty(Mails("Error uploading Vecta Sync Product Vendor File to Vecta FTP site."))
 
             File.Delete(Path.Combine(Local, "ProductVendor.csv"))
@@ -92,6 +92,13 @@ Public Class VectaTests
                 Assert.Contains(oLog.Entries.Cast(Of EventLogEntry), Function(e) e.TimeWritten >= dteFrom AndAlso e.Message = "Vecta Sync Settings Access Error: Vecta Sync Settings have not been setup properly.")
             End Using
             Assert.NotEmpty(Mails("Vecta Sync Settings Access Error: Vecta Sync Settings have not been setup properly."))
+
+            ' The Settings form's Vecta box off: the tick exports nothing.
+            Dim oService As NorreLio.QuataRo.QuataRo = Company("Remote1", clSettingsServers.InstanceNamePlaceholder)
+            Dim oSettings As New clSettings With {.VectaSyncOn = False}
+            oSettings.SaveSettings()
+            Tick(oService)
+            Assert.False(File.Exists(Path.Combine(Local, "ProductVendor.csv")))
         Finally
             DropDatabase(Db)
         End Try

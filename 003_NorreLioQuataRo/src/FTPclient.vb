@@ -68,8 +68,15 @@ Namespace Utilities.FTP
             End Using
         End Sub
 
+        ''' <summary>
+        ''' Removes the file; one that is not there is no failure, as the callers delete before
+        ''' each upload or what they have just listed.
+        ''' </summary>
         Public Sub FtpDelete(ByVal filename As String)
-            GetResponse(filename, WebRequestMethods.Ftp.DeleteFile).Close()
+            Try
+                GetResponse(filename, WebRequestMethods.Ftp.DeleteFile).Close()
+            Catch ex As WebException When TypeOf ex.Response Is FtpWebResponse AndAlso CType(ex.Response, FtpWebResponse).StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable AndAlso Not FtpFileExists(filename)
+            End Try
         End Sub
 
         Public Sub FtpRename(ByVal sourceFilename As String, ByVal newName As String)

@@ -420,6 +420,7 @@ Partial Public Class QuataRo
             blnOncePerDay = oSettings.VectaOncePerDay
             intNumber = oSettings.VectaEveryNumber
             dtmOnceTime = oSettings.VectaOncePerDayTime
+            If Not oSettings.VectaSyncOn Then Exit Sub
 
         Catch ex As Exception
             WriteLogEntry("Settings Access Error: " + ex.Message, EventLogEntryType.Error)
