@@ -11,7 +11,7 @@ Public Class PODTests
     Private Const Db As String = "paldbSampleEnterprise"
 
     <Fact>
-    Public Sub Tick_StoresEveryFileWithItsDocumentNumber_AndAnEmptyDatabaseSettingIsReported()
+    Public Sub Tick_StoresEveryFileWithItsDocumentNumberOnce_AndAnEmptyDatabaseSettingIsReported()
         ' The sample as the controller's "Enterprise" entry makes it; one DatabaseTests made is used
         ' as it is, one made here is removed again, as DatabaseTests makes it anew.
         Dim blnMade As Boolean = MakeSample(clDBOpts.ObberenApplication.Enterprise)
@@ -33,7 +33,8 @@ Public Class PODTests
         Host(oService, "OnStart", New Object() {New String() {}})
         Try
             Host(oService, "TimerPOD_Elapsed", Nothing, Nothing)
-            Assert.Equal(3, CInt(Sql(Db, "SELECT COUNT(*) FROM tblDocuments WHERE strFileName LIKE '" & strFolder & "%'")))
+            Dim strCount As String = "SELECT COUNT(*) FROM tblDocuments WHERE strFileName LIKE '" & strFolder & "%'"
+            Assert.Equal(3, CInt(Sql(Db, strCount)))
             Dim strWhere As String = " FROM tblDocuments WHERE strFileName = '" & Path.Combine(strFolder, "INV12345-1.pdf") & "'"
             Assert.Equal("INV12345", CStr(Sql(Db, "SELECT strDocumentNumber" & strWhere)))
             Assert.Equal(File.ReadAllBytes(Path.Combine(strFolder, "INV12345-1.pdf")), CType(Sql(Db, "SELECT varFile" & strWhere), Byte()))
@@ -43,6 +44,13 @@ Public Class PODTests
             Assert.Equal("POD", CStr(Sql(Db, "SELECT strType" & strWhere)))
             Assert.Equal("AB-1", CStr(Sql(Db, "SELECT strDocumentNumber FROM tblDocuments WHERE strFileName = '" & Path.Combine(strFolder, "AB-1.png") & "'")))
             Assert.Equal("SO100", CStr(Sql(Db, "SELECT strDocumentNumber FROM tblDocuments WHERE strFileName = '" & Path.Combine(strFolder, "SO100.pdf") & "'")))
+
+            ' The files stay in the folder: the next tick stores none of them again, a file added later once.
+            Host(oService, "TimerPOD_Elapsed", Nothing, Nothing)
+            Assert.Equal(3, CInt(Sql(Db, strCount)))
+            File.WriteAllBytes(Path.Combine(strFolder, "SO101.pdf"), New Byte() {1, 2, 3})
+            Host(oService, "TimerPOD_Elapsed", Nothing, Nothing)
+            Assert.Equal(4, CInt(Sql(Db, strCount)))
 
             ' An empty database setting: the code's settings error, logged and mailed.
             oSettings.PODDatabase = ""

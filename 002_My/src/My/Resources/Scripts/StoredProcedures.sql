@@ -6,7 +6,8 @@ CREATE TYPE typDocuments AS TABLE (
 GO
 CREATE PROCEDURE prImportPODViaService @tblDocuments typDocuments READONLY AS
 INSERT INTO tblDocuments (strDocumentNumber, strFileName, strDescription, strExtension, varFile, dteModified, strType, intSize, strUserName, bitEnc, intAttachOn)
-SELECT strDocumentNumber, strFileName, strDescription, strExtension, varFile, dteModified, strType, intSize, strUserName, bitEnc, intAttachOn FROM @tblDocuments
+SELECT strDocumentNumber, strFileName, strDescription, strExtension, varFile, dteModified, strType, intSize, strUserName, bitEnc, intAttachOn FROM @tblDocuments n
+WHERE NOT EXISTS (SELECT 1 FROM tblDocuments d WHERE d.strDocumentNumber = n.strDocumentNumber AND d.strFileName = n.strFileName)
 GO
 CREATE TYPE typInvEntries AS TABLE (
  PartNumber nvarchar(50), Location nvarchar(50), [LineNo] int, Qty decimal(18,4), AmountAsset decimal(18,4),
