@@ -1,4 +1,6 @@
+Imports System.Data.SqlClient
 Imports System.IO
+Imports System.Threading
 Imports Ionic.Zip
 Imports NorreLio.QuataRo.Common
 Imports Xunit
@@ -134,5 +136,35 @@ Public Class ServiceSqlTests
         Host(oService, "OnStop")
         Assert.NotEmpty(Mails("Error uploading backup. Will retry for 10 attempts before final failure."))
         Assert.Equal(intFiles, Directory.GetFiles(strFtp).Length)
+    End Sub
+
+    ''' <summary>
+    ''' Two sessions raising one company's version, each in a transaction that reads it and then
+    ''' writes it, as two timers on one company do: the second waits for the first, both finish.
+    ''' </summary>
+    <Fact>
+    Public Sub TwoTransactionsWritingOneCompany_BothFinish_OneAfterTheOther()
+        MakeDatabases()
+        Dim intVersion As Integer = CInt(Sql("paldbbeta", "SELECT intVersion FROM tblVersion"))
+        Dim tskSecond As Task = Nothing
+        RaiseVersion(Sub()
+                         tskSecond = Task.Run(Sub() RaiseVersion(Nothing))
+                         Thread.Sleep(1000)
+                     End Sub)
+        tskSecond.Wait()
+        Assert.Equal(intVersion + 2, CInt(Sql("paldbbeta", "SELECT intVersion FROM tblVersion")))
+    End Sub
+
+    Private Shared Sub RaiseVersion(ByVal aBeforeWrite As Action)
+        Using cnSql As New SqlConnection(Master.Replace("Database=master", "Database=paldbbeta"))
+            cnSql.Open()
+            Dim trnSql As SqlTransaction = cnSql.BeginTransaction
+            Dim intVersion As Integer = CInt(New SqlCommand("SELECT intVersion FROM tblVersion", cnSql, trnSql).ExecuteScalar)
+            If aBeforeWrite IsNot Nothing Then aBeforeWrite()
+            Dim cmdSql As New SqlCommand("UPDATE tblVersion SET intVersion = @v", cnSql, trnSql)
+            cmdSql.Parameters.AddWithValue("@v", intVersion + 1)
+            cmdSql.ExecuteNonQuery()
+            trnSql.Commit()
+        End Using
     End Sub
 End Class
