@@ -80,9 +80,10 @@ Public Class SqlEngine
     Public Function Transaction(ByVal oState As SessionState, ByVal strCommand As String) As SqlResult
         Try
             Execute(CType(oState.Connection, SqliteConnection), strCommand)
-            ' The database's write lock at once (a write of its header, so not of master, attached to
-            ' every session), waited for while another transaction holds it: two transactions that
-            ' both read first and then write would each wait for the other's read lock and fail.
+            ' The database's write lock at once, waited for while another transaction holds it: two
+            ' transactions that both read first and then write would each wait for the other's read
+            ' lock and fail. A write of its header takes it on this database alone (BEGIN IMMEDIATE
+            ' would also take it on master, attached to every session).
             If strCommand = "BEGIN" Then Execute(CType(oState.Connection, SqliteConnection), "PRAGMA main.user_version = 0")
             oState.InTransaction = (strCommand = "BEGIN")
             Return Nothing
