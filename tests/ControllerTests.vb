@@ -52,6 +52,25 @@ Public Class ControllerTests
     End Sub
 
     <Fact>
+    Public Sub DeletingAServer_KeepsEachListsChosenInstance_AndListsEachServerOnce()
+        SeedSettings()
+        Dim oSettings As New clSettings
+        oSettings.Add(New clSettingsServers With {.InstanceName = "", .UserName = "sa", .Password = "Secret1"})
+        oSettings.SaveSettings()
+        Using frm As New frmSettings
+            frm.Show()
+            Dim cboInstance As ComboBox = Ctl(Of ComboBox)(frm, "cboInstanceName")
+            cboInstance.SelectedItem = "<Default Instance>"
+            Dim lvwServers As ListView = Ctl(Of ListView)(frm, "lvwServers")
+            lvwServers.Items(0).Selected = True
+            Host(frm, "btnDelete_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(1, lvwServers.Items.Count)
+            Assert.Equal("<Default Instance>", cboInstance.SelectedItem)
+            Assert.Equal(2, cboInstance.Items.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PromtekAuthenticationBox_EnablesItsUserAndPasswordBoxes()
         SeedSettings()
         Using frm As New frmSettings

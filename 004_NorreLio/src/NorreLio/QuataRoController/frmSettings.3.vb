@@ -474,21 +474,19 @@ Partial Public Class frmSettings
         Try
             lvwServers.BeginUpdate()
             lvwServers.Items.Clear()
-            cboInstanceName.Items.Clear() : cboPODInstanceName.Items.Clear() : cboEasyRosterInstanceName.Items.Clear()
-            cboPromtekInstanceName.Items.Clear() : lbInstances.Items.Clear() : cboVectaInstanceName.Items.Clear()
             Dim oS As clSettingsServers
             For Each oS In oReg
                 Dim oLI As ListViewItem = lvwServers.Items.Add(oS.InstanceNameFormatted, 0)
                 oLI.SubItems.Add(oS.UserName)
                 oLI.SubItems.Add(oS.PortNumber)
-                cboInstanceName.Items.Add(oS.InstanceNameFormatted)
-                cboPODInstanceName.Items.Add(oS.InstanceNameFormatted)
-                cboEasyRosterInstanceName.Items.Add(oS.InstanceNameFormatted)
-                cboPromtekInstanceName.Items.Add(oS.InstanceNameFormatted)
+                If Not cboInstanceName.Items.Contains(oS.InstanceNameFormatted) Then cboInstanceName.Items.Add(oS.InstanceNameFormatted)
+                If Not cboPODInstanceName.Items.Contains(oS.InstanceNameFormatted) Then cboPODInstanceName.Items.Add(oS.InstanceNameFormatted)
+                If Not cboEasyRosterInstanceName.Items.Contains(oS.InstanceNameFormatted) Then cboEasyRosterInstanceName.Items.Add(oS.InstanceNameFormatted)
+                If Not cboPromtekInstanceName.Items.Contains(oS.InstanceNameFormatted) Then cboPromtekInstanceName.Items.Add(oS.InstanceNameFormatted)
                 'Vecta Related Company Sync Populations
-                lbInstances.Items.Add(oS.InstanceNameFormatted)
+                If Not lbInstances.Items.Contains(oS.InstanceNameFormatted) Then lbInstances.Items.Add(oS.InstanceNameFormatted)
                 'Vecta Sync combo population
-                cboVectaInstanceName.Items.Add(oS.InstanceNameFormatted)
+                If Not cboVectaInstanceName.Items.Contains(oS.InstanceNameFormatted) Then cboVectaInstanceName.Items.Add(oS.InstanceNameFormatted)
             Next
 
             'the ok button cannot be enabled when no servers exist
