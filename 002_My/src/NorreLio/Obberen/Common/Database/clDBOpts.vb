@@ -179,7 +179,7 @@ Public Class clDBOpts
 
         Dim strBackupLocation As String = Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Obberen\", NewCompanyName & ".palbk")
 
-        Dim dinfo As New DirectoryInfo(Environment.GetFolderPath(SpecialFolder.ApplicationData))
+        Dim dinfo As New DirectoryInfo(Path.Combine(Environment.GetFolderPath(SpecialFolder.ApplicationData), "Obberen"))
         Dim dSecurity As New DirectorySecurity()
         dSecurity.AddAccessRule(New FileSystemAccessRule("Everyone", FileSystemRights.Modify, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
         Try
@@ -980,6 +980,8 @@ Public Class clDBOpts
 
                 Case 1000
                     'Empty database present in 2013 & 2014 installations must be upgraded to Business or Enterprise
+
+                    Exit Do
 
                 Case 1001
 
