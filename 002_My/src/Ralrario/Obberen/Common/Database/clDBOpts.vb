@@ -507,7 +507,7 @@ Namespace Ralrario.Obberen.Common.Database
                 Else
                     strHeaderArr(8) = BackupInfo(23)
                 End If
-                strHeaderArr(9) = BackupInfo(28)
+                strHeaderArr(9) = BackupInfo(10)
 
                 BackupInfo.Close()
             End Using
@@ -622,15 +622,15 @@ Namespace Ralrario.Obberen.Common.Database
                                          "MOVE @SQDataName TO @SQDataFile, MOVE @SQLogName TO @SQLogFile, RECOVERY"
 
             cmdCopyDB.CommandText = strCopyNewDB
-            ' NewCoName is used as given for the database and both file names; no prefix is added
-            ' here. For example, Acme restores as database Acme with Acme.mdf. Unlike RestoreDB,
+            ' The prefix is added to NewCoName for the database and both file names. For example,
+            ' Acme restores as database paldbAcme with paldbAcme.mdf. Unlike RestoreDB,
             ' there is no REPLACE.
-            cmdCopyDB.Parameters.AddWithValue("@SQDatabase", NewCoName)
+            cmdCopyDB.Parameters.AddWithValue("@SQDatabase", DatabasePrefix & NewCoName)
             cmdCopyDB.Parameters.AddWithValue("@SQFileName", FileToRestore)
             cmdCopyDB.Parameters.AddWithValue("@SQDataName", strDataFileName)
-            cmdCopyDB.Parameters.AddWithValue("@SQDataFile", strDataDirectory & "\" & NewCoName & ".mdf")
+            cmdCopyDB.Parameters.AddWithValue("@SQDataFile", strDataDirectory & "\" & DatabasePrefix & NewCoName & ".mdf")
             cmdCopyDB.Parameters.AddWithValue("@SQLogName", strLogFileName)
-            cmdCopyDB.Parameters.AddWithValue("@SQLogFile", strDataDirectory & "\" & NewCoName & ".ldf")
+            cmdCopyDB.Parameters.AddWithValue("@SQLogFile", strDataDirectory & "\" & DatabasePrefix & NewCoName & ".ldf")
             cmdCopyDB.CommandTimeout = 240
             cmdCopyDB.ExecuteNonQuery()
 
@@ -1026,6 +1026,7 @@ Namespace Ralrario.Obberen.Common.Database
                         ''Enterprise Versions
                         ''''
                     Case 1000
+                        Exit Do
                     Case 1001
                         strUpgradeScript = My.Resources.Upgrade2009.Database1001
                     Case 1002
