@@ -104,6 +104,19 @@ Partial Public Class QuataRo
                 If Not sqlTrans Is Nothing Then sqlTrans.Rollback()
             Catch
             End Try
+            WriteLogEntry("OP import " & fileNameFTP & ": " & strResultError, EventLogEntryType.Error)
+            Try
+                If cn.State <> ConnectionState.Open Then cn.Open()
+
+                Dim command As SqlCommand = New SqlCommand("INSERT INTO tblFTPTracking (dteSystemDateTime, strModule, strStatus, strFileName, strDesc, strUserName) VALUES (GetDate(), @SQModule, @SQStatus, @SQFileName, @SQDesc, @SQUserName)", cn)
+                command.Parameters.AddWithValue("@SQFileName", fileNameFTP)
+                command.Parameters.AddWithValue("@SQUserName", "Promtek")
+                command.Parameters.AddWithValue("@SQModule", "OP")
+                command.Parameters.AddWithValue("@SQStatus", "Error")
+                command.Parameters.AddWithValue("@SQDesc", "Manufacture Issue Work In Progress (Labour & Machinery)")
+                command.ExecuteNonQuery()
+            Catch
+            End Try
         Finally
             Try
                 If cn.State <> ConnectionState.Closed Then cn.Close()
@@ -185,6 +198,19 @@ Partial Public Class QuataRo
                 If Not sqlTrans Is Nothing Then sqlTrans.Rollback()
             Catch
             End Try
+            WriteLogEntry("EN import " & fileNameFTP & ": " & strResultError, EventLogEntryType.Error)
+            Try
+                If cn.State <> ConnectionState.Open Then cn.Open()
+
+                Dim command As SqlCommand = New SqlCommand("INSERT INTO tblFTPTracking (dteSystemDateTime, strModule, strStatus, strFileName, strDesc, strUserName) VALUES (GetDate(), @SQModule, @SQStatus, @SQFileName, @SQDesc, @SQUserName)", cn)
+                command.Parameters.AddWithValue("@SQFileName", fileNameFTP)
+                command.Parameters.AddWithValue("@SQUserName", "Promtek")
+                command.Parameters.AddWithValue("@SQModule", "EN")
+                command.Parameters.AddWithValue("@SQStatus", "Error")
+                command.Parameters.AddWithValue("@SQDesc", "Manufacture Close Job")
+                command.ExecuteNonQuery()
+            Catch
+            End Try
         Finally
             Try
                 If cn.State <> ConnectionState.Closed Then cn.Close()
@@ -264,6 +290,19 @@ Partial Public Class QuataRo
                 strResultError = strResultError & ex.Message + System.Environment.NewLine
                 bolsucces = False
                 If Not sqlTrans Is Nothing Then sqlTrans.Rollback()
+            Catch
+            End Try
+            WriteLogEntry("CS import " & fileNameFTP & ": " & strResultError, EventLogEntryType.Error)
+            Try
+                If cn.State <> ConnectionState.Open Then cn.Open()
+
+                Dim command As SqlCommand = New SqlCommand("INSERT INTO tblFTPTracking (dteSystemDateTime, strModule, strStatus, strFileName, strDesc, strUserName) VALUES (GetDate(), @SQModule, @SQStatus, @SQFileName, @SQDesc, @SQUserName)", cn)
+                command.Parameters.AddWithValue("@SQFileName", fileNameFTP)
+                command.Parameters.AddWithValue("@SQUserName", "Promtek")
+                command.Parameters.AddWithValue("@SQModule", "CS")
+                command.Parameters.AddWithValue("@SQStatus", "Error")
+                command.Parameters.AddWithValue("@SQDesc", "Inventory Adjustment")
+                command.ExecuteNonQuery()
             Catch
             End Try
         Finally
