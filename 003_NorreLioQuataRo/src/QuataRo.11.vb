@@ -157,11 +157,10 @@ Partial Public Class QuataRo : Inherits System.ServiceProcess.ServiceBase
                         objRow.Item("BinId") = lngBin
                         objRow.Item("Bin") = strBinCode
 
-                        ' Columns 5 and 6 are divided for every row, even when the column 7/8
-                        ' ratio is used instead. A zero in column 6 therefore throws, and the
-                        ' whole file is rejected through the outer Catch. For example, 125.50 / 4
+                        ' Columns 5 and 6 are divided only when column 8 is zero, because the
+                        ' column 7/8 ratio is used otherwise. For example, 125.50 / 4
                         ' = 31.375, stored as 31.3750.
-                        lngValue = Math.Round(CDec(HeaderRow(5)) / CDec(HeaderRow(6)), 4)
+                        If CDec(HeaderRow(8)) = 0 Then lngValue = Math.Round(CDec(HeaderRow(5)) / CDec(HeaderRow(6)), 4)
 
                         objRow.Item("Qty") = CDec(HeaderRow(3))
                         objRow.Item("OldQty") = CDec(HeaderRow(3))
@@ -667,12 +666,12 @@ Partial Public Class QuataRo : Inherits System.ServiceProcess.ServiceBase
                                     cmdExistsLot.Parameters.AddWithValue("@SQStatus", PL_SerialNumberStatus.gclsntStockOut)
                                     cmdExistsLot.Parameters.AddWithValue("@lngBinId", colSerialNumbers(lngCount - 1).BinId)
                                     ' When no lot row is found, ExecuteScalar returns Nothing and
-                                    ' CInt gives 0, so the check passes.
-                                    Dim intExsistsCount = CInt(cmdExistsLot.ExecuteScalar())
+                                    ' CDec gives 0, so the check passes.
+                                    Dim intExsistsCount = CDec(cmdExistsLot.ExecuteScalar())
 
                                     ' All writes are already on the transaction when this error is
                                     ' returned.
-                                    If CInt(intExsistsCount) < 0 Then
+                                    If CDec(intExsistsCount) < 0 Then
                                         strErrorMessage &= "Can't Change Lot Items that Contain Subsequent Movement - " & colSerialNumbers(lngCount - 1).SerialNumber
                                         strReturnErrorMessage = strErrorMessage
                                         Return strReturnErrorMessage
