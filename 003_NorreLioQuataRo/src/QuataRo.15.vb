@@ -152,6 +152,7 @@ Partial Public Class QuataRo
                     ' Any failure while reading discards the rows already added and returns
                     ' Nothing, so callers must check for Nothing rather than for an empty dataset.
                     strError &= ex.Message & Environment.NewLine
+                    WriteLogEntry("FetchCustomerFile: " & strError, EventLogEntryType.Error)
                     Return Nothing
                 Finally
                     ' Runs before the Return in the Catch takes effect, so the connection is
@@ -219,6 +220,7 @@ Partial Public Class QuataRo
 
                 Catch ex As Exception
                     strError &= ex.Message & Environment.NewLine
+                    WriteLogEntry("FetchCustomerCreditFile: " & strError, EventLogEntryType.Error)
                     ' As in the full fetch, a failure on any row drops all rows. Finally closes
                     ' the connection before the Nothing is returned.
                     Return Nothing
