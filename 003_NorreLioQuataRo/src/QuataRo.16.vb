@@ -139,6 +139,7 @@ Partial Public Class QuataRo
 
                 Catch ex As Exception
                     strError += ex.Message + Environment.NewLine
+                    WriteLogEntry("FetchPriceListFile: " & strError, EventLogEntryType.Error)
                     Return Nothing
                 Finally
                     ' The Using block would also close the connection. Both paths reach this line
@@ -149,6 +150,7 @@ Partial Public Class QuataRo
             Return EcomPricelist
         Catch ex As Exception
             strError += ex.Message + Environment.NewLine
+            WriteLogEntry("FetchPriceListFile: " & strError, EventLogEntryType.Error)
             Return Nothing
         End Try
     End Function
