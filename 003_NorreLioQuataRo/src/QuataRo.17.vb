@@ -50,8 +50,7 @@ Partial Public Class QuataRo
                 End While
             End Using
             ' HasRows reflects only the first table. If that table is empty, nothing is written,
-            ' the method returns an empty string, and the transaction is neither committed nor
-            ' rolled back here.
+            ' the method returns an empty string, the transaction is committed and cn is closed.
             Dim rdr As DataTableReader = myDataSet.CreateDataReader()
             If rdr.HasRows Then
                 Try
@@ -66,7 +65,7 @@ Partial Public Class QuataRo
 
                         ' The two option values are joined as strings, "0" & "16" = "016", which
                         ' CInt reads as 16, so only FireTriggers is set.
-                        Dim bcp17 As New Data.SqlClient.SqlBulkCopy(cn, CInt(CStr(SqlBulkCopyOptions.Default) + CStr(SqlBulkCopyOptions.FireTriggers)), trans)
+                        Using bcp17 As New Data.SqlClient.SqlBulkCopy(cn, CInt(CStr(SqlBulkCopyOptions.Default) + CStr(SqlBulkCopyOptions.FireTriggers)), trans)
                         bcp17.DestinationTableName = "tblInvVend"
                         ' 15 * 60 = 900 seconds.
                         bcp17.BulkCopyTimeout = 15 * 60
@@ -91,6 +90,7 @@ Partial Public Class QuataRo
                         ' Only the first table is copied. Columns are matched by the names above,
                         ' not by position.
                         bcp17.WriteToServer(myDataSet.Tables(0))
+                        End Using
                     Else
                         While rdr.Read
                             ' Rows are read by ordinal, so the source column order must stay
@@ -171,10 +171,21 @@ Partial Public Class QuataRo
                     Catch exc As System.Exception
                     End Try
                 End Try
+            Else
+                trans.Commit()
+                cn.Close()
             End If
         Catch ex As System.Exception
             ' This catches failures before the inner Try, such as the tblCoOpts read. Those
-            ' failures skip the rollback.
+            ' failures roll back the transaction and close cn.
+            Try
+                If trans IsNot Nothing Then trans.Rollback()
+            Catch exr As System.Exception
+            End Try
+            Try
+                If cn.State <> ConnectionState.Closed Then cn.Close()
+            Catch exc As System.Exception
+            End Try
             strErr &= ex.Message & Environment.NewLine
             Return strErr
         End Try
