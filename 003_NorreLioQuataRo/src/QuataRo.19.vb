@@ -307,9 +307,11 @@ Partial Public Class QuataRo
 
                         chkCategory.Parameters.AddWithValue("@SQstrCategory", CStr(dr("strCategory")))
 
+                        Dim strRowCategory As String = strDefaultCategory
+
                         If CInt(chkCategory.ExecuteScalar) > 0 Then
                             'No Change needs to be made to the category
-                            strDefaultCategory = CStr(dr("strCategory"))
+                            strRowCategory = CStr(dr("strCategory"))
                         End If
 
                         Dim commFromDetail As New SqlCommand("INSERT INTO tblPricelistsCat (uidPriceBasedID,strPricelist,strCategory,decMarkup,dteRowUpdated) VALUES (@SQuidPriceBasedID, @SQPriceList,@SQstrCategory, @SQdecMarkup,GETDATE())", cn, trans)
@@ -318,7 +320,7 @@ Partial Public Class QuataRo
 
                         commFromDetail.Parameters.AddWithValue("@SQPriceList", mydv.Rows(dtrowcount)("strPricelist")).SqlDbType = SqlDbType.NVarChar
 
-                        commFromDetail.Parameters.AddWithValue("@SQstrCategory", strDefaultCategory).SqlDbType = SqlDbType.NVarChar
+                        commFromDetail.Parameters.AddWithValue("@SQstrCategory", strRowCategory).SqlDbType = SqlDbType.NVarChar
 
                         ' The type is set after AddWithValue so the value is sent as money, not
                         ' the inferred decimal.
@@ -341,9 +343,11 @@ Partial Public Class QuataRo
 
                         chkCategory.Parameters.AddWithValue("@SQstrCategory", CStr(dr("strCategory")))
 
+                        Dim strRowCategory As String = strDefaultCategory
+
                         If CInt(chkCategory.ExecuteScalar) > 0 Then
                             'No Change needs to be made to the category
-                            strDefaultCategory = CStr(dr("strCategory"))
+                            strRowCategory = CStr(dr("strCategory"))
                         End If
 
                         Dim commFromDetailBuyout As New SqlCommand("INSERT INTO tblPricelistsCatBuyout (uidPriceBasedID,strPricelist,strCategory,decBuyoutMarkup,dteRowUpdated) VALUES (@SQuidPriceBasedID, @SQPriceList,@SQstrCategory, @SQdecBuyoutMarkup,GETDATE())", cn, trans)
@@ -352,7 +356,7 @@ Partial Public Class QuataRo
 
                         commFromDetailBuyout.Parameters.AddWithValue("@SQPriceList", mydv.Rows(dtrowcount)("strPricelist")).SqlDbType = SqlDbType.NVarChar
 
-                        commFromDetailBuyout.Parameters.AddWithValue("@SQstrCategory", strDefaultCategory).SqlDbType = SqlDbType.NVarChar
+                        commFromDetailBuyout.Parameters.AddWithValue("@SQstrCategory", strRowCategory).SqlDbType = SqlDbType.NVarChar
 
                         commFromDetailBuyout.Parameters.AddWithValue("@SQdecBuyoutMarkup", CDec(dr("decBuyoutMarkup"))).SqlDbType = SqlDbType.Money
 
