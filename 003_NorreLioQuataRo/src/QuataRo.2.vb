@@ -394,7 +394,7 @@ Partial Public Class QuataRo
                                 lftpClient.FtpDelete(lftpFileInfoD.FullName)
                             End If
                         Catch ex As Exception
-
+                            WriteLogEntry("Error removing old backup from FTP site: " & lftpFileInfoD.FullName & " Backup function will continue. Error: " & ex.Message, EventLogEntryType.Warning)
                         End Try
                     End If
                 Catch ex As Exception
@@ -670,10 +670,10 @@ Step2:
                             ' On each failure the shared counter rises and the loop restarts
                             ' from Step2, skipping entries already marked uploaded. The
                             ' counter covers all files of this server, so the 11th failure
-                            ' leaves the whole method. Finally still runs DeleteFiles and
-                            ' closes the connection, but LastBackupRemote is not saved and
-                            ' later servers are not processed.
-                            If lintAttemptCount > 10 Then Exit Sub Else GoTo Step2
+                            ' ends this server's backup through the outer Catch. Finally
+                            ' still runs DeleteFiles and closes the connection,
+                            ' LastBackupRemote is not saved, and the next server is processed.
+                            If lintAttemptCount > 10 Then Throw New Exception("Upload to FTP server failed after repeated attempts. Error: " & ex.Message, ex) Else GoTo Step2
                         End Try
 
                     End If
@@ -700,8 +700,8 @@ Step2:
 
             Finally
 
-                ' Runs after success, after an error, and after the Exit Sub in the upload
-                ' retry alike.
+                ' Runs after success, after an error, and after the upload retry limit
+                ' alike.
                 DeleteFiles(lclsBackupCol)
 
                 Try
