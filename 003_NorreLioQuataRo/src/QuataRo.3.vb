@@ -42,13 +42,12 @@ Partial Public Class QuataRo
         objSettings.VectaLastSync = Now
         objSettings.SaveSettings()
 
-        ' strConn is declared outside both loops. It is set to "" only here, once per run. After
-        ' the first match it keeps the last matched connection string through later entries and
-        ' later servers, because no other line clears it.
+        ' strConn is declared outside both loops. It is set to "" only here, once per run. Each
+        ' matching entry sets it before it is used, and other entries are skipped.
         Dim strConn As String = ""
         ' Every configured server is compared with every database entry. With 2 servers and 3
-        ' entries, the inner body runs 6 times, and each pass creates, opens and closes its own
-        ' SqlConnection.
+        ' entries, the match test runs 6 times, and each matching pair creates, opens and closes
+        ' its own SqlConnection.
         For Each InstanceDBDetails In objSettings
             ' VectaDatabase holds entries separated by "$$", each written as "instance,database".
             ' For example, "SRV1,CoA$$SRV2,CoB" gives the two entries "SRV1,CoA" and "SRV2,CoB".
@@ -71,11 +70,13 @@ Partial Public Class QuataRo
                     ' build the connection string. The instance name and credentials come from
                     ' InstanceDBDetails, not from the entry.
                     strConn = InstanceDBDetails.ReturnVectaConnectString(syncSingleDBArray(1).Trim)
+                Else
+                    Continue For
                 End If
                 'Check if strConnect is widthin the loop so we can throw an error if it is not found.
                 Try
-                    ' This check runs once per database entry, after the match test. While strConn
-                    ' is still empty it ends the whole run, not just this entry. The throw only
+                    ' This check runs once per matching database entry, after the match test. If
+                    ' strConn is empty it ends the whole run, not just this entry. The throw only
                     ' routes into the log-and-email Catch just below.
                     If strConn = "" Then
                         Throw New Exception("Vecta Sync Settings have not been setup properly.")
