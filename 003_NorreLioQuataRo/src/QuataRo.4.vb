@@ -56,7 +56,9 @@ Partial Public Class QuataRo
             For Each row As DataRow In dt.Rows
                 For Each column As DataColumn In dt.Columns
                     ' DBNull values become empty fields.
-                    sb.Append(row(column).ToString() + ",")
+                    Dim value As String = row(column).ToString()
+                    If value.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then value = """" & value.Replace("""", """""") & """"
+                    sb.Append(value + ",")
                 Next
 
                 ' Remove last triling comma
