@@ -56,6 +56,7 @@ Partial Public Class QuataRo
 
         Dim oTrans As SqlTransaction = Nothing
         Dim oCn As New SqlClient.SqlConnection(strConnectString)
+        Dim oXMLWriter As XmlTextWriter = Nothing
 
         Try
             If oCn.State = ConnectionState.Closed Then oCn.Open()
@@ -157,7 +158,7 @@ Partial Public Class QuataRo
             Dim strFile As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\Obberen\XML\ARSync_" + Format(Now(), "yyyyMMddhhmmss") + ".xml"
 
             If Not Directory.Exists(strFPath) Then Directory.CreateDirectory(strFPath)
-            Dim oXMLWriter As XmlTextWriter = Nothing
+            oXMLWriter = Nothing
             oXMLWriter = New XmlTextWriter(strFile, Nothing)
             oXMLWriter.Formatting = Formatting.Indented
             oXMLWriter.Indentation = 4
@@ -374,12 +375,20 @@ Partial Public Class QuataRo
             oRequest.AllowAutoRedirect = False
             oRequest.Timeout = 10000
 
-            Dim oRequestStr = oRequest.GetRequestStream
-            oRequestStr.Write(postBytes, 0, postBytes.Length)
-            oRequestStr.Close()
+            Using oRequestStr = oRequest.GetRequestStream
+                oRequestStr.Write(postBytes, 0, postBytes.Length)
+                oRequestStr.Close()
+            End Using
             Dim oResponse As System.Net.HttpWebResponse = oRequest.GetResponse
             Dim streamReader As StreamReader = New StreamReader(oResponse.GetResponseStream)
-            Dim responseText As String = streamReader.ReadToEnd
+            Dim responseText As String = ""
+            Try
+                responseText = streamReader.ReadToEnd
+            Catch
+                streamReader.Close()
+                oResponse.Close()
+                Throw
+            End Try
 
             Dim bSynFailed As Boolean = False
 
@@ -466,6 +475,10 @@ Partial Public Class QuataRo
         Catch ex As Exception
             Try
                 If oTrans IsNot Nothing Then oTrans.Rollback()
+            Catch
+            End Try
+            Try
+                If oXMLWriter IsNot Nothing Then oXMLWriter.Close()
             Catch
             End Try
             WriteLogEntry("Unable to synchronize to API by using ECommerce Settings. Error: " + ex.Message, EventLogEntryType.Error)
