@@ -551,8 +551,7 @@ Partial Public Class QuataRo
                 tblDocuments.Rows.Add(dr)
             Next
 
-            Dim sqlConnImportPODs As SqlConnection
-            sqlConnImportPODs = New SqlConnection(strEcomConn)
+            Using sqlConnImportPODs As New SqlConnection(strEcomConn)
 
             If sqlConnImportPODs.State = ConnectionState.Closed Then
                 sqlConnImportPODs.Open()
@@ -564,6 +563,7 @@ Partial Public Class QuataRo
                 ' one call. An empty folder still calls the procedure, with an empty table.
                 cmdImportPODs.Parameters.AddWithValue("@tblDocuments", tblDocuments).SqlDbType = SqlDbType.Structured
                 cmdImportPODs.ExecuteNonQuery()
+            End Using
             End Using
 
         Catch ex As Exception
