@@ -145,22 +145,24 @@ Partial Public Class QuataRo
 
             If Not oSettings.ErrorReportOn Then Exit Sub
 
-            Dim oMessage As New MailMessage
-            oMessage.From = New MailAddress(oSettings.ErrorFrom, "QuataRo")
-            oMessage.To.Add(oSettings.ErrorTo)
-            oMessage.IsBodyHtml = True
-            oMessage.Subject = MessageSubject
-            oMessage.Body = MessageToSend
-            oMessage.Priority = MailPriority.High
+            Using oMessage As New MailMessage
+                oMessage.From = New MailAddress(oSettings.ErrorFrom, "QuataRo")
+                oMessage.To.Add(oSettings.ErrorTo)
+                oMessage.IsBodyHtml = True
+                oMessage.Subject = MessageSubject
+                oMessage.Body = MessageToSend
+                oMessage.Priority = MailPriority.High
 
-            Dim oSMTP As New SmtpClient(oSettings.ErrorSMTP)
+                Using oSMTP As New SmtpClient(oSettings.ErrorSMTP)
 
-            If oSettings.ErrorAuthenticationOn Then
-                oSMTP.Credentials = New NetworkCredential(oSettings.ErrorSMTPUser, oSettings.ErrorSMTPPassword)
-            End If
+                    If oSettings.ErrorAuthenticationOn Then
+                        oSMTP.Credentials = New NetworkCredential(oSettings.ErrorSMTPUser, oSettings.ErrorSMTPPassword)
+                    End If
 
-            '----(note) an exception here almost certainly means that authentication is required AKA the user name and password and/pr portnumber wrong :)
-            oSMTP.Send(oMessage)
+                    '----(note) an exception here almost certainly means that authentication is required AKA the user name and password and/pr portnumber wrong :)
+                    oSMTP.Send(oMessage)
+                End Using
+            End Using
 
         Catch ex As Exception
             Call WriteLogEntry("Error sending email. Error: " & ex.Message, EventLogEntryType.Error)
@@ -220,7 +222,7 @@ Partial Public Class QuataRo
 
         For Each oServerSettings As clSettingsServers In clsSettings
             Dim strConnect As String = oServerSettings.ReturnConnectString
-            Dim SQServerConnect As New SqlClient.SqlConnection(strConnect)
+            Using SQServerConnect As New SqlClient.SqlConnection(strConnect)
             If (SQServerConnect.State <> ConnectionState.Open) Then SQServerConnect.Open()
             Dim PaladiumDBName As New List(Of String)
             Dim commandDB As New SqlClient.SqlCommand("SELECT name from master.dbo.sysdatabases WHERE name Like 'paldb%'", SQServerConnect)
@@ -268,6 +270,7 @@ Partial Public Class QuataRo
                 If SQServerConnect.State <> ConnectionState.Closed Then SQServerConnect.Close()
             Catch oErr As Exception
             End Try
+            End Using
 
         Next
     End Sub
@@ -385,6 +388,7 @@ Partial Public Class QuataRo
                                         ' A new service client is created for every currency that
                                         ' is due.
                                         Dim decExchangeRate As Decimal = oExchangeService.GetExchangeRateByDate(strCurrencyUpdate, strBaseCurrency, DateTime.Now)
+                                        oExchangeService.Close()
                                         Dim decMinRate As Decimal
                                         decMinRate = New Decimal(0)
                                         Dim decMaxRate As Decimal
