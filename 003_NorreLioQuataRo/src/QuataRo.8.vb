@@ -47,8 +47,8 @@ Partial Public Class QuataRo
 ' A timed-out call jumps back here from the Catch below and reruns the whole sync for this same
 ' database, including login and export. Rows already written are updated rather than inserted
 ' again, because existence is checked by name.
-Restart:
                         loopCounter = 1
+Restart:
                         ' One connection is reused for every database on the server.
                         ' ChangeDatabase switches its catalog so the unqualified table names below
                         ' resolve to the current company database.
@@ -66,9 +66,8 @@ Restart:
                             ' This must run before the options query, because it decides whether
                             ' strERPPassword is stored encrypted and has to be decrypted.
                             Dim isEncrypted = CheckFieldEncrypted(con, Nothing)
-                            ' Errors while reading the options are swallowed. Any flag not yet
-                            ' read stays False, and this database is then skipped without a log
-                            ' entry.
+                            ' Errors while reading the options are logged. Any flag not yet
+                            ' read stays False, and this database is then skipped.
                             Try
                                 Dim cmdAcumatica As New SqlClient.SqlCommand("SELECT bitActivateERPIntegration, bitERPAR, strERPSystem, strERPURL, strERPUser, strERPPassword FROM tblPOSOpts", con)
                                 Using r As SqlClient.SqlDataReader = cmdAcumatica.ExecuteReader
@@ -77,7 +76,7 @@ Restart:
                                         ' The column is turned into text and then implicitly
                                         ' converted to Boolean, so "True" and "False" convert. A
                                         ' NULL column gives "", which throws and lands in the
-                                        ' silent Catch.
+                                        ' Catch below, which logs it.
                                         bActivateERPIntegration = r("bitActivateERPIntegration").ToString
                                         bERPAR = r("bitERPAR").ToString
                                         strERPsystem = r("strERPSystem").ToString
@@ -95,7 +94,7 @@ Restart:
                                     r.Close()
                                 End Using
                             Catch ex As Exception
-
+                                WriteLogEntry("ERP Integration - Reading options failed for Company (" & sDB & ") - " & ex.Message, EventLogEntryType.Error)
                             End Try
                             'Connect to Acumatica
                             Dim Service As New AcumaticaWebReference.Screen()
@@ -409,11 +408,12 @@ Restart:
                             ' A failure is contained to this database; the loop continues with the
                             ' next matching database.
                             WriteLogEntry("ERP Integration Failed - " & ex.Message, EventLogEntryType.Information)
-                            ' Only an exception message containing "timed out." triggers the rerun
-                            ' of this database. Any other error ends this database's sync and
-                            ' moves on to the next one.
-                            If ex.Message.Contains("timed out.") Then
+                            ' Only an exception message containing "timed out." triggers one rerun
+                            ' of this database. Any other error, or a second time-out, ends this
+                            ' database's sync and moves on to the next one.
+                            If ex.Message.Contains("timed out.") AndAlso loopCounter = 1 Then
                                 WriteLogEntry("ERP Integration - Timed Out", EventLogEntryType.Information)
+                                loopCounter += 1
                                 GoTo Restart
                             End If
                         End Try
