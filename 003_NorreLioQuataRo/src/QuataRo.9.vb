@@ -34,6 +34,7 @@ Partial Public Class QuataRo
 
         Dim processName As String = "Promtek XML files Downloading Notification"
         Dim downloadFolder As String = String.Empty
+        Dim Promtek_cn As SqlClient.SqlConnection = Nothing
         Try
 
             Dim cSettings As New clSettings
@@ -76,7 +77,7 @@ Partial Public Class QuataRo
             Dim strObberenFTPUserID As String = String.Empty
             Dim strObberenFTPPassword As String = String.Empty
 
-            Dim Promtek_cn As New SqlClient.SqlConnection(connectionString)
+            Promtek_cn = New SqlClient.SqlConnection(connectionString)
 
             If Not Promtek_cn.State = ConnectionState.Open Then
                 Promtek_cn.Open()
@@ -358,9 +359,9 @@ Partial Public Class QuataRo
                         End If
 
                         ' Every downloaded file is moved to the archive, including one that
-                        ' matched no tag. File.Move throws if the archive already holds a file of
-                        ' that name, and that ends the loop.
-                        System.IO.File.Move(downloadFolder & "\" & aList, downloadPromtekXML & "\" & aList)
+                        ' matched no tag. If the archive already holds a file of that name, the
+                        ' archived copy is kept and this one is left in the working folder.
+                        If Not System.IO.File.Exists(downloadPromtekXML & "\" & aList) Then System.IO.File.Move(downloadFolder & "\" & aList, downloadPromtekXML & "\" & aList)
 
                     Next
                 End If
@@ -439,6 +440,7 @@ Partial Public Class QuataRo
             If System.IO.Directory.Exists(downloadFolder) Then
                 System.IO.Directory.Delete(downloadFolder, True)
             End If
+            If Promtek_cn IsNot Nothing Then Promtek_cn.Close()
         End Try
 
     End Sub
