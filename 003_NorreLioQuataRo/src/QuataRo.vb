@@ -30,6 +30,7 @@ Partial Public Class QuataRo
     ''' ignored.
     ''' </summary>
     Private blnManualBackup As Boolean = False
+    Private ReadOnly objBackupLock As New Object
     Friend Const PL_DatabasePrefix As String = "paldb"
     Private Const PL_FTPServerAddress As String = "ftp://files.vendor.example"
 
@@ -202,15 +203,15 @@ Partial Public Class QuataRo
         Try
             ' The timers are stopped first so no new scheduled run starts after the databases
             ' are marked off; a handler that is already running is not interrupted.
-            TimerBackup.Stop()
-            TimerROE.Stop()
-            TimerVecta.Stop()
-            TimerECommerce.Stop()
-            TimerPOD.Stop()
-            TimerEasyRoster.Stop()
-            TimerPromtek.Stop()
-            TimerRelatedCompany.Stop()
-            TimerAcumatica.Stop()
+            If TimerBackup IsNot Nothing Then TimerBackup.Stop()
+            If TimerROE IsNot Nothing Then TimerROE.Stop()
+            If TimerVecta IsNot Nothing Then TimerVecta.Stop()
+            If TimerECommerce IsNot Nothing Then TimerECommerce.Stop()
+            If TimerPOD IsNot Nothing Then TimerPOD.Stop()
+            If TimerEasyRoster IsNot Nothing Then TimerEasyRoster.Stop()
+            If TimerPromtek IsNot Nothing Then TimerPromtek.Stop()
+            If TimerRelatedCompany IsNot Nothing Then TimerRelatedCompany.Stop()
+            If TimerAcumatica IsNot Nothing Then TimerAcumatica.Stop()
             'update sever variable as off in database
             UpdateServerVariableInDatabases(False)
         Catch ex As Exception
@@ -233,6 +234,7 @@ Partial Public Class QuataRo
         ' Make sure the Manual backup is not processed multiple times
         If Not blnManualBackup Then
 
+            SyncLock objBackupLock
             Try
                 ' Stop TimerBackup.
                 TimerBackup.Stop()
@@ -260,6 +262,7 @@ Partial Public Class QuataRo
                 'Start the TimerBackup from whether the backup fails or not
                 TimerBackup.Start()
             End Try
+            End SyncLock
         End If
     End Sub
 
@@ -307,6 +310,7 @@ Partial Public Class QuataRo
             Exit Sub
         End Try
 
+        SyncLock objBackupLock
         ' Backup Now
         Try
             ' Read current time setting.
@@ -339,6 +343,7 @@ Partial Public Class QuataRo
                 End If
             End If
         Catch ex As Exception
+            TimerBackup.Start()
             WriteLogEntry("Time Check Error (Local): " + ex.Message, EventLogEntryType.Error)
             SendEmail("Time Check Error (Local): " + ex.Message, "Obberen Backup Failure Notification")
         End Try
@@ -371,9 +376,11 @@ Partial Public Class QuataRo
             End If
 
         Catch ex As Exception
+            TimerBackup.Start()
             WriteLogEntry("Time Check Error (Remote): " + ex.Message, EventLogEntryType.Error)
             SendEmail("Time Check Error (Remote): " + ex.Message, "Obberen Backup Failure Notification")
         End Try
+        End SyncLock
 
     End Sub
 
@@ -458,6 +465,7 @@ Partial Public Class QuataRo
                 End If
             End If
         Catch ex As Exception
+            TimerVecta.Start()
             WriteLogEntry("Vecta Sync Time Check Error (Local): " + ex.Message, EventLogEntryType.Error)
             SendEmail("Vecta Sync Time Check Error (Local): " + ex.Message, "Obberen Backup Failure Notification")
         End Try
@@ -651,12 +659,15 @@ Partial Public Class QuataRo
         If blnOn Then
             ' Same stop, run and start pattern, so related-company syncs do not overlap.
             TimerRelatedCompany.Stop()
+            Try
             WriteLogEntry("Related Companies Sync Process Started ...", EventLogEntryType.Information)
 
             SyncRelatedCompany()
 
             WriteLogEntry("Related Companies Sync Process Ended ...", EventLogEntryType.Information)
+            Finally
             TimerRelatedCompany.Start()
+            End Try
         End If
 
     End Sub
