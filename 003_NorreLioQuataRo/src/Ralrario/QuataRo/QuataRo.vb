@@ -51,6 +51,8 @@ Public Class QuataRo
     ''' advance LastBackup.
     ''' </summary>
     Private blnManualBackup As Boolean = False
+    ' Held by a manual command and by the scheduled check, so only one backup runs at a time.
+    Private ReadOnly objBackupLock As New Object
 
     Protected Overrides Sub OnStart(ByVal args() As String)
         ' start timer
@@ -79,6 +81,7 @@ Public Class QuataRo
     Protected Overrides Sub OnCustomCommand(ByVal command As Integer)
         MyBase.OnCustomCommand(command)
         If blnManualBackup Then Exit Sub
+        SyncLock objBackupLock
         Try
             ' Stopping the timer does not interrupt a tick that is already running.
             Timer1.Stop()
@@ -99,6 +102,7 @@ Public Class QuataRo
             blnManualBackup = False
             Timer1.Start()
         End Try
+        End SyncLock
     End Sub
 
     ''' <summary>
@@ -117,6 +121,7 @@ Public Class QuataRo
         Dim intRemoteBakDays As Integer
         Dim dteRemoteBakTime As DateTime
         Dim oSettings As Common.clSettings
+        SyncLock objBackupLock
         Try
             oSettings = New Common.clSettings
             If Not oSettings.IsSetupCompleted Then
@@ -170,6 +175,7 @@ Public Class QuataRo
                 End If
             End If
         Catch ex As Exception
+            Timer1.Start()
             WriteLogEntry("Time Check Error (Local): " & ex.Message, EventLogEntryType.Error)
             SendEmail("Time Check Error (Local): " & ex.Message)
         End Try
@@ -196,9 +202,11 @@ Public Class QuataRo
             End If
 
         Catch ex As Exception
+            Timer1.Start()
             WriteLogEntry("Time Check Error (Remote): " & ex.Message, EventLogEntryType.Error)
             SendEmail("Time Check Error (Remote): " & ex.Message)
         End Try
+        End SyncLock
 
     End Sub
 
