@@ -163,8 +163,6 @@ Namespace Global.NorreLio.QuataRoController
                   ' Inclusive range, so 4000 falls in 4000–4999 and so does 4999.
                   If AcctNumber >= dcColumn.GLNumberFrom And AcctNumber <= dcColumn.GLNumberTo Then
                      Return True
-                  Else
-                     Return False
                   End If
 
                End If
