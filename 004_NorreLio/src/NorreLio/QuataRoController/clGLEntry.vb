@@ -391,10 +391,15 @@ Class clGLEntry
             PL_MulticurrencyEnabled = False
         End If
 
-        ' The home code comes from the caller, not tblCurrency. After the next lines,
-        ' m_CurrencyCode equals it, and an empty code stays empty. The two differ only if
-        ' CurrencyCode is set later.
-        PL_HomeCurrencyCode = CurrencyCode
+        ' The home code comes from tblCurrency, or from the caller when no home row exists. After
+        ' the next lines, an empty code takes the home code, and any other code is kept.
+        Dim cmdHome As New SqlCommand("SELECT TOP 1 strCurrency FROM tblCurrency WHERE bitHome = 1", cn, Trans)
+        Dim objHome As Object = cmdHome.ExecuteScalar
+        If objHome IsNot Nothing AndAlso objHome IsNot DBNull.Value Then
+            PL_HomeCurrencyCode = CStr(objHome)
+        Else
+            PL_HomeCurrencyCode = CurrencyCode
+        End If
 
         If PL_MulticurrencyEnabled = False Then
             m_CurrencyCode = PL_HomeCurrencyCode
