@@ -2088,7 +2088,7 @@ Friend Class clInvEntry
         dtInvEntries.Columns.Add("MainLineNo", GetType(Integer))
         ' Only the variance keeps its debit/credit flag in this table. Asset, revenue and expense
         ' amounts go without theirs.
-        dtInvEntries.Columns.Add("AmountCOGS", GetType(Integer))
+        dtInvEntries.Columns.Add("AmountCOGS", GetType(Decimal))
         Return dtInvEntries
     End Function
 
