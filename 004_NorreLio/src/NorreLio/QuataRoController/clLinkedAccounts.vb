@@ -701,8 +701,8 @@ Class clLinkedAccounts
                 keepConnectionOpen = True
             End If
 
-            ' A transaction is begun here only when neither the constructor nor an earlier call
-            ' supplied one. The flag records who owns the commit.
+            ' A transaction is begun here only when the constructor did not supply one. The flag
+            ' records who owns the commit.
             If Trans Is Nothing Then
                 Trans = cn.BeginTransaction
                 blnBeganTransaction = True
@@ -907,6 +907,7 @@ Class clLinkedAccounts
 
             Throw Ex
         Finally
+            If blnBeganTransaction = True Then Trans = Nothing
             Try
                 ' The connection is closed only if this method opened it. A caller that passed an
                 ' open connection keeps it open, together with any transaction on it.
