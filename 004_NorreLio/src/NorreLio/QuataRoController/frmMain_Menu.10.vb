@@ -136,10 +136,9 @@ Partial Public Class frmMain_Menu
                         Itmrow("ReqQty") = 0
                         Itmrow("BinId") = BinID
                         Itmrow("Bin") = BinCode
-                        ' Columns 5 and 6 are divided to 4 decimal places. For example, 125.50 / 3
-                        ' = 41.8333. A zero in column 6 raises a division error even when this
-                        ' value goes unused, and the outer catch returns it.
-                        LineCost = Math.Round(CDec(row(5)) / CDec(row(6)), 4)
+                        ' Columns 5 and 6 are divided only when column 8 is zero, because the
+                        ' column 7/8 ratio is used otherwise. For example, 125.50 / 3 = 41.8333.
+                        If CDec(row(8)) = 0 Then LineCost = Math.Round(CDec(row(5)) / CDec(row(6)), 4)
                         Itmrow("Qty") = CDec(row(3))
                         Itmrow("OldQty") = CDec(row(3))
                         ' A non-zero column 8 replaces LineCost with column 7 / column 8. For
@@ -559,7 +558,7 @@ Partial Public Class frmMain_Menu
                                 subcmdCheckForLotQty.Parameters.AddWithValue("@SQLocName", strLocation)
                                 subcmdCheckForLotQty.Parameters.AddWithValue("@SQStatus", PL_SerialNumberStatus.Tied)
                                 subcmdCheckForLotQty.Parameters.AddWithValue("@lngBinId", RowSerialNumbers(i - 1).BinId)
-                                Dim decCheckLotQty As Integer = subcmdCheckForLotQty.ExecuteScalar
+                                Dim decCheckLotQty As Decimal = subcmdCheckForLotQty.ExecuteScalar
                                 ' A negative lot balance aborts the import with a message, after
                                 ' the other writes have already run on trans.
                                 If decCheckLotQty < 0 Then
