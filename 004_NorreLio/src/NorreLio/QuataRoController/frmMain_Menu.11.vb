@@ -16,7 +16,7 @@ Partial Public Class frmMain_Menu
 
     ''' <summary>
     ''' Each stage rethrows with a prefix naming that stage, and the outer handler ends the action
-    ''' without showing a message.
+    ''' and shows the message to the user.
     ''' </summary>
     Private Sub btnEN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEN.Click
         Try
@@ -77,6 +77,7 @@ Partial Public Class frmMain_Menu
                     End If
                 End If
             Catch ex As Exception
+                If cnPromtek.State <> ConnectionState.Closed Then cnPromtek.Close()
                 Throw New ArgumentException("Promtek Company Financial Year Error: " & ex.Message)
             End Try
             'get connection options
@@ -114,6 +115,7 @@ Partial Public Class frmMain_Menu
                     PL_DepartmentsEnabled = False
                 End If
             Catch ex As Exception
+                If cnPromtek.State <> ConnectionState.Closed Then cnPromtek.Close()
                 Throw New ArgumentException("Promtek Settings Error: " & ex.Message)
             End Try
             If cnPromtek.State <> ConnectionState.Closed Then cnPromtek.Close()
@@ -163,6 +165,7 @@ Partial Public Class frmMain_Menu
                 End Try
             End Try
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
