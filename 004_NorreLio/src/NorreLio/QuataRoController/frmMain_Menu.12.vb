@@ -688,7 +688,7 @@ Partial Public Class frmMain_Menu
                 ' with a positive quantity.
                 If CBool(dtHeader.Rows(i).Item("InventorySerialNumber")) = True Then
 
-                    If IsNothing(dtHeader.Rows(i).Item("UserData")) = False Then
+                    If IsNothing(dtHeader.Rows(i).Item("UserData")) = False AndAlso IsDBNull(dtHeader.Rows(i).Item("UserData")) = False Then
 
                         Dim cmdSerialAdd As New SqlCommand("INSERT INTO tblManJobByProdSerial " & _
                                                                    "(strJBDocID,strPartNumber,strSerialNumber,decQty,strUnit,bitExpiryDate,dteExpiryDate,intSerialLotType,lngBinId) " & _
@@ -897,7 +897,7 @@ Partial Public Class frmMain_Menu
 
                 If CBool(dtHeader.Rows(rRow).Item("InventorySerialNumber")) = True Then
 
-                    If (Not dtHeader.Rows(rRow).Item("UserData") Is Nothing) Then
+                    If (Not dtHeader.Rows(rRow).Item("UserData") Is Nothing) AndAlso Not IsDBNull(dtHeader.Rows(rRow).Item("UserData")) Then
                         Dim pSerialNumbers As clSerialNumbers = CType(dtHeader.Rows(rRow).Item("UserData"), clSerialNumbers)
 
                         'Check for future serialnumber movement on Adjustment
@@ -915,7 +915,7 @@ Partial Public Class frmMain_Menu
                                 pCmd.Parameters.AddWithValue("@SQStatus", PL_SerialNumberStatus.pl_sns_Available)
                                 pCmd.Parameters.AddWithValue("@SQlngBinId", pSerialNumbers.Item(sRow - 1).BinId)
 
-                                If CInt(pCmd.ExecuteScalar) < 0 Then
+                                If CDec(pCmd.ExecuteScalar) < 0 Then
 
                                     rErrorsExist = String.Concat(rErrorsExist, "Can't Change Lot Items that Contain Subsequent Movement - ", pSerialNumbers.Item(sRow - 1).SerialNumber, Environment.NewLine)
 
@@ -978,7 +978,7 @@ Partial Public Class frmMain_Menu
 
                     Dim pCmdCloseBin As New SqlCommand("INSERT INTO tblManJobCloseBin (strInvDocID, intLineNo, lngBinId, decQty) VALUES (@SQJBDocID, @SQintLineNo, @SQlngBinId, @SQdecQty)", cn, trans)
                     pCmdCloseBin.Parameters.AddWithValue("@SQJBDocID", docNumber)
-                    pCmdCloseBin.Parameters.AddWithValue("@SQintLineNo", 1)
+                    pCmdCloseBin.Parameters.AddWithValue("@SQintLineNo", i + 1)
                     pCmdCloseBin.Parameters.AddWithValue("@SQlngBinId", CType(dtHeader.Rows(i).Item("BinId"), Long))
                     pCmdCloseBin.Parameters.AddWithValue("@SQdecQty", CType(dtHeader.Rows(i).Item("ManufactureQty"), Decimal))
                     pCmdCloseBin.ExecuteNonQuery()
