@@ -20,7 +20,7 @@ Partial Public Class frmMain_Menu
         Dim strInstance As String
         Dim strDatabase As String
         Dim strCnErpCore As String
-        Dim cn As SqlConnection
+        Dim cn As SqlConnection = Nothing
 
         Try
 
@@ -207,7 +207,10 @@ Partial Public Class frmMain_Menu
 
 
         Catch ex As Exception
-
+            If cn IsNot Nothing AndAlso cn.State <> ConnectionState.Closed Then
+                cn.Close()
+            End If
+            System.Windows.Forms.MessageBox.Show(ex.Message, "Promtek OP datafile Processing", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
     End Sub
 
