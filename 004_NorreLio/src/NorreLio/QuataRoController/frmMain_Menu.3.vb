@@ -503,10 +503,10 @@ Partial Public Class frmMain_Menu
                         If Len(pwd) = 0 Then Exit Sub
 
                         Dim destFileName As String = sourceFileName
-                        ' Every ".enc" in the full path is removed, and then ".zip" is added. For
+                        ' Every ".enc" in the file name is removed, and then ".zip" is added. For
                         ' example, C:\Bak\co.palbk.enc becomes C:\Bak\co.palbk.zip. A file with no
                         ' ".enc" in its name just gets ".zip" added.
-                        destFileName = Replace(destFileName, ".enc", "")
+                        destFileName = Path.Combine(Path.GetDirectoryName(destFileName), Replace(Path.GetFileName(destFileName), ".enc", ""))
                         destFileName = destFileName & ".zip"
 
                         'decrypt the file
