@@ -63,10 +63,10 @@ Partial Public Class frmMain_Menu
     End Sub
     Private Sub optStop_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optStop.CheckedChanged
         Try
-            ' Setting Checked in the status routines raises this event too, so the current picture
-            ' is used to tell a user click from a status refresh and to block Stop while the state
-            ' is unknown.
-            If picStopped.Visible Or picWarning.Visible Then Exit Sub
+            ' Setting Checked in the status routines raises this event too, also for the option
+            ' they clear, so the option's own state and the current picture tell a user click from
+            ' a status refresh and block Stop while the state is unknown.
+            If Not optStop.Checked Or picStopped.Visible Or picWarning.Visible Then Exit Sub
             ServControl.Stop()
         Catch ex As Exception
             MessageBox.Show("An error has been reported. Error: " & ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -77,7 +77,7 @@ Partial Public Class frmMain_Menu
         Try
             ' Same guard as for Stop: no Start while the service already shows as running or the
             ' state is unknown.
-            If picRunning.Visible Or picWarning.Visible Then Exit Sub
+            If Not optStart.Checked Or picRunning.Visible Or picWarning.Visible Then Exit Sub
             ' Start returns without waiting for Running; the next timer tick updates the display.
             ServControl.Start()
             ImportPOD()
@@ -97,11 +97,12 @@ Partial Public Class frmMain_Menu
             ' Version 1.2.345 gives "/buildstr=1.2.345".
             strCommandLine = strCommandLine & " /buildstr=" & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build
 
-            ' The updater must sit in the startup folder; any failure is ignored without a
-            ' message.
+            ' The updater must sit in the startup folder; a failure is shown only for an
+            ' interactive check.
             Process.Start(IO.Path.Combine(Application.StartupPath, "ObberenUpdaterServer.exe"), strCommandLine)
-        Catch
-            'do nothing
+        Catch ex As Exception
+            'report only when the user asked for the check
+            If SilentCheck = False Then MessageBox.Show("An error has been reported. Error: " & ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
