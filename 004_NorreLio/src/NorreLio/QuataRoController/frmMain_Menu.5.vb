@@ -130,6 +130,7 @@ Partial Public Class frmMain_Menu
 
                 Dim xWriter As XmlTextWriter = Nothing
                 xWriter = New XmlTextWriter(strXMLFileName, Nothing)
+                Try
                 xWriter.Formatting = Formatting.Indented
                 xWriter.Indentation = 4
                 xWriter.IndentChar = " "c
@@ -329,6 +330,11 @@ Partial Public Class frmMain_Menu
                 xWriter.WriteEndElement() ' </invoiceserialno>
 
                 xWriter.WriteEndElement() ' </xdoc>
+                Catch
+                    xWriter.Close()
+                    File.Delete(strXMLFileName)
+                    Throw
+                End Try
 
                 xWriter.Close()
 
@@ -354,13 +360,21 @@ Partial Public Class frmMain_Menu
                 oWebRequest.AllowAutoRedirect = False
                 oWebRequest.Timeout = 10000
 
-                Dim dataStream As Stream = oWebRequest.GetRequestStream()
-                dataStream.Write(myByteArray, 0, myByteArray.Length)
-                dataStream.Close()
+                Using dataStream As Stream = oWebRequest.GetRequestStream()
+                    dataStream.Write(myByteArray, 0, myByteArray.Length)
+                    dataStream.Close()
+                End Using
 
                 Dim oWebResponse As HttpWebResponse = oWebRequest.GetResponse()
                 Dim sr As New StreamReader(oWebResponse.GetResponseStream())
-                Dim strResponseCode As String = sr.ReadToEnd
+                Dim strResponseCode As String = ""
+                Try
+                    strResponseCode = sr.ReadToEnd
+                Catch
+                    sr.Close()
+                    oWebResponse.Close()
+                    Throw
+                End Try
 
                 Dim blnAPIRejectedResult As Boolean = False
 
