@@ -93,7 +93,7 @@ Namespace NorreLio.QuataRoController
                 If Not oUserSettings.ErrorReportOn Then Exit Sub
 
                 'Create a new email
-                Dim objMailMessage As New MailMessage
+                Using objMailMessage As New MailMessage
                 objMailMessage.From = New MailAddress(oUserSettings.ErrorFrom, "QuataRo")
                 objMailMessage.To.Add(oUserSettings.ErrorTo)
                 'This is the default format
@@ -103,7 +103,7 @@ Namespace NorreLio.QuataRoController
                 objMailMessage.Priority = MailPriority.High
 
                 'Mail Client Object
-                Dim objSMTPClient As New SmtpClient(oUserSettings.ErrorSMTP)
+                Using objSMTPClient As New SmtpClient(oUserSettings.ErrorSMTP)
                 'Client Authentication Required?
                 If oUserSettings.ErrorAuthenticationOn Then
                     ' Credentials are set only when authentication is on. Otherwise the client's
@@ -112,6 +112,8 @@ Namespace NorreLio.QuataRoController
                 End If
                 'Send the Mail Message
                 objSMTPClient.Send(objMailMessage)
+                End Using
+                End Using
 
             Catch ex As Exception
                 WriteLogEntry("Error sending email. Error: " & ex.Message, EventLogEntryType.Error)
@@ -212,7 +214,7 @@ Namespace NorreLio.QuataRoController
 
                     Next
 
-                    Dim cnDocuments As New SqlConnection(strConString)
+                    Using cnDocuments As New SqlConnection(strConString)
 
                     If (cnDocuments.State = ConnectionState.Closed) Then
                         cnDocuments.Open()
@@ -223,6 +225,7 @@ Namespace NorreLio.QuataRoController
                         ' empty table.
                         cmd.Parameters.AddWithValue("@tblDocuments", dtDocuments).SqlDbType = SqlDbType.Structured
                         cmd.ExecuteNonQuery()
+                    End Using
                     End Using
 
                 End With
