@@ -45,8 +45,8 @@ Partial Public Class frmMain_Menu
             Exit Sub
         End Try
 
-        ' This is declared outside both loops, so it keeps its value from one entry to the next.
-        ' It is set only when an entry's instance name matches the current server.
+        ' This is declared outside both loops but cleared at the start of each entry. It is set
+        ' only when an entry's instance name matches the current server.
         Dim strVectaConnectString As String = ""
 
         'Step 1: Connect to vecta database
@@ -55,12 +55,12 @@ Partial Public Class frmMain_Menu
             ' VectaDatabase holds entries separated by "$$", each in the form instance,database.
             ' For example, "InstA,DbA $$ InstB,DbB" gives the two entries "InstA,DbA " and "
             ' InstB,DbB", which are trimmed below. StringSplitOptions.None keeps empty pieces, so
-            ' a trailing "$$" yields one more, empty entry. That entry also goes through the
-            ' connect-and-export body.
+            ' a trailing "$$" yields one more, empty entry. That entry is skipped unless it
+            ' matches the current server.
             Dim strVectaDatabase() As String = cSettings.VectaDatabase.Split(New String() {"$$"}, StringSplitOptions.None)
 
             ' The body runs once per entry for every server, so 2 servers and 3 entries give 6
-            ' passes, and each pass opens its own connection. The settings check above guarantees
+            ' passes, and each matching pass opens its own connection. The settings check above guarantees
             ' at least one entry.
             For i As Integer = 0 To strVectaDatabase.Count - 1
 
@@ -71,6 +71,8 @@ Partial Public Class frmMain_Menu
                 ' and is not logged or e-mailed by it.
                 Dim strVectaBits() As String = strVectaDatabase(i).Trim.Split(CChar(","))
 
+                strVectaConnectString = ""
+
                 ' CompareMethod.Text makes the match case-insensitive. Only the entry side is
                 ' trimmed, so InstanceNameFormatted must match apart from case and the spaces
                 ' around the entry's name.
@@ -78,6 +80,9 @@ Partial Public Class frmMain_Menu
                     ' The database part is trimmed before it is passed on, so spaces around it in
                     ' the setting have no effect.
                     strVectaConnectString = oServer.ReturnVectaConnectString(strVectaBits(1).Trim)
+                Else
+                    ' This entry belongs to another server, so it is skipped for this one.
+                    Continue For
                 End If
 
                 ' This is not assigned until after the check below. The Exit Sub in that check
@@ -85,8 +90,8 @@ Partial Public Class frmMain_Menu
                 ' never sees this variable unset.
                 Dim oVectaConnection As SqlClient.SqlConnection
 
-                ' An empty string here means no entry has matched the current server yet, because
-                ' the value is only ever set on a match. The Throw routes that case into the same
+                ' An empty string here means the matching entry produced no connection string,
+                ' because non-matching entries are skipped above. The Throw routes that case into the same
                 ' log-and-e-mail path as the settings check above.
                 Try
                     ' ## CHECK IF SETTINGS HAVE BEEN CONFIGURED
