@@ -36,9 +36,13 @@ Partial Public Class frmMain_Menu
             ' Add data rows
             For Each row As DataRow In dt.Rows
                 For Each column As DataColumn In dt.Columns
-                    ' Values are written unquoted, so a field holding a comma or line break shifts
-                    ' columns or rows. DBNull values come out as empty fields.
-                    csvContent.Append(row(column).ToString() & ",")
+                    ' Values holding a comma, quote or line break are quoted, with inner quotes
+                    ' doubled. DBNull values come out as empty fields.
+                    Dim cellValue As String = row(column).ToString()
+                    If cellValue.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+                        cellValue = """" & cellValue.Replace("""", """""") & """"
+                    End If
+                    csvContent.Append(cellValue & ",")
                 Next
                 ' Remove the last comma
                 csvContent.Length -= 1
@@ -66,7 +70,7 @@ Partial Public Class frmMain_Menu
     Private Sub btnDO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDO.Click
 
         ' Any exception in this handler, including the rethrown ArgumentExceptions below, ends up
-        ' in the empty Catch at the bottom. Processing stops and nothing is reported.
+        ' in the Catch at the bottom. Processing stops and the message is shown.
         Try
             'Reads in the Promtek Setting details from the settings files.
             Dim cmdQuery As SqlCommand
@@ -175,6 +179,7 @@ Partial Public Class frmMain_Menu
 
             Catch ex As Exception
                 'Something went wrong error message
+                conn.Close()
                 Throw New ArgumentException("Promtek Company Financial Year Error: " & ex.Message)
             End Try
 
@@ -239,6 +244,7 @@ Partial Public Class frmMain_Menu
 
             Catch ex As Exception
                 'Something went wrong error message
+                conn.Close()
                 Throw New ArgumentException("Promtek Settings Error: " & ex.Message)
 
             End Try
@@ -319,7 +325,7 @@ Partial Public Class frmMain_Menu
                 End Try
             End Try
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -607,6 +613,7 @@ Partial Public Class frmMain_Menu
 
             Catch ex As Exception
                 'Something went wrong error message
+                conn.Close()
                 Throw New ArgumentException("Promtek Company Financial Year Error: " & ex.Message)
             End Try
 
@@ -664,6 +671,7 @@ Partial Public Class frmMain_Menu
 
             Catch ex As Exception
                 'Something went wrong error message
+                conn.Close()
                 Throw New ArgumentException("Promtek Settings Error: " & ex.Message)
 
             End Try
@@ -729,7 +737,7 @@ Partial Public Class frmMain_Menu
                 End Try
             End Try
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
