@@ -56,17 +56,17 @@ Public Class frmMySpace
                 Try
                     Dim objItem As ListViewItem = lvwBackups.Items.Add(objFI.Filename, 0)
                     Dim strDate As String = objFI.Filename
-                    ' Strips the four-character extension. For example,
-                    ' "Backup_20140312093005.zip" becomes "Backup_20140312093005".
-                    strDate = Mid(strDate, 1, Len(strDate) - 4)
-                    ' Keeps the last 14 characters as yyyyMMddHHmmss, so "Backup_20140312093005"
-                    ' becomes "20140312093005". A name shorter than four characters throws here,
-                    ' which leaves the row showing only its name.
-                    strDate = Mid(strDate, Len(strDate) - 13)
                     ' This placeholder date is shown whenever the name does not hold a valid
                     ' timestamp.
                     Dim dtDate As New DateTime(1990, 1, 1, 1, 1, 1)
                     Try
+                        ' Strips the four-character extension. For example,
+                        ' "Backup_20140312093005.zip" becomes "Backup_20140312093005".
+                        strDate = Mid(strDate, 1, Len(strDate) - 4)
+                        ' Keeps the last 14 characters as yyyyMMddHHmmss, so "Backup_20140312093005"
+                        ' becomes "20140312093005". A shorter name throws here and keeps the
+                        ' placeholder date.
+                        strDate = Mid(strDate, Len(strDate) - 13)
                         If Not IsNumeric(strDate) Then Throw New ArgumentException("Not correct date format.")
                         ' An out-of-range part, such as month 13, makes the constructor throw. The
                         ' empty Catch then keeps the placeholder date.
@@ -122,6 +122,8 @@ Public Class frmMySpace
         If sfdDownload.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then GoTo NormalExit
 
         Try
+            btnDownload.Enabled = False
+            btnDelete.Enabled = False
             Cursor.Current = Cursors.WaitCursor
             lblStatus.Text = "Connecting to Server. Please Wait..."
             Application.DoEvents()
@@ -185,8 +187,8 @@ Public Class frmMySpace
                             decPercentComplete = decPercentComplete * 100
                             decPercentComplete = System.Math.Round(decPercentComplete, 2)
                             lblStatus.Text = "Downloaded " & pbarDownload.Value & " Kb of " & pbarDownload.Maximum & " Kb - (" & decPercentComplete & "% Complete)"
-                            ' Lets the label and progress bar repaint between chunks. This also
-                            ' lets other toolbar clicks run while the download is in progress.
+                            ' Lets the label and progress bar repaint between chunks. Download
+                            ' and Delete stay disabled while the download is in progress.
                             Application.DoEvents()
                         Loop While i <> 0
                         myStream.Close()
@@ -228,6 +230,8 @@ Public Class frmMySpace
             Cursor.Current = Cursors.Default
             pbarDownload.Visible = False
             lblStatus.Text = ""
+            btnDownload.Enabled = True
+            btnDelete.Enabled = True
         End Try
 
 NormalExit:
