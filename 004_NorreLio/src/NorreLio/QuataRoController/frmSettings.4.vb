@@ -26,7 +26,8 @@ Partial Public Class frmSettings
                 ' The server is looked up by the text shown in the selected row.
                 Dim oServer As NorreLio.QuataRo.Common.clSettingsServers = oReg.Server(lvwServers.SelectedItems(0).Text)
 
-                With New frmSettingsServ
+                Using oDlg As New frmSettingsServ
+                With oDlg
 
                     .txtInstance.Text = oServer.InstanceName
                     .txtUserName.Text = oServer.UserName
@@ -80,6 +81,7 @@ BackupInstance:
                     End If
 
                 End With
+                End Using
 
             Catch ex As Exception
                 MessageBox.Show("Error saving settings. Error: " & ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -142,6 +144,7 @@ BackupInstance:
     Private Sub FetchDatabases()
 
         Try
+            cboDatabaseName.Items.Clear()
 
             For Each Settings As NorreLio.QuataRo.Common.clSettingsServers In oReg
 
@@ -255,6 +258,7 @@ BackupInstance:
     Private Sub FetchDatabasesForPOD()
 
         Try
+            cboPODDatabaseName.Items.Clear()
 
             For Each Settings As NorreLio.QuataRo.Common.clSettingsServers In oReg
 
@@ -349,6 +353,7 @@ BackupInstance:
     Private Sub FetchDatabasesForEasyRoster()
 
         Try
+            cboEasyRosterDBName.Items.Clear()
 
             For Each Settings As NorreLio.QuataRo.Common.clSettingsServers In oReg
 
@@ -441,6 +446,7 @@ BackupInstance:
     Private Sub FetchDatabasesForPromtek()
 
         Try
+            cboPromtekDbName.Items.Clear()
 
             For Each Settings As NorreLio.QuataRo.Common.clSettingsServers In oReg
 
@@ -597,6 +603,7 @@ BackupInstance:
                             ' A load error ends the whole refresh here, before the vendor and
                             ' price columns are filled.
                             MessageBox.Show("Error Loading Related Company Databases. Error: " & ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            blnLoading = False
                             Exit Sub
                         Finally
                             Try
@@ -678,6 +685,7 @@ BackupInstance:
             ' arguments, after blnLoading has been cleared.
             flxDatabases_RowColChange(Nothing, Nothing)
         Catch
+            blnLoading = False
 
         End Try
 
@@ -703,14 +711,13 @@ BackupInstance:
             ' Rows without a database name in column 4 are ignored.
             If Not IsNothing(flxDatabases(flxDatabases.RowSel, 4)) AndAlso Not String.IsNullOrWhiteSpace(Convert.ToString(flxDatabases(flxDatabases.RowSel, 4))) Then
                 If flxDatabases(Row, Col) Then
-                    ' The entry is found by database name alone, ignoring case, so the first entry
-                    ' with that name is updated whatever its instance.
+                    ' The entry is found by database name and instance, ignoring case.
                     lstMainCompany.Where(Function(m)
-                                             Return StrComp(m.strDatabaseName, Convert.ToString(flxDatabases(flxDatabases.RowSel, 4)), CompareMethod.Text) = 0
+                                             Return StrComp(m.strDatabaseName, Convert.ToString(flxDatabases(flxDatabases.RowSel, 4)), CompareMethod.Text) = 0 AndAlso StrComp(m.strInstanceName, Convert.ToString(flxDatabases(flxDatabases.RowSel, 3)), CompareMethod.Text) = 0
                                          End Function).FirstOrDefault().bitSelected = True
                 Else
                     lstMainCompany.Where(Function(m)
-                                             Return StrComp(m.strDatabaseName, Convert.ToString(flxDatabases(flxDatabases.RowSel, 4)), CompareMethod.Text) = 0
+                                             Return StrComp(m.strDatabaseName, Convert.ToString(flxDatabases(flxDatabases.RowSel, 4)), CompareMethod.Text) = 0 AndAlso StrComp(m.strInstanceName, Convert.ToString(flxDatabases(flxDatabases.RowSel, 3)), CompareMethod.Text) = 0
                                          End Function).FirstOrDefault().bitSelected = False
                 End If
 
