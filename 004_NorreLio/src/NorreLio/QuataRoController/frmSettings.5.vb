@@ -82,7 +82,7 @@ Partial Public Class frmSettings
                                                 End Using
                                                 conNewEcom.Close()
                                             Catch ex As Exception
-                                                Throw New Exception
+                                                Throw
                                             End Try
 
                                         End Using
@@ -106,6 +106,7 @@ Partial Public Class frmSettings
                                     oRead.Close()
 
                                 End Using
+                                conExec.Close()
                             End If
                         Next
                     Next
@@ -206,6 +207,7 @@ Partial Public Class frmSettings
                         Exit For
                     Catch ex As Exception
                         MessageBox.Show("Error Loading Vecta Company Databases. Error: " & ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        blnLoading = False
                         Exit Sub
                     Finally
                         Try
