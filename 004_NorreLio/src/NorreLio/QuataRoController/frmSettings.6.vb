@@ -52,6 +52,7 @@ Partial Public Class frmSettings
                 ' set.
                 If flxTarget.Item(Row, Col) AndAlso flxTarget.Item(Row, 14) Then
                     flxTarget.Item(Row, 5) = flxTarget.Item(Row, 6)
+                    relMainCmp.strLocationAlias = flxTarget.Item(Row, 5)
                 End If
 
                 ' When column 14 is set, every other related company gets this row's location
