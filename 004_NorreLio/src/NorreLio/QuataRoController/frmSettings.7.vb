@@ -46,9 +46,9 @@ Partial Public Class frmSettings
     Private Sub flxTarget_BeforeEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles flxTarget.BeforeEdit
         ' Row 0 is the header row.
         If e.Row = 0 Then Exit Sub
-        ' The combo lists and the first lock check run only while the mouse is over a data row
-        ' (MouseRow greater than 0).
-        If flxTarget.MouseRow > 0 Then
+        ' The combo lists and the first lock check run for every data row, however the edit
+        ' starts.
+        If e.Row > 0 Then
             ' ComboList belongs to the whole column, so it is reloaded before each edit. The
             ' PriceList choices come from this target row's own PricelistCombo cell.
             flxTarget.Cols.Item(TargetCols.PriceList).ComboList = CStr(flxTarget.Item(e.Row, TargetCols.PricelistCombo))
