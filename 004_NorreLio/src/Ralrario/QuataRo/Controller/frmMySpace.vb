@@ -80,15 +80,15 @@ Public Class frmMySpace
 
                     'Date
                     Dim fileDate As String = file.Filename
-                    ' Drops a four-character extension such as ".zip" or ".enc" before the
-                    ' timestamp is taken.
-                    fileDate = Mid(fileDate, 1, Len(fileDate) - 4)
-                    ' Keeps the last 14 characters, read as yyyyMMddHHmmss. For example, a
-                    ' 20-character stem gives Mid(s, 7), which is characters 7 to 20.
-                    fileDate = Mid(fileDate, Len(fileDate) - 13)
 
                     Dim dteFileDate As New Date(1990, 1, 1, 1, 1, 1)
                     Try
+                        ' Drops a four-character extension such as ".zip" or ".enc" before the
+                        ' timestamp is taken.
+                        fileDate = Mid(fileDate, 1, Len(fileDate) - 4)
+                        ' Keeps the last 14 characters, read as yyyyMMddHHmmss. For example, a
+                        ' 20-character stem gives Mid(s, 7), which is characters 7 to 20.
+                        fileDate = Mid(fileDate, Len(fileDate) - 13)
                         ' Any parse failure keeps the fallback date from above, so the row still
                         ' shows.
                         If Not IsNumeric(fileDate) Then Throw New ArgumentException("Not correct date format.")
@@ -155,6 +155,9 @@ Public Class frmMySpace
         Try
             Cursor.Current = Cursors.WaitCursor
 
+            btnListBackups.Enabled = False
+            btnDownload.Enabled = False
+            btnDelete.Enabled = False
             lblStatus.Text = "Connecting to Server. Please Wait..."
             Application.DoEvents()
 
@@ -214,8 +217,8 @@ Public Class frmMySpace
                             End If
 
                             lblStatus.Text = "Downloaded " & CStr(pbarDownload.Value) & " Kb of " & CStr(pbarDownload.Maximum) & " Kb - (" & CStr(prcComplete) & "% Complete)"
-                            ' This keeps the label and bar repainting during the blocking read. It
-                            ' also lets other clicks be handled while the download runs.
+                            ' This keeps the label and bar repainting during the blocking read.
+                            ' List, Download and Delete stay disabled while the download runs.
                             Application.DoEvents() 'Continue
                         Loop While Not readCount = 0
 
@@ -263,6 +266,9 @@ Public Class frmMySpace
             Cursor.Current = Cursors.Default
             pbarDownload.Visible = False
             lblStatus.Text = ""
+            btnListBackups.Enabled = True
+            btnDownload.Enabled = True
+            btnDelete.Enabled = True
 
         End Try
 
