@@ -395,7 +395,7 @@ Public Class frmSettings
   End Sub
 
   Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
-    Dim oDlg As frmSettingsServ
+    Dim oDlg As frmSettingsServ = Nothing
     Dim clsServ As Common.clSettingsServers
 
     Try
@@ -435,12 +435,14 @@ err1:
       MessageBox.Show("Error saving settings. Error: " & Ex.Message, _
             Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
+    Finally
+      If oDlg IsNot Nothing Then oDlg.Dispose()
     End Try
 
   End Sub
 
   Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
-    Dim oDlg As frmSettingsServ
+    Dim oDlg As frmSettingsServ = Nothing
     Dim clsOld As Common.clSettingsServers
 
     If lvwServers.SelectedItems.Count = 0 Then Exit Sub
@@ -492,6 +494,8 @@ err1:
       MessageBox.Show("Error saving settings. Error: " & Ex.Message, _
             Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
+    Finally
+      If oDlg IsNot Nothing Then oDlg.Dispose()
     End Try
   End Sub
 
