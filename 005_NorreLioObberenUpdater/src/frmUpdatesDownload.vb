@@ -34,7 +34,8 @@ Public Class frmUpdatesDownload
             cmdCancel.Enabled = True
             BackgroundWorker1.RunWorkerAsync()
         Catch ex As Exception
-
+            MessageBox.Show("An error occurred while preparing the update download:" & vbCrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.BeginInvoke(New DownloadCompleteSafe(AddressOf DownloadComplete), New Object() {True})
         End Try
     End Sub
 
@@ -64,7 +65,9 @@ Public Class frmUpdatesDownload
         Dim s As Stopwatch = New Stopwatch
         Dim avgSpeed As Double = -1.0
         Dim speedCount As Integer = 0
+        Dim speedBytes As Long = 0
         Dim totalBytesRead As Integer
+        Try
         Do
             If (BackgroundWorker1.CancellationPending) Then Exit Do
             s.Start()
@@ -72,7 +75,7 @@ Public Class frmUpdatesDownload
             Dim buffer(4096 - 1) As [Byte]
             Dim bytesRead As Integer = response.GetResponseStream.Read(buffer, 0, buffer.Length)
             totalBytesRead += bytesRead
-            Dim percent As Int16 = CType(Math.Round((totalBytesRead * 100L) / length), Int16)
+            Dim percent As Int16 = If(length > 0, CType(Math.Round((totalBytesRead * 100L) / length), Int16), CType(0, Int16))
             Try
                 Me.Invoke(d2, New Object() {length, totalBytesRead, percent, avgSpeed})
             Catch ex As Exception
@@ -85,15 +88,20 @@ Public Class frmUpdatesDownload
             writeStream.Write(buffer, 0, bytesRead)
             s.Stop()
             speedCount += 1
+            speedBytes += bytesRead
             If (speedCount >= 10) Then
                 ' bytes / number of seconds since last reset
-                avgSpeed = 20 * 1024 / (s.ElapsedMilliseconds / 1000.0)
+                avgSpeed = speedBytes / (s.ElapsedMilliseconds / 1000.0)
                 s.Reset()
                 speedCount = 0
+                speedBytes = 0
             End If
         Loop
+        Finally
         response.GetResponseStream.Close()
         writeStream.Close()
+        response.Close()
+        End Try
         If (BackgroundWorker1.CancellationPending) Then
             File.Delete(strLocalFile)
             Dim d As New DownloadCompleteSafe(AddressOf DownloadComplete)
@@ -112,7 +120,7 @@ Public Class frmUpdatesDownload
 
     Sub ChangeTexts(ByVal length As Long, ByVal position As Integer, ByVal percent As Integer, ByVal speed As Double)
         Try
-            lblStatus.Text = "Downloaded " & Math.Round(position / 1024, 2) & " KB of " & Math.Round(length / 1024, 2) & "KB (" & pbarDownload.Value & "%)"
+            lblStatus.Text = "Downloaded " & Math.Round(position / 1024, 2) & " KB of " & Math.Round(length / 1024, 2) & "KB (" & percent & "%)"
             If (speed = -1.0) Then
                 lblSpeed.Text = "Download Speed: calculating..."
             Else
