@@ -309,10 +309,11 @@ Public Class clGlobalSet
 		End Select
 		' FileMode.Create truncates an existing layout. WriteTo copies the whole buffer whatever
 		' the stream's Position.
-		Dim MyFile As FileStream = New FileStream(FileName, FileMode.Create)
-		Layout.WriteTo(MyFile)
-		MyFile.Flush()
-		MyFile.Close()
+		Using MyFile As FileStream = New FileStream(FileName, FileMode.Create)
+			Layout.WriteTo(MyFile)
+			MyFile.Flush()
+			MyFile.Close()
+		End Using
 	End Sub
 
 	''' <summary>
@@ -337,14 +338,15 @@ Public Class clGlobalSet
 				Case "AccountsReceivable"
 					FileName = DashboardAccountsReceivable
 			End Select
-			Dim MyFile As FileStream = File.OpenRead(FileName)
-			' Sizing the stream first makes GetBuffer return an array at least as long as the
-			' file. The read fills it directly, so Position stays at 0 and the caller can read the
-			' layout from the start.
-			Layout.SetLength(MyFile.Length)
-			MyFile.Read(Layout.GetBuffer(), 0, CType(MyFile.Length, Integer))
-			Layout.Flush()
-			MyFile.Close()
+			Using MyFile As FileStream = File.OpenRead(FileName)
+				' Sizing the stream first makes GetBuffer return an array at least as long as the
+				' file. The read fills it directly, so Position stays at 0 and the caller can read the
+				' layout from the start.
+				Layout.SetLength(MyFile.Length)
+				MyFile.Read(Layout.GetBuffer(), 0, CType(MyFile.Length, Integer))
+				Layout.Flush()
+				MyFile.Close()
+			End Using
 		Catch ex As Exception
 		End Try
 		Return Layout
