@@ -522,14 +522,26 @@ Partial Public Class QuataRo
 
 
         Catch ex As Exception
-            ' On an exception the transaction is rolled back and False is returned. No tracking
-            ' row is written on this path.
+            ' On an exception the transaction is rolled back, False is returned and an Error
+            ' tracking row is written.
             Try
                 sErrors &= ex.Message & System.Environment.NewLine
                 bHasError = False
                 If Not trn Is Nothing Then trn.Rollback()
             Catch
 
+            End Try
+            WriteLogEntry("DO import " & fileNameFTP & ": " & sErrors, EventLogEntryType.Error)
+            Try
+                If Not cn.State = ConnectionState.Open Then cn.Open()
+                Dim cmd1 As New SqlClient.SqlCommand("INSERT INTO tblFTPTracking (dteSystemDateTime, strModule, strStatus, strFileName, strDesc, strUserName) VALUES (GetDate(), @SQModule, @SQStatus, @SQFileName, @SQDesc, @SQUserName)", cn)
+                cmd1.Parameters.AddWithValue("@SQFileName", fileNameFTP)
+                cmd1.Parameters.AddWithValue("@SQUserName", "Promtek")
+                cmd1.Parameters.AddWithValue("@SQModule", "DO")
+                cmd1.Parameters.AddWithValue("@SQStatus", "Error")
+                cmd1.Parameters.AddWithValue("@SQDesc", "Manufacture Issue Work In Progress (Inventory)")
+                cmd1.ExecuteNonQuery()
+            Catch
             End Try
         Finally
             Try

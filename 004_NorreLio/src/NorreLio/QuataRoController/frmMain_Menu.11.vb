@@ -234,12 +234,23 @@ Partial Public Class frmMain_Menu
                 End Try
             End If
         Catch ex As Exception
-            ' An exception skips the tracking insert, so such a file gets no tracking row. The
-            ' rollback is guarded because it can itself throw.
+            ' An exception rolls back and writes an Error tracking row. The rollback is guarded
+            ' because it can itself throw.
             Try
                 xError &= ex.Message & Environment.NewLine
                 pCommited = False
                 If Not trnPromtek Is Nothing Then trnPromtek.Rollback()
+            Catch
+            End Try
+            Try
+                If cn.State <> ConnectionState.Open Then cn.Open()
+                Dim sqlCommFile2 As New SqlCommand("INSERT INTO tblFTPTracking (dteSystemDateTime, strModule, strStatus, strFileName, strDesc, strUserName) VALUES (GetDate(), @SQModule, @SQStatus, @SQFileName, @SQDesc, @SQUserName)", cn)
+                sqlCommFile2.Parameters.AddWithValue("@SQFileName", System.IO.Path.GetFileName(fileName))
+                sqlCommFile2.Parameters.AddWithValue("@SQUserName", "Promtek")
+                sqlCommFile2.Parameters.AddWithValue("@SQModule", "EN")
+                sqlCommFile2.Parameters.AddWithValue("@SQStatus", "Error")
+                sqlCommFile2.Parameters.AddWithValue("@SQDesc", "Manufacture Close Job")
+                sqlCommFile2.ExecuteNonQuery()
             Catch
             End Try
         Finally

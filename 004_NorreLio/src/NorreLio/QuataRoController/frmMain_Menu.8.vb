@@ -332,7 +332,7 @@ Partial Public Class frmMain_Menu
     ''' <summary>
     ''' Returns True only when the first WONumber is present and non-empty and LoadRecordWIPImport
     ''' returns no error text. A missing node, an empty node or an empty document gives False, a
-    ''' rollback and an "Error" tracking row. An exception gives False and no tracking row.
+    ''' rollback and an "Error" tracking row. An exception gives False and an "Error" tracking row.
     ''' </summary>
     Private Function RecordDOXMLfile(fileName As String, cn As SqlConnection) As Boolean
         Dim tran As SqlTransaction = Nothing
@@ -444,6 +444,17 @@ Partial Public Class frmMain_Menu
                 If Not tran Is Nothing Then
                     tran.Rollback()
                 End If
+            Catch
+            End Try
+            Try
+                If cn.State <> ConnectionState.Open Then cn.Open()
+                Dim cmdQuery As New SqlCommand("INSERT INTO tblFTPTracking (dteSystemDateTime, strModule, strStatus, strFileName, strDesc, strUserName) VALUES (GetDate(), @SQModule, @SQStatus, @SQFileName, @SQDesc, @SQUserName)", cn)
+                cmdQuery.Parameters.AddWithValue("@SQFileName", Path.GetFileName(fileName))
+                cmdQuery.Parameters.AddWithValue("@SQUserName", "Promtek")
+                cmdQuery.Parameters.AddWithValue("@SQModule", "DO")
+                cmdQuery.Parameters.AddWithValue("@SQStatus", "Error")
+                cmdQuery.Parameters.AddWithValue("@SQDesc", "Manufacture Issue Work In Progress (Inventory)")
+                cmdQuery.ExecuteNonQuery()
             Catch
             End Try
         Finally

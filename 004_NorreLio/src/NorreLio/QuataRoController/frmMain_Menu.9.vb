@@ -85,13 +85,24 @@ Partial Public Class frmMain_Menu
             Catch
             End Try
         Catch ex As Exception
-            ' An exception skips tracking; a failed rollback is also swallowed.
+            ' An exception writes an Error tracking row; a failed rollback is swallowed.
             Try
                 strErrMsg = strErrMsg & ex.Message & Environment.NewLine
                 blnSuccess = False
                 If Not transaction Is Nothing Then
                     transaction.Rollback()
                 End If
+            Catch
+            End Try
+            Try
+                If cn.State <> ConnectionState.Open Then cn.Open()
+                Dim cmdFTPTracking As New SqlCommand("INSERT INTO tblFTPTracking (dteSystemDateTime, strModule, strStatus, strFileName, strDesc, strUserName) VALUES (GetDate(), @SQModule, @SQStatus, @SQFileName, @SQDesc, @SQUserName)", cn)
+                cmdFTPTracking.Parameters.AddWithValue("@SQFileName", Path.GetFileName(fileName))
+                cmdFTPTracking.Parameters.AddWithValue("@SQUserName", "Batchworks")
+                cmdFTPTracking.Parameters.AddWithValue("@SQModule", "CS")
+                cmdFTPTracking.Parameters.AddWithValue("@SQStatus", "Error")
+                cmdFTPTracking.Parameters.AddWithValue("@SQDesc", "Inventory Adjustment")
+                cmdFTPTracking.ExecuteNonQuery()
             Catch
             End Try
         Finally
