@@ -488,7 +488,7 @@ Partial Public Class QuataRo
                         mConnection.ExecuteNonQuery()
                     End If
                 End If
-                If CBool(BOM.Rows(i).Item("InventorySerialNumber")) = True AndAlso Not IsNothing(BOM.Rows(i).Item("UserData")) Then
+                If CBool(BOM.Rows(i).Item("InventorySerialNumber")) = True AndAlso Not IsNothing(BOM.Rows(i).Item("UserData")) AndAlso Not IsDBNull(BOM.Rows(i).Item("UserData")) Then
                     Dim strInsertmanjobbyprodserialsql As New SqlClient.SqlCommand("INSERT INTO tblManJobByProdSerial (strJBDocID,strPartNumber,strSerialNumber,decQty,strUnit,bitExpiryDate,dteExpiryDate,intSerialLotType,lngBinId) VALUES (@SQDocID,@SQstrPartNumber,@SQstrSerialNumber,@SQdecQty,@SQstrUnit,@SQbitExpiryDate,@SQdteExpiryDate,@SQintSerialLotType,@SQlngBinId)", cn, trans)
                     Dim strInsertSerialSQL As New SqlClient.SqlCommand("INSERT INTO tblSerialNumberTracking (strPartNumber,strSerialNumber,strUserName,dteUpdatedDate,intType,strDocID,intLineNo,decQty,strLocation,intStatus,bitExpiryDate,dteExpiryDate,lngBinId) VALUES (@SQstrPartNumber,@SQstrSerialNumber,@SQstrUserName,@SQdteUpdatedDate,@SQintType,@SQstrDocID,@SQintLineNo,@SQdecQty,@SQstrLocation,@SQintStatus,@SQbitExpiryDate,@SQdteExpiryDate,@SQlngBinId)", cn, trans)
 
@@ -636,7 +636,7 @@ Partial Public Class QuataRo
             'Validate Lot Qty
             For i As Integer = 0 To BOM.Rows.Count - 1
                 If CBool(BOM.Rows(i).Item("InventorySerialNumber")) = True Then 'If item has serial numbers
-                    If BOM.Rows(i).Item("UserData") IsNot Nothing Then
+                    If BOM.Rows(i).Item("UserData") IsNot Nothing AndAlso Not IsDBNull(BOM.Rows(i).Item("UserData")) Then
                         Dim SerNumArray As clSerialNumbers = CType(BOM.Rows(i).Item("UserData"), clSerialNumbers)
                         For C As Integer = 1 To SerNumArray.Count
                             If CInt(SerNumArray.Item(C - 1).SerialLotType) = PL_InvTrackingTypes.aetit_Lot Then
@@ -650,7 +650,7 @@ Partial Public Class QuataRo
                                 ' This runs after the lot quantities were adjusted above, so it
                                 ' sees the resulting balance. When no lot row matches,
                                 ' ExecuteScalar returns Nothing, which converts to 0 and passes.
-                                If CInt(ChkLotQty.ExecuteScalar) < 0 Then
+                                If CDec(ChkLotQty.ExecuteScalar) < 0 Then
                                     msg = msg & "Can't Change Lot Items that Contain Subsequent Movement - " & CStr(SerNumArray.Item(C - 1).SerialNumber) & Environment.NewLine
                                     Return msg
                                 End If
@@ -696,8 +696,7 @@ Partial Public Class QuataRo
 
                     Dim CloseJobBinSQL As New SqlClient.SqlCommand("INSERT INTO tblManJobCloseBin (strInvDocID, intLineNo, lngBinId, decQty) VALUES (@SQJBDocID, @SQintLineNo, @SQlngBinId, @SQdecQty)", cn, trans)
                     CloseJobBinSQL.Parameters.AddWithValue("@SQJBDocID", docNumber)
-                    ' Every bin row of the close uses line number 1.
-                    CloseJobBinSQL.Parameters.AddWithValue("@SQintLineNo", CInt(1))
+                    CloseJobBinSQL.Parameters.AddWithValue("@SQintLineNo", CInt(C + 1))
                     CloseJobBinSQL.Parameters.AddWithValue("@SQlngBinId", CLng(BOM.Rows(C).Item("BinId")))
                     CloseJobBinSQL.Parameters.AddWithValue("@SQdecQty", CDec(BOM.Rows(C).Item("ManufactureQty")))
                     CloseJobBinSQL.ExecuteNonQuery()
