@@ -508,7 +508,7 @@ Partial Public Class frmSettings
     ''' </summary>
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         Try
-            Dim frm As New frmSettingsServ
+            Using frm As New frmSettingsServ
             Dim oS As clSettingsServers
 Check:
 1:          If frm.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
@@ -542,6 +542,7 @@ Check:
 
             ' Rebuilds the server list so the new entry shows and OK can become enabled.
             Call RefreshServers()
+            End Using
         Catch ex As Exception
             MessageBox.Show("Error saving settings. Error: " & ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
