@@ -16,6 +16,7 @@ Public Class MySpaceTests
         Call New Random(9).NextBytes(bytZip)
         File.WriteAllBytes(Path.Combine(strFtp, "Inst_paldbkeep_20261201100000.zip"), bytZip)
         File.WriteAllBytes(Path.Combine(strFtp, "Inst_paldbgone_20261201100000.zip"), bytZip)
+        File.WriteAllBytes(Path.Combine(strFtp, "x.zip"), bytZip)
         Dim oSettings As New clSettings
         If oSettings.Count = 0 Then oSettings.Add(New clSettingsServers With {.InstanceName = "", .UserName = "sa", .Password = "Secret1"})
         oSettings.RemoteBakOn = True
@@ -29,6 +30,9 @@ Public Class MySpaceTests
             Host(frm, "btnListBackups_Click", Nothing, EventArgs.Empty)
             Dim lvwBackups As ListView = CType(frm.Controls.Find("lvwBackups", True)(0), ListView)
             Assert.Contains(lvwBackups.Items.Cast(Of ListViewItem), Function(i) i.Text = "Inst_paldbkeep_20261201100000.zip")
+            ' A name too short for a timestamp still shows the placeholder date and its size.
+            Assert.Equal("5", lvwBackups.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "x.zip").SubItems(2).Text)
+            File.Delete(Path.Combine(strFtp, "x.zip"))
 
             lvwBackups.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Inst_paldbgone_20261201100000.zip").Selected = True
             Host(frm, "btnDelete_Click", Nothing, EventArgs.Empty)

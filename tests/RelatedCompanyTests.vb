@@ -49,6 +49,9 @@ Public Class RelatedCompanyTests
             Assert.Equal(4, CInt(Sql(Group, "SELECT COUNT(*) FROM tblInv INNER JOIN tblInvExt ON tblInv.strPartNumber = tblInvExt.strPartNumber AND tblInvExt.bitDefault = 1 WHERE bitOtherCmp = 1")))
             Assert.Equal(4, CInt(Sql(Group, "SELECT COUNT(*) FROM tblInvVend WHERE strVendName = 'Steel Supplies' AND strLocName = 'MAIN' AND bitOtherCmp = 1")))
             Assert.Equal(7D, CDec(Sql(Group, "SELECT decOnHand FROM tblInvVend WHERE strPartNumber = 'PIPE-20'")))
+            ' Each part carries its own selling price on the session date.
+            Assert.Equal(5D, CDec(Sql(Group, "SELECT decPrice FROM tblInvVend WHERE strPartNumber = 'BOLT-10'")))
+            Assert.Equal(2.4D, CDec(Sql(Group, "SELECT decPrice FROM tblInvVend WHERE strPartNumber = 'NUT-10'")))
             Assert.Equal(3, CInt(Sql(Group, "SELECT COUNT(*) FROM tblCustomers")))
             Assert.Equal(5000D, CDec(Sql(Group, "SELECT decCreditLimit FROM tblCustomers WHERE strCustName = 'Acme Traders' AND bitCreditCtrl = 1 AND decIntRate = 2")))
             Assert.Equal(5D, CDec(Sql(Group, "SELECT decSelling FROM tblInvPrice WHERE strPartNumber = 'BOLT-10' AND strPricelist = 'Retail'")))

@@ -58,4 +58,24 @@ Public Class ServiceControlTests
             Assert.False(CBool(Sql("paldbcontrol", "SELECT bitServerRunning FROM tblVersion")))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub MainWindow_LeavesAServiceStartedOrStoppedElsewhereAsItIs()
+        NewSettings().SaveSettings()
+        Using frm As New frmMain_Menu, tmrAnswer As Timer = AnswerDialogs()
+            frm.Show()
+            Assert.True(Ctl(Of PictureBox)(frm, "picStopped").Visible)
+            ' Another controller of the same service, as the Services console would be.
+            Dim oOther As Object = Activator.CreateInstance(GetType(frmMain_Menu).GetProperty("ServControl", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).PropertyType)
+            oOther.ServiceName = "PalladSERV"
+            oOther.Start()
+            Host(frm, "UpdateStatus")
+            Host(frm, "UpdateStatus")
+            Assert.True(Ctl(Of PictureBox)(frm, "picRunning").Visible)
+            oOther.Stop()
+            Host(frm, "UpdateStatus")
+            Host(frm, "UpdateStatus")
+            Assert.True(Ctl(Of PictureBox)(frm, "picStopped").Visible)
+        End Using
+    End Sub
 End Class

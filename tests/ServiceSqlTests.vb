@@ -42,6 +42,18 @@ Public Class ServiceSqlTests
         Assert.False(CBool(Sql("otherdb", "SELECT bitServerRunning FROM tblVersion")))
         Host(oService, "OnStop")
         Assert.False(CBool(Sql("paldbalpha", "SELECT bitServerRunning FROM tblVersion")))
+
+        ' A start that failed part way (a negative delay) still clears a flag left set.
+        Sql("paldbalpha", "UPDATE tblVersion SET bitServerRunning = 1")
+        Dim oSettings As clSettings = MailSettings()
+        oSettings.ECommerceTimeDelay = -1
+        oSettings.SaveSettings()
+        oService = New NorreLio.QuataRo.QuataRo
+        Host(oService, "OnStart", New Object() {New String() {}})
+        Host(oService, "OnStop")
+        oSettings.ECommerceTimeDelay = 0
+        oSettings.SaveSettings()
+        Assert.False(CBool(Sql("paldbalpha", "SELECT bitServerRunning FROM tblVersion")))
     End Sub
 
     <Fact>

@@ -69,6 +69,15 @@ Public Class VectaTests
             Next
             Assert.Equal("Code,Description,Value", File.ReadAllLines(Path.Combine(Local, "Options.csv"))(0))
             Assert.Contains(File.ReadAllLines(Path.Combine(Local, "Quote.csv")), Function(l) l.StartsWith("SQ0001,2,"))
+
+            ' An entry for another server before this server's, and a value holding a comma.
+            Sql(Db, "UPDATE tblCompany SET strName = 'Acme, Ltd'")
+            Dim oService As NorreLio.QuataRo.QuataRo = Company("Remote1", clSettingsServers.InstanceNamePlaceholder)
+            Dim oSettings As New clSettings With {.VectaDatabase = "OTHER,paldbOther$$" & clSettingsServers.InstanceNamePlaceholder & "," & Db}
+            oSettings.SaveSettings()
+            File.Delete(Path.Combine(Local, "Options.csv"))
+            Tick(oService)
+            Assert.Contains("CompanyName,Company Name,""Acme, Ltd""", File.ReadAllLines(Path.Combine(Local, "Options.csv")))
         Finally
             DropDatabase(Db)
         End Try
@@ -99,6 +108,14 @@ Public Class VectaTests
             oSettings.SaveSettings()
             Tick(oService)
             Assert.False(File.Exists(Path.Combine(Local, "ProductVendor.csv")))
+
+            ' A sync that throws (this server's entry without its database) leaves the timer on.
+            oService = Company("Remote1", clSettingsServers.InstanceNamePlaceholder)
+            oSettings = New clSettings With {.VectaDatabase = clSettingsServers.InstanceNamePlaceholder}
+            oSettings.SaveSettings()
+            Host(oService, "TimerVecta_Elapsed", Nothing, Nothing)
+            Assert.True(CType(oService.GetType.GetProperty("TimerVecta", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(oService), Timers.Timer).Enabled)
+            Host(oService, "OnStop")
         Finally
             DropDatabase(Db)
         End Try
