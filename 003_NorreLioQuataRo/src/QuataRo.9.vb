@@ -34,6 +34,7 @@ Partial Public Class QuataRo
 
         Dim processName As String = "Promtek XML files Downloading Notification"
         Dim downloadFolder As String = String.Empty
+        Dim Promtek_cn As SqlClient.SqlConnection = Nothing
         Try
 
             Dim cSettings As New clSettings
@@ -76,7 +77,7 @@ Partial Public Class QuataRo
             Dim strObberenFTPUserID As String = String.Empty
             Dim strObberenFTPPassword As String = String.Empty
 
-            Dim Promtek_cn As New SqlClient.SqlConnection(connectionString)
+            Promtek_cn = New SqlClient.SqlConnection(connectionString)
 
             If Not Promtek_cn.State = ConnectionState.Open Then
                 Promtek_cn.Open()
@@ -358,9 +359,9 @@ Partial Public Class QuataRo
                         End If
 
                         ' Every downloaded file is moved to the archive, including one that
-                        ' matched no tag. File.Move throws if the archive already holds a file of
-                        ' that name, and that ends the loop.
-                        System.IO.File.Move(downloadFolder & "\" & aList, downloadPromtekXML & "\" & aList)
+                        ' matched no tag. If the archive already holds a file of that name, the
+                        ' archived copy is kept and this one is left in the working folder.
+                        If Not System.IO.File.Exists(downloadPromtekXML & "\" & aList) Then System.IO.File.Move(downloadFolder & "\" & aList, downloadPromtekXML & "\" & aList)
 
                     Next
                 End If
@@ -439,6 +440,7 @@ Partial Public Class QuataRo
             If System.IO.Directory.Exists(downloadFolder) Then
                 System.IO.Directory.Delete(downloadFolder, True)
             End If
+            If Promtek_cn IsNot Nothing Then Promtek_cn.Close()
         End Try
 
     End Sub
@@ -520,14 +522,26 @@ Partial Public Class QuataRo
 
 
         Catch ex As Exception
-            ' On an exception the transaction is rolled back and False is returned. No tracking
-            ' row is written on this path.
+            ' On an exception the transaction is rolled back, False is returned and an Error
+            ' tracking row is written.
             Try
                 sErrors &= ex.Message & System.Environment.NewLine
                 bHasError = False
                 If Not trn Is Nothing Then trn.Rollback()
             Catch
 
+            End Try
+            WriteLogEntry("DO import " & fileNameFTP & ": " & sErrors, EventLogEntryType.Error)
+            Try
+                If Not cn.State = ConnectionState.Open Then cn.Open()
+                Dim cmd1 As New SqlClient.SqlCommand("INSERT INTO tblFTPTracking (dteSystemDateTime, strModule, strStatus, strFileName, strDesc, strUserName) VALUES (GetDate(), @SQModule, @SQStatus, @SQFileName, @SQDesc, @SQUserName)", cn)
+                cmd1.Parameters.AddWithValue("@SQFileName", fileNameFTP)
+                cmd1.Parameters.AddWithValue("@SQUserName", "Promtek")
+                cmd1.Parameters.AddWithValue("@SQModule", "DO")
+                cmd1.Parameters.AddWithValue("@SQStatus", "Error")
+                cmd1.Parameters.AddWithValue("@SQDesc", "Manufacture Issue Work In Progress (Inventory)")
+                cmd1.ExecuteNonQuery()
+            Catch
             End Try
         Finally
             Try

@@ -16,7 +16,7 @@ Partial Public Class frmMain_Menu
 
     ''' <summary>
     ''' Each stage rethrows with a prefix naming that stage, and the outer handler ends the action
-    ''' without showing a message.
+    ''' and shows the message to the user.
     ''' </summary>
     Private Sub btnEN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEN.Click
         Try
@@ -77,6 +77,7 @@ Partial Public Class frmMain_Menu
                     End If
                 End If
             Catch ex As Exception
+                If cnPromtek.State <> ConnectionState.Closed Then cnPromtek.Close()
                 Throw New ArgumentException("Promtek Company Financial Year Error: " & ex.Message)
             End Try
             'get connection options
@@ -114,6 +115,7 @@ Partial Public Class frmMain_Menu
                     PL_DepartmentsEnabled = False
                 End If
             Catch ex As Exception
+                If cnPromtek.State <> ConnectionState.Closed Then cnPromtek.Close()
                 Throw New ArgumentException("Promtek Settings Error: " & ex.Message)
             End Try
             If cnPromtek.State <> ConnectionState.Closed Then cnPromtek.Close()
@@ -163,6 +165,7 @@ Partial Public Class frmMain_Menu
                 End Try
             End Try
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -231,12 +234,23 @@ Partial Public Class frmMain_Menu
                 End Try
             End If
         Catch ex As Exception
-            ' An exception skips the tracking insert, so such a file gets no tracking row. The
-            ' rollback is guarded because it can itself throw.
+            ' An exception rolls back and writes an Error tracking row. The rollback is guarded
+            ' because it can itself throw.
             Try
                 xError &= ex.Message & Environment.NewLine
                 pCommited = False
                 If Not trnPromtek Is Nothing Then trnPromtek.Rollback()
+            Catch
+            End Try
+            Try
+                If cn.State <> ConnectionState.Open Then cn.Open()
+                Dim sqlCommFile2 As New SqlCommand("INSERT INTO tblFTPTracking (dteSystemDateTime, strModule, strStatus, strFileName, strDesc, strUserName) VALUES (GetDate(), @SQModule, @SQStatus, @SQFileName, @SQDesc, @SQUserName)", cn)
+                sqlCommFile2.Parameters.AddWithValue("@SQFileName", System.IO.Path.GetFileName(fileName))
+                sqlCommFile2.Parameters.AddWithValue("@SQUserName", "Promtek")
+                sqlCommFile2.Parameters.AddWithValue("@SQModule", "EN")
+                sqlCommFile2.Parameters.AddWithValue("@SQStatus", "Error")
+                sqlCommFile2.Parameters.AddWithValue("@SQDesc", "Manufacture Close Job")
+                sqlCommFile2.ExecuteNonQuery()
             Catch
             End Try
         Finally

@@ -36,9 +36,13 @@ Partial Public Class frmMain_Menu
             ' Add data rows
             For Each row As DataRow In dt.Rows
                 For Each column As DataColumn In dt.Columns
-                    ' Values are written unquoted, so a field holding a comma or line break shifts
-                    ' columns or rows. DBNull values come out as empty fields.
-                    csvContent.Append(row(column).ToString() & ",")
+                    ' Values holding a comma, quote or line break are quoted, with inner quotes
+                    ' doubled. DBNull values come out as empty fields.
+                    Dim cellValue As String = row(column).ToString()
+                    If cellValue.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+                        cellValue = """" & cellValue.Replace("""", """""") & """"
+                    End If
+                    csvContent.Append(cellValue & ",")
                 Next
                 ' Remove the last comma
                 csvContent.Length -= 1
@@ -66,7 +70,7 @@ Partial Public Class frmMain_Menu
     Private Sub btnDO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDO.Click
 
         ' Any exception in this handler, including the rethrown ArgumentExceptions below, ends up
-        ' in the empty Catch at the bottom. Processing stops and nothing is reported.
+        ' in the Catch at the bottom. Processing stops and the message is shown.
         Try
             'Reads in the Promtek Setting details from the settings files.
             Dim cmdQuery As SqlCommand
@@ -175,6 +179,7 @@ Partial Public Class frmMain_Menu
 
             Catch ex As Exception
                 'Something went wrong error message
+                conn.Close()
                 Throw New ArgumentException("Promtek Company Financial Year Error: " & ex.Message)
             End Try
 
@@ -239,6 +244,7 @@ Partial Public Class frmMain_Menu
 
             Catch ex As Exception
                 'Something went wrong error message
+                conn.Close()
                 Throw New ArgumentException("Promtek Settings Error: " & ex.Message)
 
             End Try
@@ -319,14 +325,14 @@ Partial Public Class frmMain_Menu
                 End Try
             End Try
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
     ''' <summary>
     ''' Returns True only when the first WONumber is present and non-empty and LoadRecordWIPImport
     ''' returns no error text. A missing node, an empty node or an empty document gives False, a
-    ''' rollback and an "Error" tracking row. An exception gives False and no tracking row.
+    ''' rollback and an "Error" tracking row. An exception gives False and an "Error" tracking row.
     ''' </summary>
     Private Function RecordDOXMLfile(fileName As String, cn As SqlConnection) As Boolean
         Dim tran As SqlTransaction = Nothing
@@ -438,6 +444,17 @@ Partial Public Class frmMain_Menu
                 If Not tran Is Nothing Then
                     tran.Rollback()
                 End If
+            Catch
+            End Try
+            Try
+                If cn.State <> ConnectionState.Open Then cn.Open()
+                Dim cmdQuery As New SqlCommand("INSERT INTO tblFTPTracking (dteSystemDateTime, strModule, strStatus, strFileName, strDesc, strUserName) VALUES (GetDate(), @SQModule, @SQStatus, @SQFileName, @SQDesc, @SQUserName)", cn)
+                cmdQuery.Parameters.AddWithValue("@SQFileName", Path.GetFileName(fileName))
+                cmdQuery.Parameters.AddWithValue("@SQUserName", "Promtek")
+                cmdQuery.Parameters.AddWithValue("@SQModule", "DO")
+                cmdQuery.Parameters.AddWithValue("@SQStatus", "Error")
+                cmdQuery.Parameters.AddWithValue("@SQDesc", "Manufacture Issue Work In Progress (Inventory)")
+                cmdQuery.ExecuteNonQuery()
             Catch
             End Try
         Finally
@@ -607,6 +624,7 @@ Partial Public Class frmMain_Menu
 
             Catch ex As Exception
                 'Something went wrong error message
+                conn.Close()
                 Throw New ArgumentException("Promtek Company Financial Year Error: " & ex.Message)
             End Try
 
@@ -664,6 +682,7 @@ Partial Public Class frmMain_Menu
 
             Catch ex As Exception
                 'Something went wrong error message
+                conn.Close()
                 Throw New ArgumentException("Promtek Settings Error: " & ex.Message)
 
             End Try
@@ -729,7 +748,7 @@ Partial Public Class frmMain_Menu
                 End Try
             End Try
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
