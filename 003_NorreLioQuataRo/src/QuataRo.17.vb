@@ -63,9 +63,7 @@ Partial Public Class QuataRo
                         cmd16.Parameters.AddWithValue("@SQstrLocName", strLocName)
                         cmd16.ExecuteNonQuery()
 
-                        ' The two option values are joined as strings, "0" & "16" = "016", which
-                        ' CInt reads as 16, so only FireTriggers is set.
-                        Using bcp17 As New Data.SqlClient.SqlBulkCopy(cn, CInt(CStr(SqlBulkCopyOptions.Default) + CStr(SqlBulkCopyOptions.FireTriggers)), trans)
+                        Using bcp17 As New Data.SqlClient.SqlBulkCopy(cn, SqlBulkCopyOptions.Default Or SqlBulkCopyOptions.FireTriggers, trans)
                         bcp17.DestinationTableName = "tblInvVend"
                         ' 15 * 60 = 900 seconds.
                         bcp17.BulkCopyTimeout = 15 * 60

@@ -471,7 +471,7 @@ Partial Public Class QuataRo
                 ' The connection already has an open transaction, so the bulk copy must be given
                 ' the same trans or the server rejects the write. Columns are mapped by name, so
                 ' the aliases in the select query must match the tblInvPrice column names.
-                Dim bulkcopybtch As New SqlBulkCopy(cn, SqlBulkCopyOptions.Default & SqlBulkCopyOptions.FireTriggers, trans)
+                Dim bulkcopybtch As New SqlBulkCopy(cn, SqlBulkCopyOptions.Default Or SqlBulkCopyOptions.FireTriggers, trans)
 
                 bulkcopybtch.DestinationTableName = "tblInvPrice"
 
