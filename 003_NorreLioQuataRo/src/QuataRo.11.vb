@@ -667,11 +667,11 @@ Partial Public Class QuataRo : Inherits System.ServiceProcess.ServiceBase
                                     cmdExistsLot.Parameters.AddWithValue("@lngBinId", colSerialNumbers(lngCount - 1).BinId)
                                     ' When no lot row is found, ExecuteScalar returns Nothing and
                                     ' CDec gives 0, so the check passes.
-                                    Dim intExsistsCount = CDec(cmdExistsLot.ExecuteScalar())
+                                    Dim decLotQty = CDec(cmdExistsLot.ExecuteScalar())
 
                                     ' All writes are already on the transaction when this error is
                                     ' returned.
-                                    If CDec(intExsistsCount) < 0 Then
+                                    If decLotQty < 0 Then
                                         strErrorMessage &= "Can't Change Lot Items that Contain Subsequent Movement - " & colSerialNumbers(lngCount - 1).SerialNumber
                                         strReturnErrorMessage = strErrorMessage
                                         Return strReturnErrorMessage
