@@ -454,7 +454,7 @@ Partial Public Class QuataRo
     Private Function RecordDOXMLfile(ByVal fileName As String, ByVal cn As SqlClient.SqlConnection, ByVal fileNameFTP As String) As Boolean
 
         Dim trn As SqlClient.SqlTransaction = Nothing
-        Dim bHasError As Boolean = False
+        Dim bSucceeded As Boolean = False
         Dim sErrors As String = String.Empty
         Dim result As String = ""
 
@@ -480,26 +480,26 @@ Partial Public Class QuataRo
                     If node.InnerText.Length > 0 Then
                         jobNumberSingle = node.InnerText
                         sErrors = LoadRecordWIPImport(jobNumberSingle, doc, cn, trn, System.IO.Path.GetFileName(fileName))
-                        ' A non-empty return from LoadRecordWIPImport sets bHasError to True,
-                        ' which leads to commit and a True result. An empty return leads to
-                        ' rollback.
+                        ' A non-empty return from LoadRecordWIPImport sets bSucceeded to False,
+                        ' which leads to rollback and a False result. An empty return leads to
+                        ' commit.
                         If Len(sErrors) > 0 Then
-                            bHasError = False
+                            bSucceeded = False
                         Else
-                            bHasError = True
+                            bSucceeded = True
                         End If
                     End If
                 End If
             End If
 
-            If bHasError = True Then
+            If bSucceeded = True Then
                 result = "Processed"
             Else
                 result = "Error"
             End If
 
 
-            If bHasError Then
+            If bSucceeded Then
                 trn.Commit()
             Else
                 trn.Rollback()
@@ -526,7 +526,7 @@ Partial Public Class QuataRo
             ' tracking row is written.
             Try
                 sErrors &= ex.Message & System.Environment.NewLine
-                bHasError = False
+                bSucceeded = False
                 If Not trn Is Nothing Then trn.Rollback()
             Catch
 
@@ -552,7 +552,7 @@ Partial Public Class QuataRo
 
         End Try
 
-        Return bHasError
+        Return bSucceeded
 
     End Function
 
