@@ -4,8 +4,9 @@ Imports Xunit
 
 ''' <summary>
 ''' TimerECommerce's invoice sync from a company database to the e-commerce endpoint's stand-in
-''' (stubs/ECommerce), started here on localhost:8098 for the account ACC100 / Ecom1, with mail
-''' received by the loopback SMTP server into TEST_MAILDIR.
+''' (stubs/ECommerce), started here on localhost:8098 for the account ACC100, whose password
+''' holds an ampersand that the query must escape, with mail received by the loopback SMTP server
+''' into TEST_MAILDIR.
 ''' </summary>
 Public Class ECommerceTests
     Private Const Url As String = "http://localhost:8098/"
@@ -27,7 +28,7 @@ Public Class ECommerceTests
         Sql(strDatabase, "CREATE TABLE tblVersion (intVersion int, bitServerRunning bit); INSERT INTO tblVersion VALUES (23, 0);" &
             If(bEncrypted, "CREATE TABLE tblPOPIDetails (intID int);", "") &
             "CREATE TABLE tblVendECom (strURL nvarchar(255), strERPAccountNo nvarchar(50), strERPPassword nvarchar(255), bitSyncAR bit); INSERT INTO tblVendECom VALUES ('" &
-            If(bEncrypted, oEnc.uEncryptString("localhost:8098", Key), "localhost:8098") & "', 'ACC100', '" & If(bEncrypted, oEnc.uEncryptString("Ecom1", Key), "Ecom1") & "', 1);" &
+            If(bEncrypted, oEnc.uEncryptString("localhost:8098", Key), "localhost:8098") & "', 'ACC100', '" & If(bEncrypted, oEnc.uEncryptString("Ecom&1", Key), "Ecom&1") & "', 1);" &
             "CREATE TABLE tblCustomers (strCustName nvarchar(50), strStreet1 nvarchar(255), strStreet2 nvarchar(255), strCity nvarchar(50), strProvince nvarchar(50), strPostal nvarchar(50), strCountry nvarchar(50), strPhone nvarchar(50), strContact nvarchar(50));" &
             "INSERT INTO tblCustomers VALUES ('Acme', '12 Main Road', 'Suite 4', 'Cape Town', 'Western Cape', '8001', 'South Africa', '021 555 0100', 'Jane Smith');" &
             "CREATE TABLE tblInv (strPartNumber nvarchar(50), strDesc nvarchar(255)); INSERT INTO tblInv VALUES ('BOLT-10', 'Bolt 10mm'), ('NUT-10', 'Nut 10mm');" &
@@ -51,7 +52,7 @@ Public Class ECommerceTests
     Public Sub Tick_PostsTheNewInvoices_AndMarksThemSent()
         MakeCompany("paldbecom", True)
         Dim strHeld As String = Path.Combine(Path.GetTempPath(), "ecom" & Guid.NewGuid.ToString("N"))
-        Dim oEndpoint As Net.HttpListener = ECommerceStandIn.ECommerce.Start(Url, strHeld, "ACC100", "Ecom1")
+        Dim oEndpoint As Net.HttpListener = ECommerceStandIn.ECommerce.Start(Url, strHeld, "ACC100", "Ecom&1")
         Dim oService As New NorreLio.QuataRo.QuataRo
         Host(oService, "OnStart", New Object() {New String() {}})
         Try
@@ -72,7 +73,7 @@ Public Class ECommerceTests
     <Fact>
     Public Sub Tick_WithADuplicateOrAWrongPassword_LeavesTheNewInvoiceUnsent_AndMailsTheError()
         MakeCompany("paldbecomerr")
-        Dim oEndpoint As Net.HttpListener = ECommerceStandIn.ECommerce.Start(Url, Path.Combine(Path.GetTempPath(), "ecom" & Guid.NewGuid.ToString("N")), "ACC100", "Ecom1")
+        Dim oEndpoint As Net.HttpListener = ECommerceStandIn.ECommerce.Start(Url, Path.Combine(Path.GetTempPath(), "ecom" & Guid.NewGuid.ToString("N")), "ACC100", "Ecom&1")
         Dim oService As New NorreLio.QuataRo.QuataRo
         Host(oService, "OnStart", New Object() {New String() {}})
         Try

@@ -58,11 +58,11 @@ Public Class RelatedCompanyTests
             Assert.Equal(0D, CDec(Sql(Group, "SELECT decSelling FROM tblInvPrice WHERE strPartNumber = 'PIPE-20' AND strPricelist = 'Retail'")))
 
             ' Changes in the member reach the group on the next tick; nothing is doubled.
-            Sql("paldbRelMember", "UPDATE tblInv SET strDesc = 'Bolt 10mm zinc' WHERE strPartNumber = 'BOLT-10'; UPDATE tblInvExt SET decOnHand = 80 WHERE strPartNumber = 'BOLT-10';" &
+            Sql("paldbRelMember", "UPDATE tblInv SET strDesc = 'Bolt 10mm zinc' WHERE strPartNumber = 'BOLT-10'; UPDATE tblInvExt SET decOnHand = 80.5 WHERE strPartNumber = 'BOLT-10';" &
                 "UPDATE tblCustomers SET decCreditLimit = 6000 WHERE strCustName = 'Acme Traders'; UPDATE tblInvPrice SET decSelling = 5.5 WHERE strPartNumber = 'BOLT-10'")
             Host(oService, "TimerRelatedCompany_Elapsed", Nothing, Nothing)
             Assert.Equal("Bolt 10mm zinc", CStr(Sql(Group, "SELECT strDesc FROM tblInv WHERE strPartNumber = 'BOLT-10'")))
-            Assert.Equal(80D, CDec(Sql(Group, "SELECT decOnHand FROM tblInvVend WHERE strPartNumber = 'BOLT-10'")))
+            Assert.Equal(80.5D, CDec(Sql(Group, "SELECT decOnHand FROM tblInvVend WHERE strPartNumber = 'BOLT-10'")))
             Assert.Equal(6000D, CDec(Sql(Group, "SELECT decCreditLimit FROM tblCustomers WHERE strCustName = 'Acme Traders'")))
             Assert.Equal(5.5D, CDec(Sql(Group, "SELECT decSelling FROM tblInvPrice WHERE strPartNumber = 'BOLT-10'")))
             Assert.Equal(4, CInt(Sql(Group, "SELECT COUNT(*) FROM tblInv")))
@@ -70,6 +70,17 @@ Public Class RelatedCompanyTests
             Assert.Equal(3, CInt(Sql(Group, "SELECT COUNT(*) FROM tblCustomers")))
             Assert.Equal(4, CInt(Sql(Group, "SELECT COUNT(*) FROM tblInvPrice")))
             Assert.Equal(1, CInt(Sql(Group, "SELECT COUNT(*) FROM tblPricelists")))
+
+            ' A second entry takes the member's MAIN stock into the group's WH2: each location keeps
+            ' its own rows, on every tick.
+            oSettings.RelatedCompanyDatabase &= " || <Default Instance>,paldbRelMember,MAIN,WH2,Steel Supplies,False,True,False,False,False,,"
+            oSettings.SaveSettings()
+            Host(oService, "TimerRelatedCompany_Elapsed", Nothing, Nothing)
+            Host(oService, "TimerRelatedCompany_Elapsed", Nothing, Nothing)
+            Assert.Equal(4, CInt(Sql(Group, "SELECT COUNT(*) FROM tblInvVend WHERE strLocName = 'MAIN'")))
+            Assert.Equal(4, CInt(Sql(Group, "SELECT COUNT(*) FROM tblInvVend WHERE strLocName = 'WH2'")))
+            Assert.Equal(80.5D, CDec(Sql(Group, "SELECT decOnHand FROM tblInvVend WHERE strPartNumber = 'BOLT-10' AND strLocName = 'MAIN'")))
+            Assert.Equal(80.5D, CDec(Sql(Group, "SELECT decOnHand FROM tblInvVend WHERE strPartNumber = 'BOLT-10' AND strLocName = 'WH2'")))
         Finally
             Host(oService, "OnStop")
         End Try

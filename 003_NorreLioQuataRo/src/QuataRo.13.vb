@@ -81,6 +81,7 @@ Partial Public Class QuataRo
                 Dim bImportPriceList As Boolean = False
                 Dim xPrevCompany As String = String.Empty
                 Dim xPrevInstance As String = String.Empty
+                Dim xPrevLocation As String = String.Empty
                 For i As Integer = 0 To xCmpInfo.Length - 1
                     Dim iCnt As Integer = xCmpInfo.Length
                     ' Each company entry is comma separated. Index 0 is the instance and 1 is the
@@ -156,16 +157,17 @@ Partial Public Class QuataRo
                         If Not String.IsNullOrWhiteSpace(xInfo(4)) Then
 
                             Dim bUpdate As Boolean = True
-                            ' bUpdate is False only when this entry has the same instance and
-                            ' database as the previous entry that ran an on-hand sync. It is True
-                            ' for the first location of each company, so entries for the same
-                            ' company must be adjacent in the settings.
-                            If StrComp(xInfo(0), xPrevInstance, CompareMethod.Text) = 0 And StrComp(xInfo(1), xPrevCompany, CompareMethod.Text) = 0 Then
+                            ' bUpdate is False only when this entry has the same instance,
+                            ' database and group location as the previous entry that ran an
+                            ' on-hand sync. It is True for the first entry of each company and
+                            ' group location, so such entries must be adjacent in the settings.
+                            If StrComp(xInfo(0), xPrevInstance, CompareMethod.Text) = 0 And StrComp(xInfo(1), xPrevCompany, CompareMethod.Text) = 0 And StrComp(xInfo(3), xPrevLocation, CompareMethod.Text) = 0 Then
                                 bUpdate = False
                             Else
                                 bUpdate = True
                                 xPrevInstance = xInfo(0)
                                 xPrevCompany = xInfo(1)
+                                xPrevLocation = xInfo(3)
                             End If
 
                             Dim datatable As New DataTable
@@ -195,14 +197,12 @@ Partial Public Class QuataRo
                                 Else
                                     ' Groups the fetched rows by item number, summing on-hand and
                                     ' available quantities and taking every other field from the
-                                    ' first row of each group. CInt rounds each row before
-                                    ' summing, using banker's rounding: on-hand values of 2.5 and
-                                    ' 1.5 become 2 + 2 = 4.
+                                    ' first row of each group.
                                     Dim grp = From row In Ds.Tables(0)
                                       Group By strItemNo = row("strItemNo") Into invGroup = Group
                                       Select strItemNo, strItemDesc = invGroup(0)("strItemDesc"),
                                              strMeasure = invGroup(0)("strMeasure"),
-                                             decOnHand = invGroup.Sum(Function(r) CInt(r("decOnHand"))),
+                                             decOnHand = invGroup.Sum(Function(r) CDec(r("decOnHand"))),
                                              decPrice = invGroup(0)("decPrice"),
                                              strCategory = invGroup(0)("strCategory"),
                                              strAcctSet = invGroup(0)("strAcctSet"),
@@ -210,7 +210,7 @@ Partial Public Class QuataRo
                                              bitInvSerialType = invGroup(0)("bitInvSerialType"),
                                              strBarCode = invGroup(0)("strBarCode"),
                                              bitInactive = invGroup(0)("bitInactive"),
-                                             decAvailable = invGroup.Sum(Function(r) CInt(r("decAvailable"))),
+                                             decAvailable = invGroup.Sum(Function(r) CDec(r("decAvailable"))),
                                              strVendItemCode = invGroup(0)("strVendItemCode"),
                                              strVendNo = invGroup(0)("strVendNo")
                                     ' The query runs when it is listed, so it is listed before the

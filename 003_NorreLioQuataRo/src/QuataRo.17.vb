@@ -93,14 +93,15 @@ Partial Public Class QuataRo
                         While rdr.Read
                             ' Rows are read by ordinal, so the source column order must stay
                             ' fixed: 1 part number, 2 description, 4 price, 10 on hand, 11
-                            ' available, 13 vendor, 14 location. The match ignores location, so an
-                            ' update can move a row to another strLocName.
-                            Dim cmd15 As New SqlCommand("SELECT COUNT(strPartNumber) FROM tblInvVend WHERE strVendName = @SQstrVendName And strPartNumber = @SQstrPartNumber", cn, trans)
+                            ' available, 13 vendor, 14 location. The match includes the location,
+                            ' so each location keeps its own row.
+                            Dim cmd15 As New SqlCommand("SELECT COUNT(strPartNumber) FROM tblInvVend WHERE strVendName = @SQstrVendName And strPartNumber = @SQstrPartNumber And strLocName = @SQstrLocName", cn, trans)
                             cmd15.Parameters.AddWithValue("@SQstrPartNumber", CStr(rdr(1)))
                             cmd15.Parameters.AddWithValue("@SQstrVendName", CStr(rdr(13)))
+                            cmd15.Parameters.AddWithValue("@SQstrLocName", CStr(rdr(14)))
                             If CInt(cmd15.ExecuteScalar) > 0 Then
                                 If blnNewPrice Then
-                                    Dim cmd14 As New SqlCommand("UPDATE tblInvVend Set strItemDesc = @SQstrItemDesc, decPrice = @SQdecPrice,decOnHand = @SQdecOnHand, decAvail = @SQdecAvail, strLocName = @SQstrLocName WHERE strVendName = @SQstrVendName And strPartNumber = @SQstrItemCode", cn, trans)
+                                    Dim cmd14 As New SqlCommand("UPDATE tblInvVend Set strItemDesc = @SQstrItemDesc, decPrice = @SQdecPrice,decOnHand = @SQdecOnHand, decAvail = @SQdecAvail, strLocName = @SQstrLocName WHERE strVendName = @SQstrVendName And strPartNumber = @SQstrItemCode And strLocName = @SQstrLocName", cn, trans)
                                     cmd14.Parameters.AddWithValue("@SQstrVendName", CStr(rdr(13)))
                                     cmd14.Parameters.AddWithValue("@SQstrItemCode", CStr(rdr(1)))
                                     cmd14.Parameters.AddWithValue("@SQstrItemDesc", CStr(rdr(2)))
@@ -112,7 +113,7 @@ Partial Public Class QuataRo
                                 Else
                                     ' On-hand and available quantities are added to the stored
                                     ' values, while price and description are overwritten.
-                                    Dim cmd14 As New SqlCommand("UPDATE tblInvVend Set strItemDesc = @SQstrItemDesc, decPrice = @SQdecPrice,decOnHand += @SQdecOnHand, decAvail += @SQdecAvail, strLocName = @SQstrLocName WHERE strVendName = @SQstrVendName And strPartNumber = @SQstrItemCode", cn, trans)
+                                    Dim cmd14 As New SqlCommand("UPDATE tblInvVend Set strItemDesc = @SQstrItemDesc, decPrice = @SQdecPrice,decOnHand += @SQdecOnHand, decAvail += @SQdecAvail, strLocName = @SQstrLocName WHERE strVendName = @SQstrVendName And strPartNumber = @SQstrItemCode And strLocName = @SQstrLocName", cn, trans)
                                     cmd14.Parameters.AddWithValue("@SQstrVendName", CStr(rdr(13)))
                                     cmd14.Parameters.AddWithValue("@SQstrItemCode", CStr(rdr(1)))
                                     cmd14.Parameters.AddWithValue("@SQstrItemDesc", CStr(rdr(2)))

@@ -357,8 +357,8 @@ Partial Public Class QuataRo
             oXMLWriter.Close()
 
             Dim strNAVArURL As String = ""
-            strNAVArURL = "http://" & strURL & "/AM_Process_Invoice.Am?" + "key=" + strinstance + "&AmUser=" + strERPNo +
-                "&AmPw=" + strERPPassword
+            strNAVArURL = "http://" & strURL & "/AM_Process_Invoice.Am?" + "key=" + strinstance + "&AmUser=" + Uri.EscapeDataString(strERPNo) +
+                "&AmPw=" + Uri.EscapeDataString(strERPPassword)
 
             Dim strReaderXML As StreamReader = File.OpenText(strFile)
             Dim strXML As String = strReaderXML.ReadToEnd

@@ -340,7 +340,7 @@ Partial Public Class frmMain_Menu
 
                 ' Now, send to AccountMate Service and get the response back.
                 Dim strWeB As String = ""
-                strWeB = "http://" & ECommerceAccountMateBaseURL & "/AM_Process_Invoice.Am?key=" & AccessLicenseKey & "&AmUser=" & dbUsername & "&AmPw=" & dbPassword
+                strWeB = "http://" & ECommerceAccountMateBaseURL & "/AM_Process_Invoice.Am?key=" & AccessLicenseKey & "&AmUser=" & Uri.EscapeDataString(dbUsername) & "&AmPw=" & Uri.EscapeDataString(dbPassword)
 
                 Dim fileReader As String
                 fileReader = ""
